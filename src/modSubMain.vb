@@ -1,0 +1,66 @@
+Imports System.IO
+Imports BRILATIA.ModSubs
+Imports BRILATIA.ModFunc
+
+Module ModSubMain
+
+    'Forms
+    Public _DCBackGround As Color
+    Public _DCForeGround As Color
+    Public _DCBackGroundTitle As Color
+    Public _DCForeGroundTitle As Color
+
+    'Datasets and tables
+    Public _DrUserInfo As DataRow
+    Public _DtPrgDet As DataTable
+    ''' <summary>
+    ''' Five elements, indexed 0 to 4.
+    ''' </summary>
+    Public _AStrDBCon(4) As String
+
+    'Strings
+    Public _StrDADSQLCon As String = "Data Source=db01.example\DAD;Initial Catalog=DAD;Persist Security Info=True;User ID=adminacc;Password=YOUR_PASSWORD"
+    Public _StrCORESQLCon As String = "Data Source=203.0.113.10;database=CORE_SQL;Persist Security Info=True;User ID=DA_TABLES;Password=""YOUR_PASSWORD"";Connect Timeout=60"
+    Public _StrWEBSQLCon As String = "Server=203.0.113.20;Database=webapi_data;User ID=webapi_user;Password=YOUR_PASSWORD"
+
+    ' DAD constants
+    Public _CONSTR_DAD As String = "Data Source=devhost.example\DAD;Initial Catalog=DAD_WORKING;Persist Security Info=True;User ID=sa;Password=YOUR_PASSWORD"
+    Public _CONSTR_PROD As String = "Data Source=db01.example\DAD;Initial Catalog=dad_revx;Persist Security Info=True;User ID=adminacc;Password=YOUR_PASSWORD"
+    ''' <summary>
+    ''' Main turns this folder into a per-user file-name prefix.
+    ''' </summary>
+    Public _StrProgShareDirectory As String = "C:\Temp\"
+    Public _StrNetworkShareDirectory As String = "\\fileserver.example\da_file_store\DA_Production\Inhouse Software\InterfaceShare\"
+
+    'Filters
+    Public _StrFltrImageFile = "Image Files (*.bmp, *.jpg, *.png)|*.bmp;*.jpg;*.png"
+    Public _StrFltrTestFile = "Ascii Files (*.txt)|*.txt|(*.csv)|*.csv"
+
+    ''' <summary>
+    ''' Runs once at start-up. The data refresh runs before the check that reads _DrUserInfo.
+    ''' </summary>
+    Public Sub Main()
+
+        'Overview: This sub is the first one to run for every process using this module
+
+        ModSubs.RefreshDataSetTbls()
+
+        If IsNothing(_DrUserInfo) Then
+            ' End stops the program at once, and no form is shown.
+            MsgBox("User is not authorized to access this interface. Contact developer.", vbInformation, "GARDEZO Information Message")
+            End
+        End If
+
+        'Form Colors and icons
+        _DCBackGround = Color.DarkGray
+        _DCForeGround = Color.White
+        _DCBackGroundTitle = Color.DarkGray
+        _DCForeGroundTitle = Color.White
+
+        'Set program share directory for DA production
+        If Not FileIO.FileSystem.DirectoryExists(_StrProgShareDirectory) Then FileIO.FileSystem.CreateDirectory(_StrProgShareDirectory)
+        _StrProgShareDirectory = _StrProgShareDirectory & _DrUserInfo.Item("usrname") & "_"
+
+    End Sub
+
+End Module
