@@ -39,14 +39,14 @@ Partial Public Class FrmFile
             StrSQl = "SELECT ntimeid,date,bcdate,cstation,cprgname,'time' = CAST(milltime AS int) FROM posttime WHERE cprgname = '' " &
                     "AND date >= '" & strEventDate(0, 0) & "' AND date <= '" & strEventDate(1, 0) & "'"
 
-            LogsData = ModFunc.QueryDatabaseData(StrSQl, ModSubMain._StrCORESQLCon, "SELECT", vbNullString)
+            LogsData = ModFunc.QueryDatabaseData(StrSQl, ModSubMain._StrCORESQLCon, "SELECT", Nothing)
 
 
             StrSQl = "SELECT * FROM value_exceptions WHERE expresstype = 'STATION' OR expresstype = 'STNEXCEP'"
-            ProgrammingData = ModFunc.QueryDatabaseData(StrSQl, ModSubMain._CONSTR_PROD, "SELECT", vbNullString)
+            ProgrammingData = ModFunc.QueryDatabaseData(StrSQl, ModSubMain._CONSTR_PROD, "SELECT", Nothing)
 
             StrSQl = "SELECT Distinct cstation,cname FROM station"
-            stationdata = ModFunc.QueryDatabaseData(StrSQl, ModSubMain._StrCORESQLCon, "SELECT", vbNullString)
+            stationdata = ModFunc.QueryDatabaseData(StrSQl, ModSubMain._StrCORESQLCon, "SELECT", Nothing)
 
             If LogsData.Rows.Count = 0 Then
                 MsgBox("No logs found for that date ranges.", MsgBoxStyle.Information, "GARDEZO Information Message")
@@ -226,7 +226,7 @@ Partial Public Class FrmFile
                                         End If
 
                                         Dim strResponse1 = Replace(StrUpdateSQL, "{NAME}", Trim(CurrentLogs(intProgram))) & Trim(SearchreplaceProgramming(count3).Item("ntimeid").ToString)
-                                        ModFunc.QueryDatabaseData(strResponse1, ModSubMain._StrCORESQLCon, "SELECT", vbNullString)
+                                        ModFunc.QueryDatabaseData(strResponse1, ModSubMain._StrCORESQLCon, "SELECT", Nothing)
                                     Next
 
                                 ElseIf SearchReplace.Count = 0 Then

@@ -231,11 +231,11 @@ L0:
     End Sub
 
     Public Sub RefreshDataSetTbls()
-        ' Apostrophes are doubled for the SQL literal. Rows(0) requires a _user row for the
-        ' current Windows user.
+        ' Apostrophes are doubled for the SQL literal. Without a _user row for the current
+        ' Windows user, _DrUserInfo stays Nothing and Main refuses the user.
         Dim DtUserInfo As DataTable = QueryDatabaseData("SELECT * FROM _user WHERE usrname = '" & Replace(Environment.UserName, "'", "''") & "'", Replace(_StrDADSQLCon, "{CTLG}", "DAD"), "SELECT", Nothing)
 
-        _DrUserInfo = DtUserInfo.Rows(0)
+        If DtUserInfo.Rows.Count <> 0 Then _DrUserInfo = DtUserInfo.Rows(0)
 
         _DtPrgDet = QueryDatabaseData("SELECT * FROM prgdet ORDER BY type", Replace(_StrDADSQLCon, "{CTLG}", "DAD"), "SELECT", Nothing)
     End Sub
@@ -462,7 +462,7 @@ L0:
 
                 Dim OutStreamUpload As New IO.FileStream(StrULFile, IO.FileMode.Open, IO.FileAccess.Read)
 
-                .UploadFile(OutStreamUpload, StrSaveFile, Nothing)
+                .UploadFile(OutStreamUpload, StrSaveFile, CType(Nothing, Action(Of ULong)))
                 OutStreamUpload.Close()
             End With
         End If

@@ -475,13 +475,10 @@ Module ModFunc
         Dim objSMTPClient As New System.Net.Mail.SmtpClient()
         Dim objMessage As New System.Net.Mail.MailMessage()
 
-        ' The explicit credentials must be set after this line, because setting
-        ' UseDefaultCredentials replaces the Credentials value.
-        objSMTPClient.UseDefaultCredentials = True
         objSMTPClient.Credentials = New System.Net.NetworkCredential("sender@company.example", "YOUR_SMTP_PASSWORD", "company.example")
-        objSMTPClient.Port = 587
+        objSMTPClient.Port = My.Settings.SmtpPort
         objSMTPClient.EnableSsl = True
-        objSMTPClient.Host = "smtp-mail.outlook.com"
+        objSMTPClient.Host = My.Settings.SmtpHost
         objSMTPClient.DeliveryMethod = System.Net.Mail.SmtpDeliveryMethod.Network
 
         objMessage = New System.Net.Mail.MailMessage()

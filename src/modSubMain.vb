@@ -19,18 +19,18 @@ Module ModSubMain
     Public _AStrDBCon(4) As String
 
     'Strings
-    Public _StrDADSQLCon As String = "Data Source=db01.example\DAD;Initial Catalog=DAD;Persist Security Info=True;User ID=adminacc;Password=YOUR_PASSWORD"
-    Public _StrCORESQLCon As String = "Data Source=203.0.113.10;database=CORE_SQL;Persist Security Info=True;User ID=DA_TABLES;Password=""YOUR_PASSWORD"";Connect Timeout=60"
-    Public _StrWEBSQLCon As String = "Server=203.0.113.20;Database=webapi_data;User ID=webapi_user;Password=YOUR_PASSWORD"
+    Public _StrDADSQLCon As String = My.Settings.StrDADSQLCon
+    Public _StrCORESQLCon As String = My.Settings.StrCORESQLCon
+    Public _StrWEBSQLCon As String = My.Settings.StrWEBSQLCon
 
     ' DAD constants
-    Public _CONSTR_DAD As String = "Data Source=devhost.example\DAD;Initial Catalog=DAD_WORKING;Persist Security Info=True;User ID=sa;Password=YOUR_PASSWORD"
-    Public _CONSTR_PROD As String = "Data Source=db01.example\DAD;Initial Catalog=dad_revx;Persist Security Info=True;User ID=adminacc;Password=YOUR_PASSWORD"
+    Public _CONSTR_DAD As String = My.Settings.CONSTR_DAD
+    Public _CONSTR_PROD As String = My.Settings.CONSTR_PROD
     ''' <summary>
     ''' Main turns this folder into a per-user file-name prefix.
     ''' </summary>
-    Public _StrProgShareDirectory As String = "C:\Temp\"
-    Public _StrNetworkShareDirectory As String = "\\fileserver.example\da_file_store\DA_Production\Inhouse Software\InterfaceShare\"
+    Public _StrProgShareDirectory As String = My.Settings.StrProgShareDirectory
+    Public _StrNetworkShareDirectory As String = My.Settings.StrNetworkShareDirectory
 
     'Filters
     Public _StrFltrImageFile = "Image Files (*.bmp, *.jpg, *.png)|*.bmp;*.jpg;*.png"

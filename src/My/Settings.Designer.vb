@@ -42,6 +42,87 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=db01.example\DAD;Initial Catalog=DAD;Persist Security Info=True;User ID=adminacc;Password=YOUR_PASSWORD")>  _
+        Public ReadOnly Property StrDADSQLCon() As String
+            Get
+                Return CType(Me("StrDADSQLCon"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=203.0.113.10;database=CORE_SQL;Persist Security Info=True;User ID=DA_TABLES;Password=""YOUR_PASSWORD"";Connect Timeout=60")>  _
+        Public ReadOnly Property StrCORESQLCon() As String
+            Get
+                Return CType(Me("StrCORESQLCon"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Server=203.0.113.20;Database=webapi_data;User ID=webapi_user;Password=YOUR_PASSWORD")>  _
+        Public ReadOnly Property StrWEBSQLCon() As String
+            Get
+                Return CType(Me("StrWEBSQLCon"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=devhost.example\DAD;Initial Catalog=DAD_WORKING;Persist Security Info=True;User ID=sa;Password=YOUR_PASSWORD")>  _
+        Public ReadOnly Property CONSTR_DAD() As String
+            Get
+                Return CType(Me("CONSTR_DAD"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=db01.example\DAD;Initial Catalog=dad_revx;Persist Security Info=True;User ID=adminacc;Password=YOUR_PASSWORD")>  _
+        Public ReadOnly Property CONSTR_PROD() As String
+            Get
+                Return CType(Me("CONSTR_PROD"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("C:\Temp\")>  _
+        Public ReadOnly Property StrProgShareDirectory() As String
+            Get
+                Return CType(Me("StrProgShareDirectory"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("\\fileserver.example\da_file_store\DA_Production\Inhouse Software\InterfaceShare\")>  _
+        Public ReadOnly Property StrNetworkShareDirectory() As String
+            Get
+                Return CType(Me("StrNetworkShareDirectory"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("smtp-mail.outlook.com")>  _
+        Public ReadOnly Property SmtpHost() As String
+            Get
+                Return CType(Me("SmtpHost"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("587")>  _
+        Public ReadOnly Property SmtpPort() As Integer
+            Get
+                Return CType(Me("SmtpPort"),Integer)
+            End Get
+        End Property
     End Class
 End Namespace
 

@@ -1,0 +1,58 @@
+' Runs every public Sub of the test modules in order, on this one UI thread, and closes with
+' the line "N passed, N failed".
+Imports System.Reflection
+
+Module Runner
+    ''' <summary>Where the built program and its folders sit: this test's own output folder.</summary>
+    Public ReadOnly Home As String = AppDomain.CurrentDomain.BaseDirectory
+
+    <STAThread>
+    Function Main(args As String()) As Integer
+        ' The program started as a child process reads the same settings as these tests.
+        File.Copy(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile, Path.Combine(Home, "BRILATIA.exe.config"), True)
+        Dim Passed = 0, Failed = 0
+        For Each T In GetType(Runner).Assembly.GetTypes().Where(Function(x) x.Name.EndsWith("Tests")).OrderBy(Function(x) x.Name)
+            For Each M In T.GetMethods(BindingFlags.Public Or BindingFlags.Static Or BindingFlags.DeclaredOnly)
+                If args.Length > 0 AndAlso Not M.Name.Contains(args(0)) Then Continue For
+                Try
+                    M.Invoke(Nothing, Nothing)
+                    Passed += 1
+                    Console.WriteLine("PASS " & T.Name & "." & M.Name)
+                Catch ex As TargetInvocationException
+                    Failed += 1
+                    Console.WriteLine("FAIL " & T.Name & "." & M.Name & ": " & ex.InnerException.ToString())
+                End Try
+                For Each F In Application.OpenForms.Cast(Of Form).ToList()
+                    F.Dispose()
+                Next
+            Next
+        Next
+        Console.WriteLine(Passed & " passed, " & Failed & " failed")
+        Return If(Failed = 0, 0, 1)
+    End Function
+
+    Public Sub Check(condition As Boolean, what As String)
+        If Not condition Then Throw New Exception("expected: " & what)
+    End Sub
+
+    Public Sub Same(expected As Object, actual As Object, what As String)
+        If Not Equals(expected, actual) Then Throw New Exception(what & ": expected <" & CStr(expected) & "> but was <" & CStr(actual) & ">")
+    End Sub
+
+    ''' <summary>Lets queued window messages run.</summary>
+    Public Sub Pump(Optional ms As Integer = 200)
+        Dim Until = Date.Now.AddMilliseconds(ms)
+        Do
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop While Date.Now < Until
+    End Sub
+
+    ''' <summary>Runs a command and gives its standard output.</summary>
+    Public Function Run(file As String, arguments As String) As String
+        Dim P = Process.Start(New ProcessStartInfo(file, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim Output = P.StandardOutput.ReadToEnd()
+        P.WaitForExit()
+        Return Output.Trim()
+    End Function
+End Module

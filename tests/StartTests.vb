@@ -1,0 +1,41 @@
+' M2 and M11: the program's start without a database, and the date-range popup.
+Imports Nevron.UI.WinForm.Controls
+
+Public Module StartTests
+    ''' <summary>M2: with no database to reach, the start shows the not-authorized message and the program ends.</summary>
+    Public Sub UnknownUserIsRefusedAndProgramEnds()
+        Dim Prog = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Home, "BRILATIA.exe") & """") With {.UseShellExecute = False, .RedirectStandardError = True})
+        Dim Window = ""
+        For Try1 = 1 To 120
+            Window = Run("xdotool", "search --name ""GARDEZO Information Message""")
+            If Window <> "" OrElse Prog.HasExited Then Exit For
+            Threading.Thread.Sleep(500)
+        Next
+        Check(Window <> "", "the message box of Main")
+        Run("xdotool", "key --window " & Window.Split(CChar(vbLf))(0) & " Return")
+        Check(Prog.WaitForExit(30000), "the program ends after the message")
+        Same(0, Prog.ExitCode, "exit code")
+        Dim Err = Prog.StandardError.ReadToEnd()
+        Check(Not Err.Contains("Exception"), "no error on the way: " & Err)
+    End Sub
+
+    ''' <summary>M11: the popup opens on the current week and adds "start-end" to the caller's list once.</summary>
+    Public Sub DateRangeIsAddedOnce()
+        Dim Caller As New NForm
+        Dim Panel As New NUIPanel
+        Dim Combo As New NComboBox
+        Panel.Controls.Add(Combo)
+        Caller.Controls.Add(Panel)
+        Caller.Show()
+        Dim Popup As New CFrmDateRange
+        Popup.ShowAsDialog(Caller, Panel, Combo)
+        Pump()
+        Dim Start = Popup.MonthCalendar1.SelectionRange.Start
+        Same(GetWeekOf(Now, ""), Start, "the week the popup opens on")
+        Same(Start.AddDays(6), Popup.MonthCalendar1.SelectionRange.End, "the week's end")
+        Popup.CmdAddDateRange.PerformClick()
+        Popup.CmdAddDateRange.PerformClick()
+        Same(1, Combo.Items.Count, "ranges in the caller's list")
+        Same(Start & "-" & Start.AddDays(6), Combo.Items(0).Text, "the range's text")
+    End Sub
+End Module
