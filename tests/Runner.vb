@@ -56,3 +56,33 @@ Module Runner
         Return Output.Trim()
     End Function
 End Module
+
+''' <summary>Answers the next message box the program shows, and keeps what it said.</summary>
+Public Class MessageAnswer
+    Public Caption As String
+    Public Text As String
+    Private WithEvents Tick As New Timer With {.Interval = 100}
+    Private ReadOnly Answer As DialogResult
+
+    Public Sub New(answer As DialogResult)
+        Me.Answer = answer
+        Tick.Start()
+    End Sub
+
+    Public ReadOnly Property Seen As Boolean
+        Get
+            Return Caption IsNot Nothing
+        End Get
+    End Property
+
+    Private Sub Tick_Tick(sender As Object, e As EventArgs) Handles Tick.Tick
+        For Each F As Form In Application.OpenForms
+            If F.GetType().Name <> "MessageBoxForm" OrElse Not F.Visible Then Continue For
+            Tick.Stop()
+            Caption = F.Text
+            Text = CStr(F.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(F))
+            F.DialogResult = Answer
+            Return
+        Next
+    End Sub
+End Class

@@ -2,8 +2,10 @@
 Imports Nevron.UI.WinForm.Controls
 
 Public Module StartTests
-    ''' <summary>M2: with no database to reach, the start shows the not-authorized message and the program ends.</summary>
+    ''' <summary>M2: with the database down (its port closed), the start shows the not-authorized message and the program ends.</summary>
     Public Sub UnknownUserIsRefusedAndProgramEnds()
+        Dim Config = Path.Combine(Home, "BRILATIA.exe.config")
+        File.WriteAllText(Config, File.ReadAllText(Config).Replace("127.0.0.1,14330", "127.0.0.1,9"))
         Dim Prog = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Home, "BRILATIA.exe") & """") With {.UseShellExecute = False, .RedirectStandardError = True})
         Dim Window = ""
         For Try1 = 1 To 120
@@ -17,6 +19,7 @@ Public Module StartTests
         Same(0, Prog.ExitCode, "exit code")
         Dim Err = Prog.StandardError.ReadToEnd()
         Check(Not Err.Contains("Exception"), "no error on the way: " & Err)
+        File.Copy(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile, Config, True)
     End Sub
 
     ''' <summary>M11: the popup opens on the current week and adds "start-end" to the caller's list once.</summary>
