@@ -31,7 +31,7 @@ Public Class FrmMailer
 
     Private Sub FrmMailer_Load(sender As Object, e As EventArgs) Handles Me.Load
         'verifies that the specified machine can be pinged.
-        If Not My.Computer.Network.Ping("203.0.113.10") Then
+        If Not My.Computer.Network.Ping(My.Settings.MailerPingHost) Then
             ' End stops the whole application at once, without running FrmMailer_Closing.
             MsgBox("Cannot connect to CORE SQL database. Please notify the developer.")
             End

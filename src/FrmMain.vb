@@ -117,7 +117,7 @@ Public Class FrmMain
             End If
 
             ' Every clause above ends with a comma, so theme is added last to close the SET list.
-            StrUpdobject = Replace(StrUpdobject, "{UPDPARAM}", StrUpdParam & "theme = '" & Replace(CboTheme.Text, "'", "''") & "'")
+            StrUpdobject = Replace(StrUpdobject, "{UPDPARAM}", StrUpdParam & "theme = '" & CboTheme.SelectedIndex & "'")
             QueryDatabaseData(StrUpdobject, _StrDADSQLCon)
             ' Nothing is reapplied in this session; the new values are read at the next start.
             MsgBox("Changes will take effect after program restart.", MsgBoxStyle.Information, "ZenbeTor Interface Information")

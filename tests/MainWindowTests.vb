@@ -26,4 +26,85 @@ Public Module MainWindowTests
             QueryDatabaseData("UPDATE prgdet SET disptext = '" & Application.ProductVersion & "' WHERE type = 'VERSION'", _StrDADSQLCon)
         End Try
     End Sub
+
+    ''' <summary>M4: each enabled Interfaces item opens its screen.</summary>
+    Public Sub InterfacesMenuOpensEachScreen()
+        Dim Main = My.MyProject.Forms.FrmMain
+        Main.Show()
+        Pump()
+        For Each Item In {Main.TsmData, Main.TsmDatabases, Main.TsmFile, Main.TsmReport, Main.TsmMailer, Main.TsmStations}
+            Item.PerformClick()
+            Pump(500)
+            Dim Opened = Application.OpenForms.Cast(Of Form).Where(Function(f) f IsNot Main AndAlso f.Visible AndAlso f.Text.StartsWith("ZenbeTor")).ToList()
+            Same(1, Opened.Count, "screens open after " & Item.Text)
+            Same("", Main.TslStatus.Text, "status after " & Item.Text)
+            Console.WriteLine("opened " & Opened(0).Name)
+            Opened(0).Close()
+            Pump()
+        Next
+        Main.Close()
+    End Sub
+
+    ''' <summary>M6: the options panel saves one interface's folders and position, or all of them, and the theme.</summary>
+    Public Sub OptionsSaveFoldersPositionAndTheme()
+        Dim Main = My.MyProject.Forms.FrmMain
+        Main.Show()
+        Pump()
+        Main.TsmUser.PerformClick()
+        Main.CboInterfaces.SelectedIndex = Main.CboInterfaces.Items.Cast(Of Object).ToList().FindIndex(Function(i) i.Text = "File")
+        Same(_DrUserInfo("frmfile_open").ToString, Main.TxtOpenDirectory.Text, "the open folder shown for File")
+        Directory.CreateDirectory("/tmp/brilatia/files/file/in/")
+        Main.TxtOpenDirectory.Text = "/tmp/brilatia/files/file/in/"
+        Main.NudTopLoc.Value = 40
+        Main.NudLeftLoc.Value = 30
+        Main.CboTheme.SelectedIndex = 1
+        Dim Done As New MessageAnswer(DialogResult.OK)
+        Main.CmdSave.PerformClick()
+        Same("Changes will take effect after program restart.", Done.Text, "message")
+        Dim Row = QueryDatabaseData("SELECT * FROM _user", _StrDADSQLCon).Rows(0)
+        Same("/tmp/brilatia/files/file/in/", Row("frmfile_open"), "frmfile_open")
+        Same("40,30,0", Row("frmfile_loc"), "frmfile_loc")
+        Same("/tmp/brilatia/files/main/open/", Row("frmmain_open"), "another interface's folder")
+
+        Main.CboInterfaces.SelectedIndex = 0
+        Main.TxtSaveDirectory.Text = "/tmp/brilatia/files/out/"
+        Done = New MessageAnswer(DialogResult.OK)
+        Main.CmdSave.PerformClick()
+        Row = QueryDatabaseData("SELECT * FROM _user", _StrDADSQLCon).Rows(0)
+        For Each Name In {"buyer", "campaign", "data", "database", "file", "report", "viewer", "mailer", "stations"}
+            Same("/tmp/brilatia/files/out/", Row("frm" & Name & "_save"), "frm" & Name & "_save after All")
+        Next
+        Main.Close()
+
+        ' The theme chosen is the theme read back at the next start.
+        Main = My.MyProject.Forms.FrmMain
+        Main.Show()
+        Pump()
+        Same(1, Main.CboTheme.SelectedIndex, "theme after a restart")
+        Main.Close()
+    End Sub
+
+    ''' <summary>M7: a screen saves its position on close and opens there again.</summary>
+    Public Sub ScreenPositionIsKept()
+        Dim Main = My.MyProject.Forms.FrmMain
+        Main.Show()
+        Pump()
+        Main.TsmData.PerformClick()
+        Pump()
+        Dim Data = My.MyProject.Forms.FrmData
+        Data.Location = New Point(120, 80)
+        Data.Close()
+        Same("120,80,0", QueryDatabaseData("SELECT frmdata_loc FROM _user", _StrDADSQLCon).Rows(0)(0), "saved position")
+        Main.TsmData.PerformClick()
+        Pump()
+        Same(New Point(120, 80), My.MyProject.Forms.FrmData.Location, "position on reopening")
+        My.MyProject.Forms.FrmData.Close()
+        Main.Close()
+    End Sub
+
+    ''' <summary>M8's error path: a failed query gives an empty table and the program goes on.</summary>
+    Public Sub FailedQueryGivesEmptyTable()
+        Dim Result = QueryDatabaseData("SELECT * FROM no_such_table", _StrDADSQLCon)
+        Same(0, Result.Rows.Count + Result.Columns.Count, "rows and columns")
+    End Sub
 End Module

@@ -16,8 +16,8 @@ Public Module StartTests
         Check(Window <> "", "the message box of Main")
         Run("xdotool", "key --window " & Window.Split(CChar(vbLf))(0) & " Return")
         Check(Prog.WaitForExit(30000), "the program ends after the message")
-        Same(0, Prog.ExitCode, "exit code")
         Dim Err = Prog.StandardError.ReadToEnd()
+        Same(0, Prog.ExitCode, "exit code (" & Err & ")")
         Check(Not Err.Contains("Exception"), "no error on the way: " & Err)
         File.Copy(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile, Config, True)
     End Sub

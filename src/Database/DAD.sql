@@ -56,5 +56,266 @@ CREATE TABLE prgdet (
 )
 GO
 
+
+-- Station knowledge base (FrmStations).
+CREATE TABLE stndet (
+    tblid INT IDENTITY(1,1) PRIMARY KEY,
+    stationlogo VARCHAR(500),
+    bltype VARCHAR(50),
+    dma VARCHAR(100),
+    localflag VARCHAR(50),
+    station VARCHAR(100),
+    stanetprg VARCHAR(100),
+    subscribers VARCHAR(50),
+    avgage VARCHAR(50),
+    avgincome VARCHAR(50),
+    male VARCHAR(50),
+    female VARCHAR(50),
+    buyer VARCHAR(100),
+    stationdesc TEXT,
+    notes TEXT,
+    simulcast VARCHAR(100),
+    Representative VARCHAR(100),
+    dmarank VARCHAR(50),
+    state VARCHAR(50),
+    affilate VARCHAR(100),
+    directio VARCHAR(100),
+    pgng VARCHAR(50),
+    spend VARCHAR(50),
+    reach VARCHAR(50),
+    pmp VARCHAR(50),
+    pgf VARCHAR(50),
+    length VARCHAR(50),
+    moddate DATETIME
+)
+GO
+
+-- Mailer templates (FrmMailer).
+CREATE TABLE mailproc (
+    tblid INT IDENTITY(1,1) PRIMARY KEY,
+    procname VARCHAR(100),
+    sendfrom VARCHAR(255),
+    cc VARCHAR(1000),
+    bcc VARCHAR(1000),
+    rtftext TEXT,
+    attcfilename VARCHAR(500),
+    bulksend INT,
+    autosend INT,
+    htmlfrmt INT,
+    param1 VARCHAR(255),
+    param2 VARCHAR(255),
+    param3 VARCHAR(255),
+    param4 VARCHAR(255),
+    param5 VARCHAR(255),
+    subject VARCHAR(500)
+)
+GO
+
+-- Model definitions (FrmDatabase table editor): the code names no columns, only their kinds
+-- (n number, v text, b yes/no, l pick list), in this order.
+CREATE TABLE moddef (
+    tblid INT IDENTITY(1,1) PRIMARY KEY,
+    fld01 INT,
+    fld02 VARCHAR(255),
+    fld03 BIT,
+    fld04 BIT,
+    fld05 VARCHAR(100),
+    fld06 VARCHAR(100),
+    fld07 VARCHAR(100),
+    fld08 BIT,
+    fld09 INT,
+    fld10 VARCHAR(100),
+    fld11 BIT,
+    fld12 VARCHAR(100),
+    fld13 BIT,
+    fld14 VARCHAR(100),
+    fld15 VARCHAR(100),
+    fld16 VARCHAR(100),
+    fld17 VARCHAR(100),
+    fld18 VARCHAR(100),
+    fld19 VARCHAR(100),
+    fld20 VARCHAR(100),
+    fld21 VARCHAR(100),
+    fld22 VARCHAR(255),
+    fld23 VARCHAR(255),
+    fld24 VARCHAR(100),
+    fld25 VARCHAR(100),
+    fld26 BIT,
+    fld27 BIT,
+    fld28 BIT,
+    fld29 VARCHAR(100),
+    fld30 VARCHAR(100),
+    fld31 VARCHAR(100),
+    fld32 VARCHAR(100),
+    fld33 BIT,
+    fld34 VARCHAR(100),
+    fld35 VARCHAR(100),
+    fld36 VARCHAR(100),
+    fld37 VARCHAR(100),
+    fld38 VARCHAR(100)
+)
+GO
+
+-- Data process parameter types (FrmDatabase table editor, FrmFile parameter map).
+CREATE TABLE dataproc (
+    tblid INT IDENTITY(1,1) PRIMARY KEY,
+    paramtype VARCHAR(100),
+    opt1 VARCHAR(100),
+    opt2 VARCHAR(100)
+)
+GO
+
+-- Nielsen ratings and impressions (FrmFile ULP/URI, FrmReport).
+CREATE TABLE rtgimp (
+    tblid INT IDENTITY(1,1) PRIMARY KEY,
+    cmedia VARCHAR(10),
+    cmarket VARCHAR(10),
+    stnname VARCHAR(100),
+    cstation VARCHAR(20),
+    bcdate DATETIME,
+    starttime NUMERIC(18,2),
+    endtime NUMERIC(18,2),
+    hh_rat NUMERIC(18,2),
+    hh_imp NUMERIC(18,2)
+)
+GO
+
+-- Address lookups of the ip lookup web API (FrmFile DATGM).
+CREATE TABLE isplocmap (
+    tblid INT IDENTITY(1,1) PRIMARY KEY,
+    ispip VARCHAR(50),
+    continant VARCHAR(100),
+    country VARCHAR(100),
+    state VARCHAR(100),
+    city VARCHAR(100),
+    postalcode VARCHAR(20),
+    lat VARCHAR(20),
+    [long] VARCHAR(20)
+)
+GO
+
+-- Report definitions (FrmReport).
+CREATE TABLE rpttbl (
+    tblid INT IDENTITY(1,1) PRIMARY KEY,
+    tbln VARCHAR(100),
+    tbla VARCHAR(20),
+    disptext VARCHAR(100),
+    joinparam VARCHAR(500),
+    seltbl VARCHAR(2000)
+)
+GO
+
+CREATE TABLE rptparam (
+    tblid INT IDENTITY(1,1) PRIMARY KEY,
+    mapid INT,
+    disptext VARCHAR(100),
+    ctrlname VARCHAR(500),
+    ctrltype VARCHAR(500),
+    joinparam VARCHAR(500),
+    qrytbl VARCHAR(100),
+    tblalis VARCHAR(20),
+    opts VARCHAR(2000),
+    vartype VARCHAR(20),
+    tblparam VARCHAR(500),
+    qrytype VARCHAR(20),
+    lst VARCHAR(2000)
+)
+GO
+
+CREATE TABLE rpthdr (
+    tblid INT IDENTITY(1,1) PRIMARY KEY,
+    paramid INT,
+    hdrval VARCHAR(255),
+    defval VARCHAR(255),
+    opt1 VARCHAR(1000),
+    opt2 VARCHAR(1000),
+    opt3 VARCHAR(1000),
+    opt4 VARCHAR(1000),
+    opt5 VARCHAR(1000),
+    opt6 VARCHAR(1000),
+    opt7 VARCHAR(1000),
+    opt8 VARCHAR(1000),
+    opt9 VARCHAR(1000),
+    opt10 VARCHAR(1000)
+)
+GO
+
+CREATE TABLE rptdet (
+    tblid INT IDENTITY(1,1) PRIMARY KEY,
+    rptname VARCHAR(255),
+    filetype VARCHAR(20),
+    filename VARCHAR(255),
+    hdrindx VARCHAR(2000)
+)
+GO
+
+CREATE TABLE rptproc (
+    tblid INT IDENTITY(1,1) PRIMARY KEY,
+    rptid INT,
+    mapname VARCHAR(255),
+    fltrname VARCHAR(255),
+    filetype VARCHAR(20),
+    filename VARCHAR(255),
+    hdrindx VARCHAR(2000),
+    prevdays VARCHAR(10),
+    cntdays VARCHAR(10),
+    prevweeks VARCHAR(10),
+    cntweeks VARCHAR(10),
+    rsltmax VARCHAR(10),
+    tz VARCHAR(50)
+)
+GO
+
+CREATE TABLE rptexcpt (
+    tblid INT IDENTITY(1,1) PRIMARY KEY,
+    maptype VARCHAR(50),
+    excpttype VARCHAR(50),
+    comp1_value VARCHAR(255),
+    comp2_value VARCHAR(255),
+    except1_value VARCHAR(255),
+    except2_value VARCHAR(255)
+)
+GO
+
+-- Time zone offsets: the first column names a zone, stdtime the standard zone of a station,
+-- and one column per zone holds the hours to add.
+CREATE TABLE tzmap (
+    tzname VARCHAR(20),
+    stdtime VARCHAR(50),
+    Eastern INT,
+    Central INT,
+    Mountain INT,
+    Pacific INT
+)
+GO
+
+-- The program's own configuration.
 INSERT INTO prgdet (type, disptext, prgcnst) VALUES ('VERSION', '1.0.0.0', '')
+GO
+INSERT INTO prgdet (type, disptext, prgcnst) VALUES
+    ('FILEPROC', 'Concatenate Files', 'CONCAT'),
+    ('FILEPROC', 'Update Response Detail', 'UPDRD'),
+    ('FILEPROC', 'ActiveStyle Pass Lead', 'ASLD'),
+    ('FILEPROC', 'Update Logs Programming', 'ULP'),
+    ('FILEPROC', 'Update Ratings and Impressions', 'URI'),
+    ('FILEPROC', 'TVS CORE Import', 'TVSIF'),
+    ('FILEPROC', 'ActiveStyle Report', 'ASM'),
+    ('FILEPROC', 'Save Order Files', 'SOF'),
+    ('FILEPROC', 'Compare Files', 'CF'),
+    ('FILEPROC', 'Log Impression Update', 'LIU'),
+    ('FILEPROC', 'Read Web Raw Access', 'FRAF'),
+    ('FILEPROC', 'DA Tag Geo Mapping', 'DATGM'),
+    ('FILEPROC', 'CORE Standard Feed', 'CSF'),
+    ('FILEPROC', 'QuickBooks Import File', 'QBIF'),
+    ('FILEPROC', 'CORE Buy Export', 'CBE'),
+    ('DFRMT', 'MM/dd/yyyy,yyyy-MM-dd,yyyyMMdd', 'MM/dd/yyyy,yyyy-MM-dd,yyyyMMdd'),
+    ('DTFRMT', 'MM/dd/yyyy HH:mm:ss,yyyy-MM-dd HH:mm:ss', 'MM/dd/yyyy HH:mm:ss,yyyy-MM-dd HH:mm:ss'),
+    ('NFRMT', '0,0.00,#,##0', '0,0.00,#,##0'),
+    ('TFRMT', 'HH:mm:ss,hh:mm tt', 'HH:mm:ss,hh:mm tt')
+GO
+INSERT INTO tzmap (tzname, stdtime, Eastern, Central, Mountain, Pacific) VALUES
+    ('Eastern', 'Eastern', 0, -1, -2, -3),
+    ('Central', 'Central', 1, 0, -1, -2),
+    ('Mountain', 'Mountain', 2, 1, 0, -1),
+    ('Pacific', 'Pacific', 3, 2, 1, 0)
 GO

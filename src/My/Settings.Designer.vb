@@ -123,6 +123,15 @@ Namespace My
                 Return CType(Me("SmtpPort"),Integer)
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("203.0.113.10")>  _
+        Public ReadOnly Property MailerPingHost() As String
+            Get
+                Return CType(Me("MailerPingHost"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 

@@ -80,8 +80,9 @@ Public Module Rewriter
 
     ''' <summary>Rewrites one batch of T-SQL into MariaDB's dialect.</summary>
     Public Function Rewrite(sql As String) As String
-        If sql.Contains("`") Then Throw New InvalidOperationException("Incorrect syntax near '`'.")
         Dim T = Tokenize(sql)
+        ' SQL Server takes no `quoted` names.
+        If T.Any(Function(x) x.Kind = K.Sym AndAlso x.Text = "`") Then Throw New InvalidOperationException("Incorrect syntax near '`'.")
         ' [db].[dbo].[t], db.dbo.t and db..t name the table t of database db; dbo.t is t.
         For I = T.Count - 1 To 0 Step -1
             If I >= T.Count Then Continue For
