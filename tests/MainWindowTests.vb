@@ -102,9 +102,17 @@ Public Module MainWindowTests
         Main.Close()
     End Sub
 
-    ''' <summary>M8's error path: a failed query gives an empty table and the program goes on.</summary>
-    Public Sub FailedQueryGivesEmptyTable()
+    ''' <summary>M8: a failed query mails the administrator (the mail server stand-in keeps it) and gives an empty table.</summary>
+    Public Sub FailedQueryMailsTheAdministrator()
+        Dim MailDir = "/tmp/brilatia/mail"
+        Dim Before = If(Directory.Exists(MailDir), Directory.GetFiles(MailDir).Length, 0)
         Dim Result = QueryDatabaseData("SELECT * FROM no_such_table", _StrDADSQLCon)
         Same(0, Result.Rows.Count + Result.Columns.Count, "rows and columns")
+        Dim Mails = Directory.GetFiles(MailDir).OrderBy(Function(f) f).ToList()
+        Same(Before + 1, Mails.Count, "mails kept")
+        Dim Text = File.ReadAllText(Mails.Last())
+        Check(Text.Contains("RCPT TO:<admin@company.example>"), "sent to the administrator: " & Text)
+        Check(Text.Contains("Subject: Attention DA Interface Error"), "the subject")
+        Check(Text.Contains("Critical Error") AndAlso Text.Contains("no_such_table"), "the error and the query")
     End Sub
 End Module

@@ -86,3 +86,19 @@ Public Class MessageAnswer
         Next
     End Sub
 End Class
+
+Public Module Windows
+    ''' <summary>Waits up to 30 s for a window whose title holds the text (another program's too).</summary>
+    Public Function WindowAppears(title As String) As Boolean
+        For Attempt = 1 To 60
+            If Run("xdotool", "search --name """ & title & """") <> "" Then Return True
+            Pump(500)
+        Next
+        Return False
+    End Function
+
+    ''' <summary>Ends the stand-in programs that a test started.</summary>
+    Public Sub EndStandIns()
+        Run("pkill", "-f ""explorer.exe|GARDEZOUpdater.exe|NetworkMapping.exe""")
+    End Sub
+End Module
