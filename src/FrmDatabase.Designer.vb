@@ -375,6 +375,7 @@ Partial Class FrmDatabase
         DataGridViewCellStyle4.BackColor = System.Drawing.Color.Silver
         DataGridViewCellStyle4.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         DataGridViewCellStyle4.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.DgvResp.AllowUserToAddRows = False
         Me.DgvResp.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle4
         Me.DgvResp.BackgroundColor = System.Drawing.Color.FromArgb(CType(CType(225, Byte), Integer), CType(CType(225, Byte), Integer), CType(CType(225, Byte), Integer))
         Me.DgvResp.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize

@@ -52,12 +52,12 @@ Public Class FrmDatabase
                 IntExportFileNumL = FreeFile()
                 FileOpen(IntExportFileNumL, _StrNetworkShareDirectory + _
                                             Format(Now(), "yyyyMMddHHmm") + "_LogCOREImport_" + Replace(CboOptDateRange.Items.Item(0).Text, "/", "-") + ".NEW", OpenMode.Output)
+                Print(IntExportFileNumL, StrHeader + vbNewLine)
             End If
             If DgvResp.Rows.Count <> 0 And ChkResp.Checked = True Then
                 IntExportFileNumR = FreeFile()
                 FileOpen(IntExportFileNumR, _StrNetworkShareDirectory + _
                                         Format(Now(), "yyyyMMddHHmm") + "_RespCOREImport_" + Replace(CboOptDateRange.Items.Item(0).Text, "/", "-") + ".NEW", OpenMode.Output)
-                Print(IntExportFileNumR, StrHeader + vbNewLine)
             End If
 
             If DgvLogs.Rows.Count <> 0 And ChkLogs.Checked = True Then
@@ -77,7 +77,8 @@ Public Class FrmDatabase
                     Next
                     FileClose(IntExportFileNumL)
                 End With
-            Else
+            End If
+            If DgvResp.Rows.Count <> 0 And ChkResp.Checked = True Then
                 For i As Integer = 0 To DgvResp.Rows.Count - 1
                     StrQry = "DELETE FROM respdet WHERE ntimeid = " + DgvResp.Rows(i).Cells("ntimeid").Value.ToString
                     QueryDatabaseData(Replace(StrQry, "{TBL}", "respdet"), _StrCORESQLCon, "SELECT", Nothing)
@@ -91,11 +92,13 @@ Public Class FrmDatabase
                 Next
                 FileClose(IntExportFileNumR)
             End If
-            UpdateStatus("Purge Complete record count " + Trim(DgvResp.Rows.Count), 0, 0)
+            UpdateStatus("Purge Complete record count " + Trim(IIf(ChkLogs.Checked, DgvLogs.Rows.Count, 0) + IIf(ChkResp.Checked, DgvResp.Rows.Count, 0)), 0, 0)
         End If
     End Sub
 
     Private Sub DgvTblData_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvTblData.CellValueChanged
+        ' Mono raises this event again for the moddate value set below; that change is not an edit.
+        If DgvTblData.Columns(e.ColumnIndex).Name = "moddate" Then Exit Sub
         If TsCboTbls.Text = "Model Definition" And e.ColumnIndex <> 0 Then
             If DgvTblData.Rows(e.RowIndex).Cells(e.ColumnIndex).GetType().ToString() = "System.Windows.Forms.DataGridViewComboBoxCell" And DgvTblData.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = "*Add New Value*" Then
                 Dim StrNewVal As String = InputBox("Enter the value to be added")
@@ -151,6 +154,7 @@ Public Class FrmDatabase
         Dim IntNextRow As Integer = 0
         Dim AStrFiltrValsTmp() As String
         Dim IntArrLen As Integer = 0
+        BolIncTapeDet = False
 
         UpdateStatus("Setting Grid Data.", 0, 0)
 
@@ -203,7 +207,7 @@ Public Class FrmDatabase
                             End If
 
                             If InStr(DgvQryFltrs.Rows(IntNextRow).Cells(1).Value, "Contains") <> 0 Then
-                                StrCurCompare = " OR CHARINDEX('" + Replace(Trim(DgvQryFltrs.Rows(i).Cells(2).Value.ToString), "'", "''") + "'," + StrColName + ") <> 0"
+                                StrCurCompare += " OR CHARINDEX('" + Replace(Trim(DgvQryFltrs.Rows(IntNextRow).Cells(2).Value.ToString), "'", "''") + "'," + StrColName + ") <> 0"
                             Else
                                 StrCurCompare += " OR " + StrColName + " = "
                                 If IsNumeric(DgvQryFltrs.Rows(IntNextRow).Cells(2).Value) Then
@@ -237,7 +241,7 @@ Public Class FrmDatabase
             Else
                 Dim DtNwFiler As New Data.DataTable With {.TableName = "Filters"}
 
-                ReadFileToTable(DgvQryFltrs.Rows(i).Cells(2).Value.ToString, DtNwFiler, 1, True, False, 0, Nothing)
+                ReadFileToTable(DgvQryFltrs.Rows(i).Cells(2).Value.ToString, DtNwFiler, 1, ",", False, 0, Nothing)
                 Dim DtRowsFltrs As Data.DataRowCollection = DtNwFiler.Rows
 
                 Dim StrCompareOp As Object = IIf(InStr(DgvQryFltrs.Rows(i).Cells(1).Value.ToString, "<>") <> 0, "<>", "=")
@@ -314,8 +318,8 @@ Public Class FrmDatabase
             DgvResp.Rows.Clear()
 
             DtResps = New Data.DataTable
-            Dim StrQry As String = "SELECT * FROM posttime"
-            If BolIncTapeDet = True Then StrQry += " LEFT JOIN tapedetl AS td ON td.tapecd = pt.tape AND td.startdate >= bcdate AND td.enddate <= bcdate"
+            Dim StrQry As String = "SELECT * FROM posttime AS pt"
+            If BolIncTapeDet = True Then StrQry += " LEFT JOIN tapedetl AS td ON td.tapecd = pt.tape AND td.startdate <= bcdate AND td.enddate >= bcdate"
             StrQry += " WHERE " + StrWhere
             DtLogs = QueryDatabaseData(StrQry, _StrCORESQLCon, "SELECT", Nothing)
             DtLogs.TableName = "Logs"
@@ -364,10 +368,10 @@ Public Class FrmDatabase
 
             If ChkResp.Checked = True And DtLogs.Rows.Count <> 0 Then
                 For i As Integer = 0 To DtLogs.Rows.Count - 1
-                    StrWhere = "SELECT rd.cclient,rd.cproduct,rd.cestimate,rd.caccess,rd.cmarket,rd.cstation,rd.date,rd.respcd,rd.responses,rd.ntimeid,rd.milltime,rc.cziparea,rc.area_code,rc.ccli_code1,rc.ctelemark FROM posttime AS pt JOIN respdet AS rd ON pt.ntimeid = rd.ntimeid JOIN respchld AS rc ON rd.nrespid = rc.nrespid WHERE ntimeid = '" + DtLogs.Rows(i).Item("ntimeid").ToString
+                    StrWhere = "SELECT rd.cclient,rd.cproduct,rd.cestimate,rd.caccess,rd.cmarket,rd.cstation,rd.date,rd.respcd,rd.responses,rd.ntimeid,rd.milltime,rc.cziparea,rc.area_code,rc.ccli_code1,rc.ctelemark FROM posttime AS pt JOIN respdet AS rd ON pt.ntimeid = rd.ntimeid JOIN respchld AS rc ON rd.nrespid = rc.nrespid WHERE rd.ntimeid = " + DtLogs.Rows(i).Item("ntimeid").ToString
                     Dim DRowResps As Data.DataRowCollection = QueryDatabaseData(StrWhere, _StrCORESQLCon, "SELECT", Nothing).Rows
                     If DRowResps.Count <> 0 Then
-                        DtResps.Rows.Add(DRowResps)
+                        DtResps.Merge(DRowResps(0).Table)
                     End If
                 Next
                 DgvResp.DataSource = DtResps
@@ -468,7 +472,7 @@ Public Class FrmDatabase
             For i As Integer = 0 To ATypes.Length - 1
                 If ATypes(i) = "l" Then
                     Dim ADistVals(0) As String
-                    Dim CBoColumn As New DataGridViewComboBoxColumn With {.AutoComplete = True, .Sorted = True, .HeaderText = DtTblData.Columns(i).ColumnName}
+                    Dim CBoColumn As New DataGridViewComboBoxColumn With {.AutoComplete = True, .Sorted = True, .HeaderText = DtTblData.Columns(i).ColumnName, .Name = DtTblData.Columns(i).ColumnName}
                     ADistVals(0) = DtTblData.Columns(i).ColumnName
                     Dim DtViewStation As New Data.DataView With {.Table = DtTblData}
                     Dim DRowStations As Data.DataRowCollection = DtViewStation.ToTable(True, ADistVals).Rows
@@ -478,7 +482,7 @@ Public Class FrmDatabase
                     CBoColumn.Items.Add("*Add New Value*")
                     DgvTblData.Columns.Add(CBoColumn)
                 Else
-                    Dim StrColumn As New DataGridViewTextBoxColumn With {.HeaderText = DtTblData.Columns(i).ColumnName, .AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells}
+                    Dim StrColumn As New DataGridViewTextBoxColumn With {.HeaderText = DtTblData.Columns(i).ColumnName, .Name = DtTblData.Columns(i).ColumnName, .AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells}
                     DgvTblData.Columns.Add(StrColumn)
                 End If
             Next
@@ -538,7 +542,7 @@ Public Class FrmDatabase
                     End If
                 Next
                 If BolUpdRec = True Then
-                    StrQry = String.Format(StrQry.Substring(0, Len(StrQry) - 1), AStrVals)
+                    StrQry = String.Format(StrQry.Substring(0, Len(StrQry) - 1), AStrVals) + " WHERE tblid = " + DgvTblData.Rows(i).Cells(0).Value.ToString
                 Else
                     StrQry = String.Format(StrQry.Substring(0, Len(StrQry) - 1) + ")" + StrInsVals.Substring(0, Len(StrInsVals) - 1) + ")", AStrVals)
                 End If
@@ -651,8 +655,8 @@ Public Class FrmDatabase
         DgvResp.Rows.Clear()
         DtResps = New Data.DataTable
 
-        Dim StrQry As String = "SELECT * FROM posttime"
-        If BolIncTapeDet = True Then StrQry += " LEFT JOIN tapedetl AS td ON td.tapecd = pt.tape AND td.startdate >= bcdate AND td.enddate <= bcdate"
+        Dim StrQry As String = "SELECT * FROM posttime AS pt"
+        If BolIncTapeDet = True Then StrQry += " LEFT JOIN tapedetl AS td ON td.tapecd = pt.tape AND td.startdate <= bcdate AND td.enddate >= bcdate"
         StrQry += " WHERE " + StrWhere
         DtLogs = QueryDatabaseData(StrQry, _StrCORESQLCon, "SELECT", Nothing)
         DtLogs.TableName = "Logs"
@@ -670,10 +674,10 @@ Public Class FrmDatabase
 
         If ChkResp.Checked = True And DtLogs.Rows.Count <> 0 Then
             For i As Integer = 0 To DtLogs.Rows.Count - 1
-                StrQry = "SELECT rd.cclient,rd.cproduct,rd.cestimate,rd.caccess,rd.cmarket,rd.cstation,rd.date,rd.respcd,rd.responses,rd.ntimeid,rd.milltime,rc.cziparea,rc.area_code,rc.ccli_code1,rc.ctelemark FROM posttime AS pt JOIN respdet AS rd ON pt.ntimeid = rd.ntimeid JOIN respchld AS rc ON rd.nrespid = rc.nrespid WHERE ntimeid = '" + DtLogs.Rows(i).Item("ntimeid").ToString
+                StrQry = "SELECT rd.cclient,rd.cproduct,rd.cestimate,rd.caccess,rd.cmarket,rd.cstation,rd.date,rd.respcd,rd.responses,rd.ntimeid,rd.milltime,rc.cziparea,rc.area_code,rc.ccli_code1,rc.ctelemark FROM posttime AS pt JOIN respdet AS rd ON pt.ntimeid = rd.ntimeid JOIN respchld AS rc ON rd.nrespid = rc.nrespid WHERE rd.ntimeid = " + DtLogs.Rows(i).Item("ntimeid").ToString
                 Dim DRowResps As Data.DataRowCollection = QueryDatabaseData(StrQry, _StrCORESQLCon, "SELECT", Nothing).Rows
                 If DRowResps.Count <> 0 Then
-                    DtResps.Rows.Add(DRowResps)
+                    DtResps.Merge(DRowResps(0).Table)
                 End If
             Next
             DgvResp.DataSource = DtResps
@@ -762,7 +766,7 @@ Public Class FrmDatabase
             End Select
 
             TsCboSelections.Items.Clear()
-            ParamType = "SELECT DISTINCT pt." + StrColName + " FROM posttime AS pt LEFT JOIN tapedetl AS td ON td.tapecd = pt.tape AND td.startdate >= bcdate AND td.enddate <= bcdate"
+            ParamType = "SELECT DISTINCT pt." + StrColName + " FROM posttime AS pt LEFT JOIN tapedetl AS td ON td.tapecd = pt.tape AND td.startdate <= bcdate AND td.enddate >= bcdate"
             If CboOptDateRange.Items.Count <> 0 Then
                 ParamType &= " WHERE bcdate >= '" & ObjDtRange(0, 0) & "' AND  bcdate <= '" & ObjDtRange(1, 0) & "'"
             End If

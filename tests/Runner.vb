@@ -13,7 +13,7 @@ Module Runner
         Dim Passed = 0, Failed = 0
         For Each T In GetType(Runner).Assembly.GetTypes().Where(Function(x) x.Name.EndsWith("Tests")).OrderBy(Function(x) x.Name)
             For Each M In T.GetMethods(BindingFlags.Public Or BindingFlags.Static Or BindingFlags.DeclaredOnly)
-                If args.Length > 0 AndAlso Not M.Name.Contains(args(0)) Then Continue For
+                If args.Length > 0 AndAlso Not (T.Name & "." & M.Name).Contains(args(0)) Then Continue For
                 Try
                     M.Invoke(Nothing, Nothing)
                     Passed += 1
@@ -30,6 +30,11 @@ Module Runner
         Console.WriteLine(Passed & " passed, " & Failed & " failed")
         Return If(Failed = 0, 0, 1)
     End Function
+
+    ''' <summary>Runs the program's start (ModSubMain.Main) once, for tests that open a screen by itself.</summary>
+    Public Sub Started()
+        If _DrUserInfo Is Nothing Then ModSubMain.Main()
+    End Sub
 
     Public Sub Check(condition As Boolean, what As String)
         If Not condition Then Throw New Exception("expected: " & what)
@@ -102,3 +107,31 @@ Public Module Windows
         Run("pkill", "-f ""explorer.exe|GARDEZOUpdater.exe|NetworkMapping.exe""")
     End Sub
 End Module
+
+''' <summary>Answers the next file dialog the program shows with a file name.</summary>
+Public Class FileAnswer
+    Private WithEvents Tick As New Timer With {.Interval = 100}
+    Private ReadOnly FileName As String
+
+    Public Sub New(fileName As String)
+        Me.FileName = fileName
+        Tick.Start()
+    End Sub
+
+    Private Shared Function All(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(All(x)))
+    End Function
+
+    Private Sub Tick_Tick(sender As Object, e As EventArgs) Handles Tick.Tick
+        For Each F As Form In Application.OpenForms
+            If Not F.Visible OrElse Not All(F).OfType(Of ComboBox).Any() OrElse F.Text.StartsWith("ZenbeTor") Then Continue For
+            Dim Name = All(F).OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+            Dim Accept = All(F).OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Save" OrElse b.Text.Replace("&", "") = "Open")
+            If Name Is Nothing OrElse Accept Is Nothing Then Continue For
+            Tick.Stop()
+            Name.Text = FileName
+            Accept.PerformClick()
+            Return
+        Next
+    End Sub
+End Class
