@@ -245,11 +245,11 @@ Partial Public Class FrmStations
 
             ' Now to filter each group of Parameters.
             For i = 0 To DgvQryFltrs.RowCount - 1
-                ' The parameter text carries the field name in parentheses at its end, and ")"
-                ' must be the last character. InStr is 1-based and Substring is 0-based, so the
-                ' start lands just after "(". For example, "Male (MALE)" has "(" at InStr 6, and
-                ' Substring(6, 11 - 6 - 1) gives "MALE".
-                StrWhereSQL = DgvQryFltrs.Rows(i).Cells(0).Value.ToString.Substring(InStr(DgvQryFltrs.Rows(i).Cells(0).Value.ToString, "("), Len(DgvQryFltrs.Rows(i).Cells(0).Value.ToString) - InStr(DgvQryFltrs.Rows(i).Cells(0).Value.ToString, "(") - 1)
+                ' The parameter text carries the field name in its last parentheses, and ")" must
+                ' be the last character. InStrRev is 1-based and Substring is 0-based, so the
+                ' start lands just after the last "(". For example, "Male (MALE)" has "(" at 6,
+                ' and Substring(6, 11 - 6 - 1) gives "MALE"; "PG (Fixed) (pgf)" gives "pgf".
+                StrWhereSQL = DgvQryFltrs.Rows(i).Cells(0).Value.ToString.Substring(InStrRev(DgvQryFltrs.Rows(i).Cells(0).Value.ToString, "("), Len(DgvQryFltrs.Rows(i).Cells(0).Value.ToString) - InStrRev(DgvQryFltrs.Rows(i).Cells(0).Value.ToString, "(") - 1)
                 StrCurrentField = StrWhereSQL
                 ' 1 is the = > <  column
                 If InStr(DgvQryFltrs.Rows(i).Cells(1).Value, "Contains") <> 0 Then

@@ -136,6 +136,7 @@ Partial Public Class FrmStations
 
                 UpdateStatus("Exporting Records", 0, 0)
                 SaveDataGridRows(DgvStations, StrExportFile, True, True)
+                DgvStations.Columns.RemoveAt(IntLast)
                 UpdateStatus("", 0, 0)
             End If
         End With
@@ -263,7 +264,7 @@ Partial Public Class FrmStations
         With QueryDatabaseData("SELECT bcdate FROM posttime WHERE cstation = '" & Replace(StrStation, "'", "''") & "' ORDER BY bcdate DESC", _StrCORESQLCon, "SELECT", Nothing).Rows
             If .Count <> 0 Then
                 If IsDate(.Item(0).Item(0).ToString) Then
-                    TslLastUsed.Text = "Last Used:" & String.Format(CDate(.Item(0).Item(0).ToString), "mm\DD\yyyy")
+                    TslLastUsed.Text = "Last Used:" & Format(CDate(.Item(0).Item(0).ToString), "MM/dd/yyyy")
                 Else
                     TslLastUsed.Text = "Last Used: N\A"
                 End If

@@ -67,6 +67,7 @@ Public Module MainWindowTests
         Same("/tmp/brilatia/files/main/open/", Row("frmmain_open"), "another interface's folder")
 
         Main.CboInterfaces.SelectedIndex = 0
+        Directory.CreateDirectory("/tmp/brilatia/files/out/")
         Main.TxtSaveDirectory.Text = "/tmp/brilatia/files/out/"
         Done = New MessageAnswer(DialogResult.OK)
         Main.CmdSave.PerformClick()

@@ -22,6 +22,7 @@ Module Runner
                     Failed += 1
                     Console.WriteLine("FAIL " & T.Name & "." & M.Name & ": " & ex.InnerException.ToString())
                 End Try
+                MessageAnswer.CancelAll()
                 For Each F In Application.OpenForms.Cast(Of Form).ToList()
                     F.Dispose()
                 Next
@@ -69,9 +70,23 @@ Public Class MessageAnswer
     Private WithEvents Tick As New Timer With {.Interval = 100}
     Private ReadOnly Answer As DialogResult
 
+    Private Shared ReadOnly Waiting As New List(Of MessageAnswer)
+
     Public Sub New(answer As DialogResult)
         Me.Answer = answer
         Tick.Start()
+        Waiting.Add(Me)
+    End Sub
+
+    ' Stops waiting, when no message came.
+    Public Sub Cancel()
+        Tick.Stop()
+    End Sub
+
+    ' Stops every answer still waiting, so that none answers a later test's message.
+    Public Shared Sub CancelAll()
+        Waiting.ForEach(Sub(a) a.Cancel())
+        Waiting.Clear()
     End Sub
 
     Public ReadOnly Property Seen As Boolean

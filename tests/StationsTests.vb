@@ -1,0 +1,119 @@
+' The station knowledge base's jobs on the sample stations of stubs/data/DAD.sql.
+
+Public Module StationsTests
+    Private Function OpenScreen() As FrmStations
+        Started()
+        Dim Frm = My.MyProject.Forms.FrmStations
+        Frm.Show()
+        Pump()
+        Return Frm
+    End Function
+
+    Private Function Stations(frm As FrmStations) As List(Of String)
+        Return frm.DgvStations.Rows.Cast(Of DataGridViewRow).Where(Function(r) r.Visible).Select(Function(r) r.Cells("station").Value.ToString).ToList()
+    End Function
+
+    ''' <summary>Closes the screen without the unsaved-changes question.</summary>
+    Private Sub CloseScreen(frm As FrmStations)
+        Dim Answer As New MessageAnswer(DialogResult.Yes)
+        frm.Close()
+        Pump()
+        Answer.Cancel()
+    End Sub
+
+    ''' <summary>S1: the screen opens with the stations, the pick lists and the logos; USER locks editing.</summary>
+    Public Sub OpensWithStationsAndPickLists()
+        Dim Frm = OpenScreen()
+        Same("WABC,WNBC,KTLA", String.Join(",", Stations(Frm)), "grid")
+        Same(3, Frm.CboStations.Items.Count, "station pick list")
+        Same(2, Frm.CboDMA.Items.Count, "DMA pick list")
+        Check(Frm.CboStnLogo.Items.Cast(Of Object).Any(Function(i) i.ToString.EndsWith("blank.png")), "the logo list")
+        Check(Frm.TsmSave.Enabled, "an ADMIN may save")
+        CloseScreen(Frm)
+        QueryDatabaseData("UPDATE _user SET frmstations_perm = 'USER'", _StrDADSQLCon)
+        RefreshDataSetTbls()
+        Frm = OpenScreen()
+        Check(Not Frm.TsmSave.Enabled AndAlso Not Frm.CmdAddStation.Enabled, "a USER may not edit")
+        CloseScreen(Frm)
+        QueryDatabaseData("UPDATE _user SET frmstations_perm = 'ADMIN'", _StrDADSQLCon)
+        RefreshDataSetTbls()
+    End Sub
+
+    ''' <summary>S2: picking a station fills the editor and shows the date it was last used in CORE.</summary>
+    Public Sub PickedStationShowsItsDetail()
+        Dim Frm = OpenScreen()
+        Frm.CboStations.Text = "KTLA"
+        Frm.CboStations.SelectedIndex = Frm.CboStations.Items.IndexOf("KTLA")
+        Pump()
+        Same("KTLA", Frm.DgvStations.SelectedRows(0).Cells("station").Value, "selected row")
+        Same("Los Angeles", Frm.CboDMA.Text, "DMA")
+        Same("60", Frm.TxtLength.Text, "length")
+        Same("Last Used:12/10/2026", Frm.TslLastUsed.Text, "last used")
+        CloseScreen(Frm)
+    End Sub
+
+    ''' <summary>S9: the query builder takes the field from the parameter's last parentheses; Reset clears it.</summary>
+    Public Sub QueryBuilderFiltersTheGrid()
+        Dim Frm = OpenScreen()
+        Frm.DgvQryFltrs.Rows.Add("PG (Fixed) (pgf)", "(=) Equal To", "5")
+        Frm.DgvQryFltrs.Rows.Add("Buyer (buyer)", "Contains", "Dan")
+        Frm.TsbRunQuery.PerformClick()
+        Same("WABC", String.Join(",", Stations(Frm)), "stations with PG 5 and a buyer holding Dan")
+        Frm.TsbReset.PerformClick()
+        Same(0, Frm.DgvQryFltrs.RowCount, "filter rows after Reset")
+        CloseScreen(Frm)
+    End Sub
+
+    ''' <summary>S10: a station filter is saved in the user's file, loaded back and deleted.</summary>
+    Public Sub FiltersAreSavedLoadedAndDeleted()
+        Dim Frm = OpenScreen()
+        Dim Saved = _StrProgShareDirectory & "Station_Filters.txt"
+        Frm.DgvQryFltrs.Rows.Add("State (state)", "(=) Equal To", "CA")
+        Frm.TsCboFilter.Text = "West"
+        Frm.TsbSave.PerformClick()
+        Check(File.ReadAllText(Saved).Contains("West,State (state),(=) Equal To,CA"), "the saved line")
+        Frm.DgvQryFltrs.Rows.Clear()
+        Frm.TsCboFilter.SelectedIndex = Frm.TsCboFilter.Items.IndexOf("West")
+        Same(1, Frm.DgvQryFltrs.RowCount, "rows loaded")
+        Frm.TsCboFilter.Text = "West"
+        Frm.TsbDelete.PerformClick()
+        Check(Not File.ReadAllText(Saved).Contains("West"), "the line deleted")
+        CloseScreen(Frm)
+    End Sub
+
+    ''' <summary>S5: a station is added, and one marked for deletion is deleted, by Save.</summary>
+    Public Sub SaveAddsAndDeletesStations()
+        Dim Frm = OpenScreen()
+        ' Edits count as unsaved when their time, to the second, is not before the last load.
+        Pump(1100)
+        Dim Answer As New MessageAnswer(DialogResult.No)
+        Frm.CmdAddStation.PerformClick()
+        Frm.CboStations.Text = "KNEW"
+        Frm.TsbAddRecord.PerformClick()
+        Check(Stations(Frm).Contains("KNEW"), "the new station in the grid: " & String.Join(",", Stations(Frm)))
+        Frm.DgvStations.ClearSelection()
+        Frm.DgvStations.Rows(1).Selected = True
+        Answer = New MessageAnswer(DialogResult.Yes)
+        Frm.TsmDelete.PerformClick()
+        Same("WABC,KTLA,KNEW", String.Join(",", Stations(Frm)), "stations shown after the delete")
+        Frm.TsmSave.PerformClick()
+        Dim Rows = QueryDatabaseData("SELECT station FROM stndet ORDER BY tblid", _StrDADSQLCon).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)
+        Same("WABC,KTLA,KNEW", String.Join(",", Rows), "stations saved")
+        CloseScreen(Frm)
+    End Sub
+
+    ''' <summary>S7: the export in import format with "Last Used" has 29 columns, and the grid keeps its 28 for the next Save.</summary>
+    Public Sub ExportWithLastUsedLeavesTheGrid()
+        Dim Frm = OpenScreen()
+        Dim Target = Path.Combine(Frm.TslSaveDir.Text, "stations.csv")
+        File.Delete(Target)
+        Dim Dialog As New FileAnswer(Target)
+        Dim Answer As New MessageAnswer(DialogResult.Yes)
+        Frm.TsmExpImpFrmt.PerformClick()
+        Dim Lines = File.ReadAllLines(Target)
+        Same(29, Lines(0).Split(","c).Length, "exported columns")
+        Check(Lines.Any(Function(l) l.Contains("KTLA") AndAlso l.Contains("12/10/2026")), "KTLA's last use: " & String.Join("|", Lines))
+        Same(28, Frm.DgvStations.ColumnCount, "grid columns after the export")
+        CloseScreen(Frm)
+    End Sub
+End Module
