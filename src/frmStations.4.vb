@@ -205,7 +205,7 @@ Partial Public Class FrmStations
         Dim StrSaveFile As String = diaSaveFile.FileName
         If StrSaveFile <> "" Then ExaSheets.SaveAs(StrSaveFile, 51)
         SUB_EndExcelApp(DatExcelStart, Date.Now, False, "Excel")
-        Marshal.ReleaseComObject(ExaDADExcel)
+        If Marshal.IsComObject(ExaDADExcel) Then Marshal.ReleaseComObject(ExaDADExcel)
         ExaDADExcel = Nothing
         ExaDadWorkBook = Nothing
         ExaSheets = Nothing

@@ -116,4 +116,46 @@ Public Module StationsTests
         Same(28, Frm.DgvStations.ColumnCount, "grid columns after the export")
         CloseScreen(Frm)
     End Sub
+
+    ''' <summary>S6: a 28-column CSV, or the same as an .xlsx workbook, is imported into stndet.</summary>
+    Public Sub ImportsCsvAndWorkbook()
+        Dim Frm = OpenScreen()
+        Dim Header = String.Join(",", Frm.DgvStations.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.Name))
+        Dim Csv = Path.Combine(Frm.TslSaveDir.Text, "import.csv")
+        File.WriteAllText(Csv, Header & vbCrLf & "0,,Linear,Chicago,Local,WCSV,IND,100,30,50000,50,50,Ann,Imported.,,English,Rep,3,IL,IND,0,0,10,10,10,1,15,12/01/2026" & vbCrLf)
+        Dim Dialog As New FileAnswer(Csv)
+        Frm.TsmImport.PerformClick()
+        Check(Stations(Frm).Contains("WCSV"), "the CSV's station in the grid")
+        Dim Book As New ClosedXML.Excel.XLWorkbook()
+        Dim Sheet = Book.Worksheets.Add("Stations")
+        Dim Cells = (Header & "," & Header.Replace("stationdesc", "x")).Split(","c).Take(28).ToArray()
+        Dim Values = "0,,Linear,Denver,Local,KXLS,IND,100,30,50000,50,50,Ann,From a workbook.,,English,Rep,4,CO,IND,0,0,10,10,10,1,15,12/01/2026".Split(","c)
+        For C = 0 To 27
+            Sheet.Cell(1, C + 1).Value = Cells(C)
+            Sheet.Cell(2, C + 1).Value = Values(C)
+        Next
+        Dim Xlsx = Path.Combine(Frm.TslSaveDir.Text, "import.xlsx")
+        Book.SaveAs(Xlsx)
+        Dialog = New FileAnswer(Xlsx)
+        Frm.TsmImport.PerformClick()
+        Check(Stations(Frm).Contains("KXLS"), "the workbook's station in the grid")
+        Same(1, CInt(QueryDatabaseData("SELECT COUNT(*) FROM stndet WHERE station = 'KXLS' AND dma = 'Denver'", _StrDADSQLCon).Rows(0)(0)), "the workbook's row in stndet")
+        CloseScreen(Frm)
+    End Sub
+
+    ''' <summary>S8: the station description workbook is written through Excel, with names, logos and descriptions.</summary>
+    Public Sub DescriptionWorkbookIsExported()
+        Dim Frm = OpenScreen()
+        Dim Target = Path.Combine(Frm.TslSaveDir.Text, "descriptions.xlsx")
+        File.Delete(Target)
+        Dim Dialog As New FileAnswer(Target)
+        Frm.TsmExpStnDesc.PerformClick()
+        Using Book As New ClosedXML.Excel.XLWorkbook(Target)
+            Dim Sheet = Book.Worksheets.First(Function(w) w.Cell(1, 1).GetString() = "Station Name")
+            Same("WABC", Sheet.Cell(2, 1).GetString(), "first station")
+            Same("Flagship station of the east.", Sheet.Cell(2, 3).GetString(), "its description")
+            Same(Frm.DgvStations.RowCount, Sheet.Pictures.Count, "logos")
+        End Using
+        CloseScreen(Frm)
+    End Sub
 End Module

@@ -60,7 +60,10 @@ Namespace Microsoft.Office.Interop.Excel
                         For Each Row In Ws.Rows(1, Used.LastRow().RowNumber())
                             Dim Cells As New List(Of String)
                             For C = 1 To LastCol
-                                Cells.Add(Row.Cell(C).GetFormattedString())
+                                Dim Cell = Row.Cell(C)
+                                ' Dates are written as Excel shows them by default (m/d/yyyy), other values as formatted.
+                                Cells.Add(If(Cell.DataType = XLDataType.DateTime AndAlso Cell.Style.NumberFormat.Format = "" AndAlso Cell.Style.DateFormat.Format = "",
+                                             Cell.GetDateTime().ToString("M/d/yyyy", Globalization.CultureInfo.InvariantCulture), Cell.GetFormattedString()))
                             Next
                             W.Write(String.Join(vbTab, Cells) & vbCrLf)
                         Next
