@@ -37,6 +37,11 @@ Module Runner
         If _DrUserInfo Is Nothing Then ModSubMain.Main()
     End Sub
 
+    ' Leaves a field as a user does, raising its LostFocus.
+    Public Sub Leave(field As Control)
+        GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(field, {EventArgs.Empty})
+    End Sub
+
     Public Sub Check(condition As Boolean, what As String)
         If Not condition Then Throw New Exception("expected: " & what)
     End Sub

@@ -158,4 +158,28 @@ Public Module StationsTests
         End Using
         CloseScreen(Frm)
     End Sub
+
+    ''' <summary>S3: the editor changes every selected row: a pick list, a number, an audience box and the description.</summary>
+    Public Sub EditorChangesSelectedRows()
+        Dim Frm = OpenScreen()
+        Pump(1100)
+        Frm.DgvStations.ClearSelection()
+        For Each Row As DataGridViewRow In Frm.DgvStations.Rows
+            Row.Selected = {"WABC", "KTLA"}.Contains(Row.Cells("station").Value.ToString)
+        Next
+        Frm.CboBuyer.Text = "Pat"
+        Leave(Frm.CboBuyer)
+        Frm.NudPG.Value = 9
+        Leave(Frm.NudPG)
+        Frm.TxtAge.Text = "33"
+        Leave(Frm.TxtAge)
+        Frm.TsbComments.PerformClick()
+        Frm.TxtCmntNote.Text = "Shared note."
+        Leave(Frm.TxtCmntNote)
+        Frm.TsmSave.PerformClick()
+        Dim Rows = QueryDatabaseData("SELECT station, buyer, pgng, avgage, stationdesc FROM stndet WHERE buyer = 'Pat' ORDER BY station", _StrDADSQLCon).Rows
+        Same(2, Rows.Count, "rows edited")
+        Same("WABC|Pat|9.000|33|Shared note.", String.Join("|", Rows(1).ItemArray), "WABC after the edit")
+        CloseScreen(Frm)
+    End Sub
 End Module
