@@ -23,7 +23,7 @@ Partial Public Class FrmStations
         End If
 
         If BolNewImage Then
-            StrImageFile = StrImageFile.Substring(InStrRev(StrImageFile, "\"), Len(StrImageFile) - InStrRev(StrImageFile, "\"))
+            StrImageFile = IO.Path.GetFileName(StrImageFile)
             StrImageFile = StrLogoDir & StrImageFile
             imgFleStream = New System.IO.FileStream(StrImageFile, IO.FileMode.Create)
             ImgNewImage.Save(imgFleStream, System.Drawing.Imaging.ImageFormat.Png)

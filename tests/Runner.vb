@@ -132,6 +132,7 @@ End Module
 Public Class FileAnswer
     Private WithEvents Tick As New Timer With {.Interval = 100}
     Private ReadOnly FileName As String
+    Private Seen As Date = Date.MinValue
 
     Public Sub New(fileName As String)
         Me.FileName = fileName
@@ -148,6 +149,10 @@ Public Class FileAnswer
             Dim Name = All(F).OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
             Dim Accept = All(F).OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Save" OrElse b.Text.Replace("&", "") = "Open")
             If Name Is Nothing OrElse Accept Is Nothing Then Continue For
+            ' Mono's dialog draws thumbnails of images on another thread; answering before it is
+            ' done deadlocks the dialog, so the answer waits a moment as a person would.
+            If Seen = Date.MinValue Then Seen = Date.Now
+            If Date.Now < Seen.AddSeconds(2) Then Return
             Tick.Stop()
             Name.Text = FileName
             Accept.PerformClick()

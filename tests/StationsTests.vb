@@ -182,4 +182,24 @@ Public Module StationsTests
         Same("WABC|Pat|9.000|33|Shared note.", String.Join("|", Rows(1).ItemArray), "WABC after the edit")
         CloseScreen(Frm)
     End Sub
+
+    ''' <summary>S4: a new logo is made from an image file (resized PNG in the logo folder), shown, and copied to the clipboard.</summary>
+    Public Sub NewLogoFromImageFile()
+        Dim Frm = OpenScreen()
+        Dim Source = Path.Combine(Frm.TslSaveDir.Text, "wide.png")
+        Using Wide As New Bitmap(400, 100)
+            Wide.Save(Source, Imaging.ImageFormat.Png)
+        End Using
+        File.Delete("/fileserver.example/stnlogo/wide.png")
+        Dim Dialog As New FileAnswer("wide.png")
+        Frm.CmdOpenImage.PerformClick()
+        Using Logo = Image.FromFile("/fileserver.example/stnlogo/wide.png")
+            Same(New Size(200, 50), Logo.Size, "the logo's size")
+        End Using
+        Same(150, Frm.PicStnLogo.Image.Width, "the logo shown")
+        Check(Frm.CboStnLogo.Text.EndsWith("wide.png"), "the logo picked: " & Frm.CboStnLogo.Text)
+        Frm.TsmCopy.PerformClick()
+        Check(Clipboard.ContainsImage(), "the logo on the clipboard")
+        CloseScreen(Frm)
+    End Sub
 End Module
