@@ -264,8 +264,8 @@ Public Class FrmMailer
                     If DrDRStest.Count <> 0 Then
                         ' The station name used for the placeholders comes from the first matching
                         ' row.
-                        StrTFilter = Replace(Replace(Replace(StrSubject, "[LOGTYPE]", StrOAFile), "[WEEK]", DCurDate), "[STNNAME]", Trim(DrDRStest(0).Item("stnname").ToString))
-                        StrBodyText = Replace(Replace(Replace(StrBody, "[LOGTYPE]", StrOAFile), "[WEEK]", DCurDate), "[STNNAME]", Trim(DrDRStest(0).Item("stnname").ToString))
+                        StrTFilter = Replace(Replace(Replace(Replace(StrSubject, "[LOGTYPE]", StrOAFile), "[WEEK]", DCurDate), "[STNNAME]", Trim(DrDRStest(0).Item("stnname").ToString)), "[STNCD]", Trim(DaAStrTmp(0)))
+                        StrBodyText = Replace(Replace(Replace(Replace(StrBody, "[LOGTYPE]", StrOAFile), "[WEEK]", DCurDate), "[STNNAME]", Trim(DrDRStest(0).Item("stnname").ToString)), "[STNCD]", Trim(DaAStrTmp(0)))
 
                         'build data to process Outlook based on station address
                         For IntLooper As Integer = 0 To DrDRStest.Count - 1

@@ -157,7 +157,9 @@ CREATE TABLE tapeasgn (
     ctelemark VARCHAR(20),
     cphone VARCHAR(30),
     cdnis VARCHAR(30),
-    curladdr VARCHAR(255)
+    curladdr VARCHAR(255),
+    dstartdate DATETIME,
+    denddate DATETIME
 )
 GO
 

@@ -1,0 +1,69 @@
+' The mailer's jobs through the Outlook stand-in (stubs/Office), on the sample rows of stubs/data.
+
+Public Module MailerTests
+    Private ReadOnly Outlook As String = "/tmp/brilatia/outlook"
+
+    Private Function OpenScreen() As FrmMailer
+        Started()
+        Environment.SetEnvironmentVariable("OUTLOOK_STANDIN", Outlook)
+        Directory.CreateDirectory(Outlook)
+        File.WriteAllText(Path.Combine(Outlook, "addresses.txt"), "gal,boss@corp.example" & vbLf & "gal,me@corp.example" & vbLf & "gal,x@other.example" & vbLf & "contact,friend@else.example" & vbLf & "contact,pal@else.example" & vbLf)
+        Dim Frm = My.MyProject.Forms.FrmMailer
+        Frm.Show()
+        Pump()
+        Return Frm
+    End Function
+
+    ''' <summary>ML1: the recipient tree has clients, Outlook's lists, stations by address type, and the templates are listed.</summary>
+    Public Sub OpensWithRecipientsAndTemplates()
+        QueryDatabaseData("INSERT INTO mailproc (procname, sendfrom, subject, rtftext, bulksend, autosend, htmlfrmt) VALUES ('Weekly', 'me@corp.example', 'Logs', '', 0, 1, 1)", _StrDADSQLCon)
+        Dim Frm = OpenScreen()
+        Dim Roots = Frm.TvEMailAddr.Nodes
+        Same("Acme Corp (ACME)", Roots(0).Nodes(0).Text, "first client")
+        Same("Internal", Roots(1).Nodes(0).Text, "Outlook's address list")
+        Same("ABC New York (WABC)", Roots(2).Nodes(0).Text, "first station")
+        Same("Sales (SL)", Roots(2).Nodes(0).Nodes(0).Text, "its first address type")
+        Same("sales@wabc.example", Roots(2).Nodes(0).Nodes(0).Nodes(0).Text, "its address")
+        Check(Frm.CboProcName.Items.Cast(Of Object).Any(Function(i) i.ToString = "Weekly"), "the template listed")
+        Frm.Close()
+    End Sub
+
+    ''' <summary>ML2: a template is saved to mailproc and loaded back.</summary>
+    Public Sub TemplateIsSavedAndLoaded()
+        Dim Frm = OpenScreen()
+        Frm.CboProcName.Text = "Reminder"
+        Frm.TxtFrom.Text = "me@corp.example"
+        Frm.TxtSubject.Text = "Logs for [STNNAME]"
+        Frm.RtbBody.Text = "Please confirm."
+        Frm.ChkAutoSend.Checked = True
+        Frm.CmdProcSave.PerformClick()
+        Frm.Close()
+        Frm = OpenScreen()
+        Frm.CboProcName.Text = "Reminder"
+        Frm.CboProcName.SelectedIndex = Frm.CboProcName.Items.IndexOf("Reminder")
+        Same("Logs for [STNNAME]", Frm.TxtSubject.Text, "subject loaded")
+        Check(Frm.RtbBody.Text.Contains("Please confirm."), "body loaded: " & Frm.RtbBody.Text)
+        Check(Frm.ChkAutoSend.Checked, "auto send loaded")
+        Frm.Close()
+    End Sub
+
+    ''' <summary>ML4: one mail per checked station, its placeholders filled and its buy table, to its addresses.</summary>
+    Public Sub SendsOneMailPerStation()
+        Dim Outbox = Path.Combine(Outlook, "outbox")
+        If Directory.Exists(Outbox) Then Directory.Delete(Outbox, True)
+        Dim Frm = OpenScreen()
+        Frm.TvEMailAddr.Nodes(2).Nodes(0).Nodes(1).CheckState = Nevron.UI.WinForm.Controls.ItemCheckState.Checked
+        Frm.CboOptDateRange.Items.Add(#12/14/2026# & "-" & #12/20/2026#)
+        Frm.TxtSubject.Text = "[LOGTYPE] for [STNNAME]"
+        Frm.RtbBody.Text = "Station [STNCD] [TABLE]"
+        Frm.ChkAutoSend.Checked = True
+        Frm.CmdProcess.PerformClick()
+        Dim Mails = Directory.GetFiles(Outbox, "*.txt")
+        Same(1, Mails.Length, "mails sent")
+        Dim Mail = File.ReadAllText(Mails(0))
+        Check(Mail.Contains("To: traffic@wabc.example"), "to the station's traffic address: " & Mail)
+        Check(Mail.Contains("Subject: Pre-Logs for ABC New York"), "the subject's placeholders")
+        Check(Mail.Contains("Station WABC") AndAlso Mail.Contains("800-555-0101") AndAlso Mail.Contains("Acme Corp"), "the body's placeholders and buy table: " & Mail)
+        Frm.Close()
+    End Sub
+End Module
