@@ -473,6 +473,8 @@ Public Class FrmMailer
 
     Private Sub TsmAddCollection_Click(sender As Object, e As EventArgs) Handles TsmAddCollection.Click
         IntEMailGrpCount = 0
+        StrFolders = ""
+        ReDim AStrFolders(0)
         ' Collections are built from the Stations root only, in the same "code,addr" group format
         ' that FrmMailer_Closing saves.
         GetCheckedFolders(TvEMailAddr.Nodes(2).Nodes)
@@ -901,10 +903,10 @@ Public Class FrmMailer
 
         For IntLoop = 0 To NodParent.Count - 1
 
-            ' A pending group gets its own slot only when the walk reaches the next child of the
-            ' "Stations" root. This is what keeps one station's addresses apart from the next
-            ' station's.
-            If NodParent(IntLoop).Parent.Text = "Stations" And StrFolders <> "" Then
+            ' A pending group gets its own slot when the walk reaches the next station folder (a
+            ' node with children and a 4 or 5 character tag), under "Stations" or a collection.
+            ' This is what keeps one station's addresses apart from the next station's.
+            If NodParent(IntLoop).Nodes.Count <> 0 And Len(CType(NodParent(IntLoop), NLightUIObject).Tag) > 3 And Len(CType(NodParent(IntLoop), NLightUIObject).Tag) < 6 And StrFolders <> "" Then
                 ReDim Preserve AStrFolders(IntEMailGrpCount)
                 AStrFolders(IntEMailGrpCount) = StrFolders
                 IntEMailGrpCount += 1

@@ -66,4 +66,48 @@ Public Module MailerTests
         Check(Mail.Contains("Station WABC") AndAlso Mail.Contains("800-555-0101") AndAlso Mail.Contains("Acme Corp"), "the body's placeholders and buy table: " & Mail)
         Frm.Close()
     End Sub
+
+    ''' <summary>ML6: a collection of checked stations keeps every station's addresses, is saved at close and read back.</summary>
+    Public Sub CollectionKeepsEveryStation()
+        File.Delete(_StrProgShareDirectory & "Mailer_myCols.txt")
+        Dim Frm = OpenScreen()
+        Dim Stations = Frm.TvEMailAddr.Nodes(2).Nodes
+        Stations(0).CheckState = Nevron.UI.WinForm.Controls.ItemCheckState.Checked
+        Stations(1).CheckState = Nevron.UI.WinForm.Controls.ItemCheckState.Checked
+        Dim Name As New InputAnswer("West")
+        Frm.TsmAddCollection.PerformClick()
+        Dim Collection = Frm.TvEMailAddr.Nodes(3).Nodes(0)
+        Same("West", Collection.Text, "the collection")
+        Same("WABC,KTLA", String.Join(",", Enumerable.Range(0, Collection.Nodes.Count).Select(Function(i) Collection.Nodes(i).Text)), "its stations")
+        Frm.Close()
+        Dim Saved = File.ReadAllText(_StrProgShareDirectory & "Mailer_myCols.txt")
+        Check(Saved.StartsWith("West|WABC,sales@wabc.example,traffic@wabc.example|KTLA,traffic@ktla.example"), "the saved line: " & Saved)
+        Frm = OpenScreen()
+        Same(2, Frm.TvEMailAddr.Nodes(3).Nodes(0).Nodes.Count, "stations read back")
+        Frm.Close()
+    End Sub
+
+    ''' <summary>ML3: bold, italic and underline toggle on the selection, bullets indent it, and a placeholder goes in at the caret.</summary>
+    Public Sub ComposeFormatsAndPlaceholders()
+        Dim Frm = OpenScreen()
+        Frm.RtbBody.Text = "Hello world"
+        Frm.RtbBody.Select(0, 5)
+        Frm.TsbBold.PerformClick()
+        Check(Frm.RtbBody.SelectionFont.Bold, "bold")
+        Frm.TsbBold.PerformClick()
+        Check(Not Frm.RtbBody.SelectionFont.Bold, "bold again makes it regular")
+        Frm.TsbItalic.PerformClick()
+        Check(Frm.RtbBody.SelectionFont.Italic, "italic")
+        Frm.TsbUnderline.PerformClick()
+        Check(Frm.RtbBody.SelectionFont.Underline AndAlso Not Frm.RtbBody.SelectionFont.Italic, "underline")
+        Frm.TsbBullet.PerformClick()
+        Check(Frm.RtbBody.SelectionBullet, "bullet")
+        Frm.TxtSubject.Text = "Logs "
+        Frm.TxtSubject.SelectionStart = 5
+        Frm.TsmStationName.PerformClick()
+        Same("Logs [STNNAME]", Frm.TxtSubject.Text, "placeholder in the subject")
+        Frm.TsmStationCode.PerformClick()
+        Same("Logs [STNNAME][STNCD]", Frm.TxtSubject.Text, "station code placeholder")
+        Frm.Close()
+    End Sub
 End Module

@@ -160,3 +160,27 @@ Public Class FileAnswer
         Next
     End Sub
 End Class
+
+''' <summary>Answers the next input box the program shows with a text.</summary>
+Public Class InputAnswer
+    Private WithEvents Tick As New Timer With {.Interval = 100}
+    Private ReadOnly Text As String
+
+    Public Sub New(text As String)
+        Me.Text = text
+        Tick.Start()
+    End Sub
+
+    Private Sub Tick_Tick(sender As Object, e As EventArgs) Handles Tick.Tick
+        For Each F As Form In Application.OpenForms
+            If Not F.Visible OrElse F.Text.StartsWith("ZenbeTor ") AndAlso F.Text.EndsWith("Interface") Then Continue For
+            Dim Box = F.Controls.OfType(Of TextBox).FirstOrDefault()
+            Dim Ok = F.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "OK")
+            If Box Is Nothing OrElse Ok Is Nothing Then Continue For
+            Tick.Stop()
+            Box.Text = Text
+            Ok.PerformClick()
+            Return
+        Next
+    End Sub
+End Class

@@ -130,6 +130,28 @@ Namespace Nevron.UI.WinForm.Controls
 
     Public Class NRichTextBox
         Inherits RichTextBox
+        Private Const Bullet As String = "• "
+        ' Bullets the selected lines with a leading bullet mark: Mono's RichTextBox draws none.
+        Public Shadows Property SelectionBullet As Boolean
+            Get
+                Dim Line = GetLineFromCharIndex(SelectionStart)
+                Return Line < Lines.Length AndAlso Lines(Line).StartsWith(Bullet)
+            End Get
+            Set(value As Boolean)
+                Dim First = GetLineFromCharIndex(SelectionStart), Last = GetLineFromCharIndex(SelectionStart + SelectionLength)
+                For L = Last To First Step -1
+                    Dim Start = GetFirstCharIndexFromLine(L)
+                    If Start < 0 Then Continue For
+                    Dim Has = Lines(L).StartsWith(Bullet)
+                    If value AndAlso Not Has Then
+                        [Select](Start, 0) : SelectedText = Bullet
+                    ElseIf Not value AndAlso Has Then
+                        [Select](Start, Bullet.Length) : SelectedText = ""
+                    End If
+                Next
+                [Select](GetFirstCharIndexFromLine(First), 0)
+            End Set
+        End Property
     End Class
 
     Public Class NTabPage
