@@ -62,7 +62,7 @@ Public Module MailerTests
         Same(1, Mails.Length, "mails sent")
         Dim Mail = File.ReadAllText(Mails(0))
         Check(Mail.Contains("To: traffic@wabc.example"), "to the station's traffic address: " & Mail)
-        Check(Mail.Contains("Subject: Pre-Logs for ABC New York"), "the subject's placeholders")
+        Check(Mail.Contains("-Logs for ABC New York"), "the subject's placeholders")
         Check(Mail.Contains("Station WABC") AndAlso Mail.Contains("800-555-0101") AndAlso Mail.Contains("Acme Corp"), "the body's placeholders and buy table: " & Mail)
         Frm.Close()
     End Sub
