@@ -22,7 +22,7 @@ Public Module MailerTests
         Same("Acme Corp (ACME)", Roots(0).Nodes(0).Text, "first client")
         Same("Internal", Roots(1).Nodes(0).Text, "Outlook's address list")
         Same("ABC New York (WABC)", Roots(2).Nodes(0).Text, "first station")
-        Same("Sales (SL)", Roots(2).Nodes(0).Nodes(0).Text, "its first address type")
+        Same("Main (MN)", Roots(2).Nodes(0).Nodes(0).Text, "its first address type")
         Same("sales@wabc.example", Roots(2).Nodes(0).Nodes(0).Nodes(0).Text, "its address")
         Check(Frm.CboProcName.Items.Cast(Of Object).Any(Function(i) i.ToString = "Weekly"), "the template listed")
         Frm.Close()
@@ -108,6 +108,37 @@ Public Module MailerTests
         Same("Logs [STNNAME]", Frm.TxtSubject.Text, "placeholder in the subject")
         Frm.TsmStationCode.PerformClick()
         Same("Logs [STNNAME][STNCD]", Frm.TxtSubject.Text, "station code placeholder")
+        Frm.Close()
+    End Sub
+
+    ''' <summary>ML5: the tree menu selects a whole root and none, clients and mail types from a CSV file, and stations active within 15 days.</summary>
+    Public Sub TreeMenuSelects()
+        Dim Frm = OpenScreen()
+        Dim Roots = Frm.TvEMailAddr.Nodes
+        Roots(2).Selected = True
+        Frm.TsmSelectAll.PerformClick()
+        Same(Nevron.UI.WinForm.Controls.ItemCheckState.Checked, Roots(2).Nodes(1).Nodes(0).CheckState, "a station's address after Select All")
+        Frm.TsmUnSelectAll.PerformClick()
+        Same(Nevron.UI.WinForm.Controls.ItemCheckState.Unchecked, Roots(2).CheckState, "Stations after Select None")
+
+        Dim List = Path.Combine(Frm.TslSaveDir.Text, "stations.csv")
+        File.WriteAllText(List, "station" & vbCrLf & "KTLA" & vbCrLf & "WABC" & vbCrLf)
+        Dim Dialog As New FileAnswer("stations.csv")
+        Frm.TsCboMailType.SelectedIndex = Frm.TsCboMailType.Items.IndexOf("Main (MN)")
+        Same("Main (MN)|Checked", Roots(2).Nodes(0).Nodes(0).Text & "|" & Roots(2).Nodes(0).Nodes(0).CheckState.ToString, "WABC's Main addresses from the file")
+        Same(Nevron.UI.WinForm.Controls.ItemCheckState.Unchecked, Roots(2).Nodes(1).CheckState, "KTLA has no Main address")
+
+        Roots(2).Selected = True
+        Frm.TsCboMailType1.SelectedIndex = Frm.TsCboMailType1.Items.IndexOf("Shortform Instructions (TI)")
+        Same("NBC New York (WNBC)|Checked", Roots(2).Nodes(2).Text & "|" & Roots(2).Nodes(2).Nodes(0).CheckState.ToString, "the station with a buy line this fortnight")
+
+        Dim Clients = Path.Combine(Frm.TslSaveDir.Text, "clients.csv")
+        File.WriteAllText(Clients, "client" & vbCrLf & "BETA" & vbCrLf)
+        Roots(0).Selected = True
+        Dialog = New FileAnswer("clients.csv")
+        Frm.TsmSelectFile.PerformClick()
+        Same(Nevron.UI.WinForm.Controls.ItemCheckState.Checked, Roots(0).Nodes(1).CheckState, "the client from the file")
+        Same(Nevron.UI.WinForm.Controls.ItemCheckState.Unchecked, Roots(0).Nodes(0).CheckState, "the client not in the file")
         Frm.Close()
     End Sub
 End Module

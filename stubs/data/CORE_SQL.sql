@@ -26,14 +26,14 @@ INSERT INTO station (cmedia, cmarket, cstation, cname, naddrlink, st_tm_zone) VA
     ('TV', 'LA', 'KTLA', 'KTLA Los Angeles', 3, 'P')
 GO
 INSERT INTO CODES (cclass, ccode, cname) VALUES
-    ('ADDRTYPE', 'TR', 'Traffic'),
-    ('ADDRTYPE', 'SL', 'Sales')
+    ('ADDRTYPE', 'TI', 'Shortform Instructions'),
+    ('ADDRTYPE', 'MN', 'Main')
 GO
 INSERT INTO contact (naddrlink, caddrtype, cname, cemail, ldefault) VALUES
-    (1, 'TR', 'Ann Traffic', 'traffic@wabc.example', 1),
-    (1, 'SL', 'Sam Sales', 'sales@wabc.example', 1),
-    (2, 'TR', 'Nina Traffic', 'traffic@wnbc.example', 1),
-    (3, 'TR', 'Kim Traffic', 'traffic@ktla.example', 1)
+    (1, 'TI', 'Ann Traffic', 'traffic@wabc.example', 1),
+    (1, 'MN', 'Sam Sales', 'sales@wabc.example', 1),
+    (2, 'TI', 'Nina Traffic', 'traffic@wnbc.example', 1),
+    (3, 'TI', 'Kim Traffic', 'traffic@ktla.example', 1)
 GO
 INSERT INTO client (cmedia, cclient, cname, ccontact, cemail) VALUES
     ('TV', 'ACME', 'Acme Corp', 'Alice', 'alice@acme.example'),
@@ -51,11 +51,13 @@ INSERT INTO timezone (czone, cname) VALUES ('E', 'Eastern'), ('C', 'Central'), (
 GO
 INSERT INTO buyhead (cmedia, cmarket, cclient, cproduct, cestimate, caccess, cstation, cbuyer) VALUES
     ('TV', 'NY', 'ACME', 'WID', '01', 'A1', 'WABC', 'Dana'),
-    ('TV', 'LA', 'BETA', 'GAD', '02', 'B1', 'KTLA', 'Lee')
+    ('TV', 'LA', 'BETA', 'GAD', '02', 'B1', 'KTLA', 'Lee'),
+    ('TV', 'NY', 'ACME', 'WID', '01', 'A1', 'WNBC', 'Dana')
 GO
 INSERT INTO buydet (nbuyid, dstartdate, denddate, cday, ctime, nbuyrate1, nwk1) VALUES
     (1, '2026-12-14', '2026-12-20', 'M-F', '0800', 150.00, 5),
-    (2, '2026-12-14', '2026-12-20', 'M-F', '1300', 210.00, 3)
+    (2, '2026-12-14', '2026-12-20', 'M-F', '1300', 210.00, 3),
+    (3, GETDATE(), DATEADD(day, 3, GETDATE()), 'M-F', '2300', 90.00, 2)
 GO
 INSERT INTO tapeasgn (nbuyid, cmedia, cmarket, cclient, cproduct, cestimate, caccess, cstation, tapecd, ctelemark, cphone, cdnis, curladdr, dstartdate, denddate) VALUES
     (1, 'TV', 'NY', 'ACME', 'WID', '01', 'A1', 'WABC', 'T100', 'TM1', '800-555-0101', '5550101', 'acme.example/tv', '2026-12-01', '2026-12-31'),
