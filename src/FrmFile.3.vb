@@ -124,11 +124,6 @@ Partial Public Class FrmFile
 
             FilesFound = FileIO.FileSystem.GetFiles(TslOpenDir.Text)
 
-            ' The list is rebuilt only when the folder's file count differs from the number of
-            ' listed items.
-            If FilesFound.Count = ClstFiles.Items.Count Then
-                Return
-            End If
             ClstFiles.Items.Clear()
 
             For IntFileIdx As Integer = 0 To FilesFound.Count - 1
@@ -178,6 +173,8 @@ Partial Public Class FrmFile
         For IntProcIdx = 0 To DrFileProc.Length - 1
             CboProcType.Items.Add(DrFileProc(IntProcIdx).Item("disptext").ToString)
         Next 'IntProcIdx
+        ' The parameter types of the preview's parameter map.
+        DtFileParam = QueryDatabaseData("SELECT * FROM dataproc", _StrDADSQLCon, "SELECT", Nothing)
 
         'Initialize Controls 
         TsCboFileTypes.SelectedIndex = 0   'Default filter to all

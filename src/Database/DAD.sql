@@ -319,3 +319,10 @@ INSERT INTO tzmap (tzname, stdtime, Eastern, Central, Mountain, Pacific) VALUES
     ('Mountain', 'Mountain', 2, 1, 0, -1),
     ('Pacific', 'Pacific', 3, 2, 1, 0)
 GO
+INSERT INTO dataproc (paramtype, opt1, opt2) VALUES
+    ('Station', '', ''),
+    ('Date', '', ''),
+    ('Time', '', ''),
+    ('Phone', '', ''),
+    ('Expression', 'EXP', '')
+GO

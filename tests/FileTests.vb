@@ -1,0 +1,57 @@
+' The file screen's jobs F1-F3 on files made in the account's open folder.
+
+Public Module FileTests
+    Private Function OpenScreen() As FrmFile
+        Started()
+        Dim Open = _DrUserInfo("frmfile_open").ToString
+        Directory.CreateDirectory(Open)
+        For Each Old In Directory.GetFiles(Open)
+            File.Delete(Old)
+        Next
+        File.WriteAllText(Path.Combine(Open, "calls.csv"), "Station,Date,Time" & vbCrLf & "WABC,12/08/2026,08:15" & vbCrLf)
+        File.WriteAllText(Path.Combine(Open, "notes.txt"), "free text" & vbCrLf)
+        Dim Frm = My.MyProject.Forms.FrmFile
+        Frm.Show()
+        Pump()
+        Return Frm
+    End Function
+
+    Private Function Listed(frm As FrmFile) As String
+        Return String.Join(",", frm.ClstFiles.Items.Cast(Of Object).Select(Function(i) Path.GetFileName(i.ToString)).OrderBy(Function(n) n))
+    End Function
+
+    ''' <summary>F1: the screen opens with the processes, the open folder's files, and a watcher that keeps the list after a Refresh.</summary>
+    Public Sub OpensWithProcessesAndFiles()
+        Dim Frm = OpenScreen()
+        Same(15, Frm.CboProcType.Items.Count, "processes")
+        Same(_DrUserInfo("frmfile_open").ToString, Frm.FswFileList.Path, "the watched folder")
+        Same("calls.csv,notes.txt", Listed(Frm), "files of the open folder")
+        Frm.TsbRefresh.PerformClick()
+        File.WriteAllText(Path.Combine(Frm.TslOpenDir.Text, "late.csv"), "x" & vbCrLf)
+        Pump(1500)
+        Same("calls.csv,late.csv,notes.txt", Listed(Frm), "the list after a file arrives")
+        Frm.Close()
+    End Sub
+
+    ''' <summary>F2: the file list is checked, unchecked, toggled and filtered; a file's preview maps its header to parameters.</summary>
+    Public Sub FileListAndPreview()
+        Dim Frm = OpenScreen()
+        Frm.TsmSelectAll.PerformClick()
+        Same(2, Frm.ClstFiles.CheckedItems.Length, "checked after Select All")
+        Frm.TsmUnSelectAll.PerformClick()
+        Same(0, Frm.ClstFiles.CheckedItems.Length, "checked after Select None")
+        Frm.ClstFiles.SelectedIndex = Frm.ClstFiles.Items.Cast(Of Object).ToList().FindIndex(Function(i) i.ToString.EndsWith("calls.csv"))
+        Frm.TsmToggleSelected.PerformClick()
+        Same("calls.csv", Path.GetFileName(Frm.ClstFiles.CheckedItems.Single().ToString), "the toggled file")
+        Same("Raw_Data_Rows", Frm.DgvRawData.Columns(1).Name, "the preview")
+        Same(2, Frm.DgvRawData.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow), "preview lines")
+        Frm.DgvRawData.Rows(0).Cells(0).Value = "Header"
+        Same(3, Frm.DgvParamMap.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow), "parameters of the header")
+        Same("Station|WABC", Frm.DgvParamMap.Rows(0).Cells(1).Value & "|" & Frm.DgvParamMap.Rows(0).Cells(2).Value, "first parameter and its sample")
+        Frm.DgvParamMap.Rows(0).Cells(4).Value = "Station"
+        Frm.TsCboFileTypes.Text = "CSV"
+        Frm.TsbRefresh.PerformClick()
+        Same("calls.csv", Listed(Frm), "files of type CSV")
+        Frm.Close()
+    End Sub
+End Module
