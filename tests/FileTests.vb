@@ -54,4 +54,21 @@ Public Module FileTests
         Same("calls.csv", Listed(Frm), "files of type CSV")
         Frm.Close()
     End Sub
+
+    ''' <summary>F3: the process's date ranges are added through the date-range popup and cleared.</summary>
+    Public Sub DateRangesForAProcess()
+        Dim Frm = OpenScreen()
+        Frm.CmdShowDateDlg.PerformClick()
+        Pump()
+        Dim Popup = My.MyProject.Forms.CFrmDateRange
+        Popup.CmdAddDateRange.PerformClick()
+        Dim Week = GetWeekOf(Now, "")
+        Same(Week & "-" & Week.AddDays(6), Frm.CboOptDateRange.Items(0).Text, "the range added")
+        Dim Range = GetDateRange(Frm.CboOptDateRange)
+        Same(Format(Week, "yyyy-MM-dd"), Range(0, 0), "the range's start as the processes read it")
+        Popup.Close()
+        Frm.CmdDeleteAccount.PerformClick()
+        Same(0, Frm.CboOptDateRange.Items.Count, "ranges after clearing")
+        Frm.Close()
+    End Sub
 End Module
