@@ -137,7 +137,7 @@ Public Module DatabaseTests
         Frm.TsbRefresh.PerformClick()
         Dim Before = QueryDatabaseData("SELECT COUNT(*) FROM prgdet WHERE disptext = 'Edited'", _StrDADSQLCon).Rows(0)(0)
         Dim Grid = Frm.DgvTblData
-        Grid.Rows(1).Cells("prgcnst").Value = "Edited"
+        Grid.Rows(0).Cells("prgcnst").Value = "Edited"
         Frm.TsbAddRec.PerformClick()
         Grid.Rows(Grid.RowCount - 1).Cells("type").Value = "NEWTYPE"
         Grid.Rows(Grid.RowCount - 1).Cells("disptext").Value = "Added"

@@ -71,4 +71,24 @@ Public Module FileTests
         Same(0, Frm.CboOptDateRange.Items.Count, "ranges after clearing")
         Frm.Close()
     End Sub
+
+    ''' <summary>F4, CONCAT: the checked files are joined into one CSV in the save folder.</summary>
+    Public Sub ConcatJoinsCheckedFiles()
+        Dim Frm = OpenScreen()
+        File.WriteAllText(Path.Combine(Frm.TslOpenDir.Text, "more.csv"), "Station,Date,Time" & vbCrLf & "KTLA,12/10/2026,13:05" & vbCrLf)
+        Frm.TsbRefresh.PerformClick()
+        Frm.CboProcType.SelectedIndex = Frm.CboProcType.Items.IndexOf("Concatenate Files")
+        Leave(Frm.CboProcType)
+        Check(Frm.TxtExportFilename.Text.StartsWith("Concatenated_File_"), "the output name: " & Frm.TxtExportFilename.Text)
+        For i = 0 To Frm.ClstFiles.Items.Count - 1
+            Frm.ClstFiles.Items(i).Checked = Frm.ClstFiles.Items(i).Text.EndsWith(".csv")
+        Next
+        Frm.CmdProcess.PerformClick()
+        Dim Output = Path.Combine(Frm.TslSaveDir.Text, Frm.TxtExportFilename.Text)
+        Dim Lines = File.ReadAllLines(Output)
+        Same("station,date,time", Lines(0), "the header")
+        Same(3, Lines.Length, "header and one line of each file")
+        Check(Lines.Any(Function(l) l.StartsWith("KTLA")) AndAlso Lines.Any(Function(l) l.StartsWith("WABC")), "both files' lines: " & String.Join("|", Lines))
+        Frm.Close()
+    End Sub
 End Module
