@@ -142,6 +142,21 @@ Public Module Rewriter
         Return If(J < 0, "", t(J).Text)
     End Function
 
+    ''' <summary>From index start, the first token at the starting depth that stops the scan, or the
+    ''' parenthesis closing that depth, or the end of the batch.</summary>
+    Private Function EndAtDepth(t As List(Of Tok), start As Integer, stops As Func(Of Tok, Boolean)) As Integer
+        Dim Depth = 0
+        For J = start To t.Count - 1
+            If t(J).Text = "(" Then Depth += 1
+            If t(J).Text = ")" Then
+                If Depth = 0 Then Return J
+                Depth -= 1
+            End If
+            If Depth = 0 AndAlso stops(t(J)) Then Return J
+        Next
+        Return t.Count
+    End Function
+
     Private Function MatchingParen(t As List(Of Tok), open As Integer) As Integer
         Dim Depth = 0
         For J = open To t.Count - 1
@@ -234,15 +249,7 @@ Public Module Rewriter
             If Not Starts OrElse Not InSelectList(t, I) Then Continue For
             Dim Name = If(t(I).Kind = K.Str, t(I).Text.Substring(1, t(I).Text.Length - 2).Replace("''", "'"), Bare(t(I)))
             ' Find the item's end: a comma or clause word at this depth, or the closing parenthesis.
-            Dim Depth = 0, EndAt = t.Count
-            For J = Eq + 1 To t.Count - 1
-                If t(J).Text = "(" Then Depth += 1
-                If t(J).Text = ")" Then
-                    If Depth = 0 Then EndAt = J : Exit For
-                    Depth -= 1
-                End If
-                If Depth = 0 AndAlso (t(J).Text = "," OrElse t(J).Text = ";" OrElse (t(J).Kind = K.Word AndAlso (t(J).Is_("FROM") OrElse t(J).Is_("INTO") OrElse t(J).Is_("UNION")))) Then EndAt = J : Exit For
-            Next
+            Dim EndAt = EndAtDepth(t, Eq + 1, Function(x) x.Text = "," OrElse x.Text = ";" OrElse (x.Kind = K.Word AndAlso (x.Is_("FROM") OrElse x.Is_("INTO") OrElse x.Is_("UNION"))))
             Dim Last = PrevSigIndex(t, EndAt)
             t.Insert(Last + 1, New Tok(K.Quoted, " AS """ & Name.Replace("""", "") & """"))
             t(I) = New Tok(K.Space, "")
@@ -340,15 +347,7 @@ Public Module Rewriter
             Dim IsPercent = Percent >= 0 AndAlso t(Percent).Is_("PERCENT")
             If IsPercent Then LastAt = Percent
             ' The end of this query: a closing parenthesis of its depth, a ';', or the end.
-            Dim Depth = 0, EndAt = t.Count
-            For J = LastAt + 1 To t.Count - 1
-                If t(J).Text = "(" Then Depth += 1
-                If t(J).Text = ")" Then
-                    If Depth = 0 Then EndAt = J : Exit For
-                    Depth -= 1
-                End If
-                If Depth = 0 AndAlso (t(J).Text = ";" OrElse t(J).Is_("UNION")) Then EndAt = J : Exit For
-            Next
+            Dim EndAt = EndAtDepth(t, LastAt + 1, Function(x) x.Text = ";" OrElse x.Is_("UNION"))
             If Not IsPercent Then t.Insert(EndAt, New Tok(K.Word, " LIMIT " & Count & " "))
             For J = I To LastAt
                 t(J) = New Tok(K.Space, "")
