@@ -35,10 +35,10 @@ Partial Public Class FrmFile
         Dim b_out As Integer = FreeFile()
         Dim strHeader As String
         ' maxDate ends holding the earliest date in column 12 and minDate the latest. They become
-        ' the start and end of both the query range and the error filename. If no rows are read
-        ' after the first, they stay at 2200 and 1900, and the BETWEEN range matches nothing.
+        ' the start and end of both the query range and the error filename. If no rows are read,
+        ' they stay at 2200 and 1900, and the BETWEEN range matches nothing.
         Dim maxDate As Date = "2200-01-01" : Dim minDate As Date = "1900-01-01"
-        For i As Integer = 1 To drCore.Count - 1
+        For i As Integer = 0 To drCore.Count - 1
             ' Column 12 is compared as a date, so text that cannot convert throws here.
             If maxDate > Trim(drCore(i)(12).ToString()) Then 'set max date so we can add it to the filename
                 maxDate = Trim(drCore(i)(12).ToString())
@@ -164,7 +164,7 @@ Partial Public Class FrmFile
                 ' Prefix fields in order: column 0 padded to 4, O, client and product, DAVE, media
                 ' 2, client 4, product 4, estimate 4, caccess 4, station 12, then the spot date
                 ' and time as 12 digits, yyyyMMddHHmm.
-                Dim strPrefix As String = (Trim(dr(i_fileNum)(0))).PadRight(4, Space(1)) & "O" & Trim(Trim(dr(i_fileNum)(2) & Trim(dr(i_fileNum)(3))).PadRight(8, Space(1))) & "DAVE" & Trim(dr(i_fileNum)(1)).PadRight(2, Space(1)) & (Trim(dr(i_fileNum)(2))).PadRight(4, Space(1)) & (Trim(dr(i_fileNum)(3))).PadRight(4, Space(1)) & (Trim(dr(i_fileNum)(4))).PadRight(4, Space(1)) & (Trim(dr(i_fileNum)(5))).PadRight(4, Space(1)) & (Trim(dr(i_fileNum)(6))).PadRight(12, Space(1)) & Format(CDate(drCore(i)(16)), "yyyyMMdd") & Format(CDate(drCore(i)(16)), "HHmm")
+                Dim strPrefix As String = (Trim(dr(i_fileNum)(0))).PadRight(4, Space(1)) & "O" & Trim(dr(i_fileNum)(2) & Trim(dr(i_fileNum)(3))).PadRight(8, Space(1)) & "DAVE" & Trim(dr(i_fileNum)(1)).PadRight(2, Space(1)) & (Trim(dr(i_fileNum)(2))).PadRight(4, Space(1)) & (Trim(dr(i_fileNum)(3))).PadRight(4, Space(1)) & (Trim(dr(i_fileNum)(4))).PadRight(4, Space(1)) & (Trim(dr(i_fileNum)(5))).PadRight(4, Space(1)) & (Trim(dr(i_fileNum)(6))).PadRight(12, Space(1)) & Format(CDate(drCore(i)(16)), "yyyyMMdd") & Format(CDate(drCore(i)(16)), "HHmm")
                 ' TVSR is written only when column 20 is not zero, and column 20 must be numeric
                 ' for this test.
                 If Not Trim(drCore(i)(20).ToString()) = 0 Then
@@ -224,7 +224,8 @@ Partial Public Class FrmFile
     ''' </summary>
     Private Sub ActiveStyleReport(strFileName As String)
         Dim dtStyle As New DataTable
-        ReadFileToTable(strFileName, dtStyle, 1, ",", False, 0, Nothing)
+        ' Given names ({}) keep each header's "/", so the date headers below still convert.
+        ReadFileToTable(strFileName, dtStyle, 1, ",", False, 0, {})
         Dim drStyle As DataRowCollection = dtStyle.Rows
         Dim file_header As String = "INHSOASMANUALDAVETVADPTACTV{QTR}ACTUUNATR       {DATE}0600"
         Dim type As String = "LEAD"

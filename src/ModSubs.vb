@@ -218,9 +218,10 @@ L0:
             Dim DvRemoveDups As New DataView
 
             DvRemoveDups.Table = DtReadLines
-            ' ToTable builds a new table of distinct rows over AStrColName and replaces the
-            ' caller's reference through ByRef.
-            DtReadLines = DvRemoveDups.ToTable(True, AStrColName)
+            ' ToTable builds a new table of distinct rows over AStrColName (all columns when a
+            ' header was read into an earlier file's table) and replaces the caller's reference
+            ' through ByRef.
+            DtReadLines = DvRemoveDups.ToTable(True, If(AStrColName, New String() {}))
             DvRemoveDups.Dispose()
         End If
 

@@ -1,4 +1,4 @@
-' The file screen's jobs F1-F3 on files made in the account's open folder.
+' The file screen's jobs F1-F3, and its processes, on files made in the account's open folder.
 
 Public Module FileTests
     Private Function OpenScreen() As FrmFile
@@ -72,23 +72,144 @@ Public Module FileTests
         Frm.Close()
     End Sub
 
+    ' Writes a file into the open folder, as the files a process reads arrive there.
+    Private Function Put(frm As FrmFile, name As String, ParamArray lines As String()) As String
+        Dim Target = Path.Combine(frm.TslOpenDir.Text, name)
+        File.WriteAllLines(Target, lines)
+        Return Target
+    End Function
+
+    ' Picks the process, checks the named files of the open folder and presses Process.
+    Private Sub RunProcess(frm As FrmFile, process As String, ParamArray names As String())
+        frm.TsbRefresh.PerformClick()
+        frm.CboProcType.SelectedIndex = frm.CboProcType.Items.IndexOf(process)
+        Leave(frm.CboProcType)
+        For i = 0 To frm.ClstFiles.Items.Count - 1
+            frm.ClstFiles.Items(i).Checked = names.Contains(Path.GetFileName(frm.ClstFiles.Items(i).Text))
+        Next
+        frm.CmdProcess.PerformClick()
+    End Sub
+
+    ' Adds the week of 12/07/2026 through the date-range popup.
+    Private Sub AddWeekOfDecember7(frm As FrmFile)
+        frm.CmdShowDateDlg.PerformClick()
+        Pump()
+        Dim Popup = My.MyProject.Forms.CFrmDateRange
+        Popup.MonthCalendar1.SelectionRange = New SelectionRange(#12/7/2026#, #12/13/2026#)
+        Popup.CmdAddDateRange.PerformClick()
+        Popup.Close()
+    End Sub
+
+    Private Function Core(sql As String) As String
+        Return String.Join("|", QueryDatabaseData(sql, _StrCORESQLCon).Rows(0).ItemArray)
+    End Function
+
     ''' <summary>F4, CONCAT: the checked files are joined into one CSV in the save folder.</summary>
     Public Sub ConcatJoinsCheckedFiles()
         Dim Frm = OpenScreen()
-        File.WriteAllText(Path.Combine(Frm.TslOpenDir.Text, "more.csv"), "Station,Date,Time" & vbCrLf & "KTLA,12/10/2026,13:05" & vbCrLf)
-        Frm.TsbRefresh.PerformClick()
-        Frm.CboProcType.SelectedIndex = Frm.CboProcType.Items.IndexOf("Concatenate Files")
-        Leave(Frm.CboProcType)
+        Put(Frm, "more.csv", "Station,Date,Time", "KTLA,12/10/2026,13:05")
+        RunProcess(Frm, "Concatenate Files", "calls.csv", "more.csv")
         Check(Frm.TxtExportFilename.Text.StartsWith("Concatenated_File_"), "the output name: " & Frm.TxtExportFilename.Text)
-        For i = 0 To Frm.ClstFiles.Items.Count - 1
-            Frm.ClstFiles.Items(i).Checked = Frm.ClstFiles.Items(i).Text.EndsWith(".csv")
-        Next
-        Frm.CmdProcess.PerformClick()
         Dim Output = Path.Combine(Frm.TslSaveDir.Text, Frm.TxtExportFilename.Text)
         Dim Lines = File.ReadAllLines(Output)
         Same("station,date,time", Lines(0), "the header")
         Same(3, Lines.Length, "header and one line of each file")
         Check(Lines.Any(Function(l) l.StartsWith("KTLA")) AndAlso Lines.Any(Function(l) l.StartsWith("WABC")), "both files' lines: " & String.Join("|", Lines))
+        Frm.Close()
+    End Sub
+
+    ''' <summary>CONCAT with Distinct Records: a line that two files share is written once.</summary>
+    Public Sub ConcatDistinctRecords()
+        Dim Frm = OpenScreen()
+        Put(Frm, "more.csv", "Station,Date,Time", "WABC,12/08/2026,08:15", "KTLA,12/10/2026,13:05")
+        Frm.ChkDisRecs.Checked = True
+        RunProcess(Frm, "Concatenate Files", "calls.csv", "more.csv")
+        Same(3, File.ReadAllLines(Path.Combine(Frm.TslSaveDir.Text, Frm.TxtExportFilename.Text)).Length, "header and the two distinct lines")
+        Frm.Close()
+    End Sub
+
+    ''' <summary>F5, UPDRD: a post back file's response gets the station detail of its log.</summary>
+    Public Sub UpdateResponseDetail()
+        Dim Frm = OpenScreen()
+        Put(Frm, "postback.csv", "Client,Product,Response Code,Access,Station,Date,Time,Market,Media,Time Id,Responses,Response Time",
+            "BETA,GAD,UCLK,B1,KTLA,12/10/2026,13:10,LA,TV,3,7,2026-12-10 13:10:00")
+        Dim Done As New MessageAnswer(DialogResult.OK)
+        RunProcess(Frm, "Update Response Detail", "postback.csv")
+        Same("Process Complete", Done.Text, "the message")
+        Same("3|TV|LA|KTLA-DT", Core("SELECT ntimeid, cmedia2, cmarket2, cstation2 FROM respdet WHERE respcd = 'UCLK'"), "the response's log detail")
+        Frm.Close()
+    End Sub
+
+    ''' <summary>F6, ASLD: exported leads with a phone row become TELE records.</summary>
+    Public Sub PassLeadRecords()
+        Dim Frm = OpenScreen()
+        Dim Stamp = Format(Now.AddDays(-10), "yyyy-MM-dd HH:mm:ss")
+        Put(Frm, "AdExport_leads.csv", "cid,client stamp,CallCenterTime,Lead_Description,ZipCode",
+            "C100," & Stamp & "," & Stamp & ",Pass,9001", "C200," & Stamp & "," & Stamp & ",Lead,10001")
+        Put(Frm, "phones.csv", "cid,phone", "C100,8005550101")
+        RunProcess(Frm, "ActiveStyle Pass Lead", "AdExport_leads.csv", "phones.csv")
+        Dim Lines = File.ReadAllLines(Path.Combine(Frm.TslSaveDir.Text, Frm.TxtExportFilename.Text))
+        Same("TELE8005550101" & Format(CDate(Stamp), "yyyyMMddHHmm") & "PASS000001000000090010000000000C100", String.Join("|", Lines), "the records")
+        Frm.Close()
+    End Sub
+
+    ''' <summary>F7, ULP: a log without a program takes the name of the program that aired around it.</summary>
+    Public Sub UpdateLogsProgramming()
+        Dim Frm = OpenScreen()
+        Put(Frm, "programs.csv", "CLIENT,CLIENT NAME,PRODUCT,RELEASE NAME,ISCI/AD-ID,DURATION,CNTRY,RANK,DMA,DMA CODE,STATION,STATION NAME,AFFILIATION,DATE AIRED,DAY OF WEEK,DAYPART,AIR START TIME,AIR END TIME,PROGRAM NAME,ENCODE DATE,ENCODE TIME,REL TYPE,IDENTIFIER 1,IDENTIFIER 2,IDENTIFIER 3,SID,DISCID,AUD SOURCE,HH IMP,HH RATING,P2+ IMP,P2+ RATING,WORKING WOM IMP,WORKING WOM RATING,C 2-11 IMP,C 2-11 RATING,C 6-11 IMP,C 6-11 RATING,TEEN IMP,TEEN RATING,M TEEN IMP,M TEEN RATING,F TEEN IMP,F TEEN RATING,W 18+ IMP,W 18+ RATING,W 18-34 IMP,W 18-34 RATING,W 18-49 IMP,W 18-49 RATING,W 25-54 IMP,W 25-54 RATING,W 35+ IMP,W 35+ RATING,W 55+ IMP,W 55+ RATING,M 18+ IMP,M 18+ RATING,M 18-34 IMP,M 18-34 RATING,M 18-49 IMP,M 18-49 RATING,M 25-54 IMP,M 25-54 RATING,M 35+ IMP,M 35+ RATING,M 55+ IMP,M 55+ RATING,A 18+ IMP,A 18+ RATING,A 18-34 IMP,A 18-34 RATING,A 18-49 IMP,A 18-49 RATING,A 25-54 IMP,A 25-54 RATING,A 35+ IMP,A 35+ RATING,A 55+ IMP,A 55+ RATING,$$$,AIR EVENT ID,W18-54 IMP,W18-54 RATING,M 18-54 IMP,M 18-54 RATING,A 18-54 IMP,A 18-54 RATING,W 25-49 IMP,W 25-49 RATING,M 25-49 IMP,M 25-49 RATING,A 25-49 IMP,A 25-49 RATING,W 50+ IMP,W 50+ RATING,M 50+ IMP,M 50+ RATING,A 50+ IMP,A 50+ RATING,W 35-64 IMP,W 35-64 RATING,M 35-64 IMP,M 35-64 RATING,A 35-64 IMP,A 35-64 RATING,W 35-54 IMP,W 35-54 RATING,M 35-54 IMP,M 35-54 RATING,A 35-54 IMP,A 35-54 RATING,W 25+ IMP,W 25+ RATING,M 25+ IMP,M 25+ RATING,A 25+ IMP,A 25+ RATING",
+            "BETA,Beta Inc,GAD,Launch,T200,60,US,2,LA,803,KTLA,KTLA Los Angeles,IND,2026-12-11,FRI,DAY,13:55,14:30,Afternoon Movie")
+        AddWeekOfDecember7(Frm)
+        QueryDatabaseData("INSERT INTO posttime (cclient, cstation, cprgname, date, milltime) VALUES ('BETA', 'KTLA', '', '2026-12-11', 1400)", _StrCORESQLCon)
+        Try
+            RunProcess(Frm, "Update Logs Programming", "programs.csv")
+            Same("Afternoon Movie", Core("SELECT cprgname FROM posttime WHERE milltime = 1400"), "the log's program")
+            Same("Total Records Updated #1", Frm.TslStatus.Text, "the status")
+        Finally
+            QueryDatabaseData("DELETE FROM posttime WHERE milltime = 1400", _StrCORESQLCon)
+        End Try
+        Frm.Close()
+    End Sub
+
+    ''' <summary>F8, URI: a ratings file's lines become rtgimp rows, with a column added for each new demographic.</summary>
+    Public Sub ImportRatings()
+        Dim Frm = OpenScreen()
+        Put(Frm, "ratings.csv", "Date,Day,Time,Station,HH Rtg,HH Imp,Demo Rtg,Demo Imp", "Ratings report,,,,,,,", "Market: Los Angeles,,,,,,,",
+            ",,,,HH,HH,W18-49,W18-49", ",,,,Rtg,Imp,Rtg,Imp", ",,,,,,,", "12/10/2026,Thu,01:00 PM-01:30 PM,KTLA-TV,2.5,12500,1.2,6000")
+        RunProcess(Frm, "Update Ratings and Impressions", "ratings.csv")
+        Same("TV|LA|KTLA|1300.00|1330.00|2.50|12500.00|1.20|6000", String.Join("|", QueryDatabaseData("SELECT cmedia, cmarket, cstation, starttime, endtime, hh_rat, hh_imp, w1849_rat, w1849_imp FROM rtgimp WHERE bcdate = '2026-12-10'", _StrDADSQLCon).Rows(0).ItemArray), "the ratings row")
+        Frm.Close()
+    End Sub
+
+    ''' <summary>F9, TVSIF: a spot file's spots become fixed-width TVSR/TVSS records; spots without a log go to the error file.</summary>
+    Public Sub TvsCoreImport()
+        Dim Frm = OpenScreen()
+        Dim Lines = Enumerable.Repeat("Spot report,,,", 11).ToList()
+        Lines.Add("Network,Creative,Type,C3,C4,C5,C6,C7,C8,Length,C10,C11,Air Date,C13,C14,C15,Air Time,C17,C18,C19,Orders,Calls,C22,C23")
+        Lines.Add("WABC,SODA FIZZ,TV,,,,,,,30,,,11/16/2026,,,,11/16/2026 12:10,,,,1234567,12,,")
+        Lines.Add("KXYZ,SODA FIZZ 2,TV,,,,,,,30,,,11/17/2026,,,,11/17/2026 15:00,,,,1234567,3,,")
+        Put(Frm, "tvs.csv", Lines.ToArray())
+        QueryDatabaseData("INSERT INTO tapedetl (cmedia, cclient, cproduct, tapecd, name, clength) VALUES ('TV', 'BBDY', 'SOD', 'T300-H', 'Soda Fizz', '30')", _StrCORESQLCon)
+        QueryDatabaseData("INSERT INTO posttime (cmedia, cmarket, cclient, cproduct, cestimate, caccess, cstation, tape, clength, date, source) VALUES ('TV', 'NY', 'BBDY', 'SOD', '03', 'C1', 'WABC', 'T300', '30', '2026-11-16', 'CORE')", _StrCORESQLCon)
+        Try
+            RunProcess(Frm, "TVS CORE Import", "tvs.csv")
+            Dim Output = Path.Combine(Frm.TslSaveDir.Text, "TVS_OrgTeleEst_20261116_20261117")
+            Dim Prefix = "INHSOBBDYSOD DAVETVBBDYSOD 03  C1  WABC        202611161210"
+            Same(Prefix & "TVSR123456" & Space(40) & "|" & Prefix & "TVSS000012" & Space(40), String.Join("|", File.ReadAllLines(Output & ".new")), "the records")
+            Check(File.ReadAllLines(Output & "_Error.csv")(1).EndsWith(",Unknown"), "the unknown station's line")
+        Finally
+            QueryDatabaseData("DELETE FROM posttime WHERE cclient = 'BBDY'", _StrCORESQLCon)
+            QueryDatabaseData("DELETE FROM tapedetl WHERE cclient = 'BBDY'", _StrCORESQLCon)
+        End Try
+        Frm.Close()
+    End Sub
+
+    ''' <summary>F10, ASM: each pair of rows becomes one record a date column, dated by the column's header.</summary>
+    Public Sub ActiveStyleReport()
+        Dim Frm = OpenScreen()
+        Dim Report = Put(Frm, "activestyle.csv", "Customer,1/5/2026,4/6/2026", "Lead new,3,4", "Lead old,2,1")
+        RunProcess(Frm, "ActiveStyle Report", "activestyle.csv")
+        Same("INHSOASMANUALDAVETVADPTACTVQ126ACTUUNATR       202601050600LEAD000005" & Space(40) & "|INHSOASMANUALDAVETVADPTACTVQ226ACTUUNATR       202604060600LEAD000005" & Space(40),
+             String.Join("|", File.ReadAllLines(Path.ChangeExtension(Report, "new"))), "the records")
         Frm.Close()
     End Sub
 End Module

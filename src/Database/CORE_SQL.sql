@@ -20,7 +20,10 @@ CREATE TABLE posttime (
     milltime NUMERIC(18,0),
     nbuyrate NUMERIC(18,2),
     novernightimp1 NUMERIC(18,2),
-    source VARCHAR(20)
+    source VARCHAR(20),
+    cmedia2 VARCHAR(10) DEFAULT '',
+    cmarket2 VARCHAR(10) DEFAULT '',
+    cstation2 VARCHAR(20) DEFAULT ''
 )
 GO
 
@@ -39,7 +42,10 @@ CREATE TABLE respdet (
     dtresponse DATETIME,
     milltime NUMERIC(18,0),
     respcd VARCHAR(10),
-    responses INT
+    responses INT,
+    cmedia2 VARCHAR(10) DEFAULT '',
+    cmarket2 VARCHAR(10) DEFAULT '',
+    cstation2 VARCHAR(20) DEFAULT ''
 )
 GO
 
@@ -183,10 +189,3 @@ CREATE TABLE daytempd (
 )
 GO
 
-CREATE TABLE value_exceptions (
-    tblid INT IDENTITY(1,1) PRIMARY KEY,
-    expresstype VARCHAR(20),
-    except1_value VARCHAR(255),
-    except2_value VARCHAR(255)
-)
-GO

@@ -6,3 +6,13 @@ CREATE TABLE progdemo_stations (
     cstation VARCHAR(20)
 )
 GO
+
+-- Station name exceptions of the program logs (FrmFile ULP).
+CREATE TABLE value_exceptions (
+    tblid INT IDENTITY(1,1) PRIMARY KEY,
+    expresstype VARCHAR(20),
+    comp1_value VARCHAR(255),
+    except1_value VARCHAR(255),
+    except2_value VARCHAR(255)
+)
+GO

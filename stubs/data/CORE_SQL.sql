@@ -1,10 +1,10 @@
 -- Sample operations data: four spots (logs) of two clients in the week of 12/07/2026, their
 -- responses, a tape, stations with their contacts, clients, buys.
-INSERT INTO posttime (nbuydetid, cmedia, cmarket, cclient, cproduct, cestimate, caccess, cstation, cprgname, cspotcode, tape, clength, date, bcdate, dtspot, milltime, nbuyrate, source) VALUES
-    (1, 'TV', 'NY', 'ACME', 'WID', '01', 'A1', 'WABC', 'Morning News', '2', 'T100', '30', '2026-12-08 08:15:00', '2026-12-08', '2026-12-08 08:15:00', 815, 150.00, 'CORE'),
-    (1, 'TV', 'NY', 'ACME', 'WID', '01', 'A1', 'WNBC', 'Late Show', '1', 'T100', '30', '2026-12-09 23:40:00', '2026-12-09', '2026-12-09 23:40:00', 2340, 90.50, 'CORE'),
-    (2, 'TV', 'LA', 'BETA', 'GAD', '02', 'B1', 'KTLA', 'Daytime, Live', '2', 'T200', '60', '2026-12-10 13:05:00', '2026-12-10', '2026-12-10 13:05:00', 1305, 210.00, 'WEB'),
-    (2, 'TV', 'LA', 'BETA', 'GAD', '02', 'B1', 'KTLA', 'Evening', '2', 'T200', '60', '2026-11-20 19:00:00', '2026-11-20', '2026-11-20 19:00:00', 1900, 180.00, 'WEB')
+INSERT INTO posttime (nbuydetid, cmedia, cmarket, cclient, cproduct, cestimate, caccess, cstation, cprgname, cspotcode, tape, clength, date, bcdate, dtspot, milltime, nbuyrate, source, cmedia2, cmarket2, cstation2) VALUES
+    (1, 'TV', 'NY', 'ACME', 'WID', '01', 'A1', 'WABC', 'Morning News', '2', 'T100', '30', '2026-12-08 08:15:00', '2026-12-08', '2026-12-08 08:15:00', 815, 150.00, 'CORE', 'TV', 'NY', 'WABC-DT'),
+    (1, 'TV', 'NY', 'ACME', 'WID', '01', 'A1', 'WNBC', 'Late Show', '1', 'T100', '30', '2026-12-09 23:40:00', '2026-12-09', '2026-12-09 23:40:00', 2340, 90.50, 'CORE', 'TV', 'NY', 'WNBC-DT'),
+    (2, 'TV', 'LA', 'BETA', 'GAD', '02', 'B1', 'KTLA', 'Daytime, Live', '2', 'T200', '60', '2026-12-10 13:05:00', '2026-12-10', '2026-12-10 13:05:00', 1305, 210.00, 'WEB', 'TV', 'LA', 'KTLA-DT'),
+    (2, 'TV', 'LA', 'BETA', 'GAD', '02', 'B1', 'KTLA', 'Evening', '2', 'T200', '60', '2026-11-20 19:00:00', '2026-11-20', '2026-11-20 19:00:00', 1900, 180.00, 'WEB', 'TV', 'LA', 'KTLA-DT')
 GO
 INSERT INTO respdet (ntimeid, nbuydetid, cmedia, cmarket, cclient, cproduct, cestimate, caccess, cstation, date, dtresponse, milltime, respcd, responses) VALUES
     (1, 1, 'TV', 'NY', 'ACME', 'WID', '01', 'A1', 'WABC', '2026-12-08', '2026-12-08 08:20:00', 820, 'LEAD', 3),
