@@ -43,7 +43,7 @@ Partial Public Class FrmFile
                 ' tLen is the extension length including the dot. For "orders.csv" it is 4, giving
                 ' "orders_<stamp>_Import.csv".
                 Dim tLen As Integer = Len(files(f)) - InStrRev(CStr(files(f)), ".") + 1
-                Dim fileName As String = files(f).ToString().Substring(0, Len(files(f)) - tLen) & "_" & Format(Now, "MMddyyyyyhhmm") & "_Import.csv"
+                Dim fileName As String = files(f).ToString().Substring(0, Len(files(f)) - tLen) & "_" & Format(Now, "MMddyyyyhhmm") & "_Import.csv"
                 Dim header = "Ref No,mVendor,Date,Account,Amount,Customer,Memo"
                 Dim f1 As Integer
                 f1 = FreeFile()

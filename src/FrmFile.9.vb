@@ -109,8 +109,8 @@ Partial Public Class FrmFile
 
     ''' <summary>
     ''' The save directory comes from the status label only when it is still empty. Jobs in the
-    ''' first Select need checked files and a loaded process row. CBE and QBIF run only when that
-    ''' test fails.
+    ''' first Select need checked files and a loaded process row. CBE runs only when that test
+    ''' fails.
     ''' </summary>
     Private Sub RunProcess()
         If StrSaveDir = "" Then StrSaveDir = TslSaveDir.Text
@@ -149,13 +149,13 @@ Partial Public Class FrmFile
                     DATagGeoMapping()
                 Case "CSF"
                     COREStandardFeed()
+                Case "QBIF"
+                    FormatQBImportFile()
             End Select
         Else
             Select Case DrCurProc("prgcnst").ToString
                 Case "CBE"
                     CorebuyExport(True)
-                Case "QBIF"
-                    FormatQBImportFile()
             End Select
         End If
 

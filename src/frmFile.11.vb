@@ -58,7 +58,7 @@ Partial Public Class FrmFile
                             StrQuery = "INSERT INTO isplocmap (ispip,continant,country,state,city,postalcode,lat,long) VALUES ('{0}','{1}','{2}','{3}','{4}','{5}','','')"
 
                             Try
-                                Dim ispRequest As HttpWebRequest = HttpWebRequest.Create("https://api.ipgeolocation.io/ipgeo?apiKey=YOUR_IPGEOLOCATION_API_KEY&ip=" & StrPrevIP)
+                                Dim ispRequest As HttpWebRequest = HttpWebRequest.Create(My.Settings.IpLookupUrl & "?apiKey=YOUR_IPGEOLOCATION_API_KEY&ip=" & StrPrevIP)
                                 ispRequest.UserAgent = "Mozilla/4.0 (compatible; MSIE 5.01; Windows NT 5.0)"
                                 ispRequest.Host = "api.ipgeolocation.io"
                                 ispRequest.Headers.Add("apiKey", "YOUR_IPGEOLOCATION_API_KEY")
@@ -96,7 +96,7 @@ Partial Public Class FrmFile
                                 BolClearToRun = False
                             End Try
                         Else
-                            For i = 2 To ispset(0).ItemArray.GetUpperBound(0)
+                            For i = 2 To ispset(0).ItemArray.GetUpperBound(0) - 2
                                 StrUpdString = StrUpdString & ispset(0)(i).ToString & ","
                             Next
 
@@ -117,7 +117,7 @@ Partial Public Class FrmFile
                             StrUpdString = StrUpdString.Substring(0, Len(StrUpdString) - 1)
                         End If
                     End If
-                    If StrUpdString = "" Then StrUpdString = ",,,,,,,"
+                    If StrUpdString = "" Then StrUpdString = ",,,,"
                     StrField = ""
                     For i = 0 To srr(Intcnt).ItemArray.GetUpperBound(0) - 1 Step 1
                         If i = 1 Then

@@ -212,4 +212,124 @@ Public Module FileTests
              String.Join("|", File.ReadAllLines(Path.ChangeExtension(Report, "new"))), "the records")
         Frm.Close()
     End Sub
+
+    ' The only file of a folder whose name fits the pattern, after the process ran.
+    Private Function OnlyFile(folder As String, pattern As String) As String()
+        Return File.ReadAllLines(Directory.GetFiles(folder, pattern).Single())
+    End Function
+
+    Private Sub Empty(folder As String)
+        Directory.CreateDirectory(folder)
+        For Each Old In Directory.GetFiles(folder)
+            File.Delete(Old)
+        Next
+    End Sub
+
+    ''' <summary>F11, SOF: a shop export is copied to its brand's client folder; a marketplace export is made a CSV and copied to its brand's folder.</summary>
+    Public Sub SaveOrderFiles()
+        Dim Frm = OpenScreen()
+        Dim Clients = "/fileserver.example/D/Production/analytics/clients/"
+        Empty(Clients & "alpha/input_data/response/shopify")
+        Empty(Clients & "quebec/input_data/response/Amazon")
+        Put(Frm, "orders_export_1.csv", "Name,Vendor,Total", "#1001,Scoop,25.00")
+        Dim Marketplace = Put(Frm, "marketplace.txt", "order-id" & vbTab & "product-name", "111-1" & vbTab & "RESPeRATE, device")
+        RunProcess(Frm, "Save Order Files", "orders_export_1.csv", "marketplace.txt")
+        Same("Name,Vendor,Total|#1001,Scoop,25.00", String.Join("|", OnlyFile(Clients & "alpha/input_data/response/shopify", Format(Now, "yyMMdd") & "_alpha_Shopify_*.csv")), "the shop export")
+        Same("order-id,product-name|111-1,RESPeRATE device", String.Join("|", OnlyFile(Clients & "quebec/input_data/response/Amazon", "*_quebec_amazon_order.csv")), "the marketplace export")
+        Check(Not File.Exists(Marketplace) AndAlso File.Exists(Marketplace & ".csv"), "the marketplace export is replaced by its CSV")
+        Frm.Close()
+    End Sub
+
+    ''' <summary>F12, CF: the SF contacts that the MC file does not hold are written to the compare file.</summary>
+    Public Sub CompareFiles()
+        Dim Frm = OpenScreen()
+        File.WriteAllText(_StrNetworkShareDirectory & "sfaccounts.csv", "id,name" & vbCrLf)
+        File.WriteAllText(_StrNetworkShareDirectory & "sfcontacts.csv", "id,email" & vbCrLf)
+        Put(Frm, "sf_leads.csv", "First Name,Last Name,Email,Account Name,Title,Industry", "Ann,Lee,ann@one.example,Acme,CEO,Retail", "Bo,Ray,bo@two.example,Beta,CFO,Media")
+        Put(Frm, "mc_list.csv", "First Name,Last Name,Email Address,Company,Phone,Zip", "Ann,Lee,ann@one.example,Acme,5550101,10001")
+        RunProcess(Frm, "Compare Files", "sf_leads.csv", "mc_list.csv")
+        Same("First Name,Last Name,Email,Account Name,Title,Industry|""Bo"",""Ray"",""bo@two.example"",""Beta"",""CFO"",""Media""",
+             String.Join("|", File.ReadAllLines(Frm.TslSaveDir.Text & "SF_Compare_MC_" & Format(Now, "yyyyMMdd") & ".csv")), "the unmatched contact")
+        Frm.Close()
+    End Sub
+
+    ''' <summary>F13, LIU: a log's overnight impressions are updated from the file; N/A rows are left.</summary>
+    Public Sub LogImpressionUpdate()
+        Dim Frm = OpenScreen()
+        Put(Frm, "impressions.csv", "id,Impression_final", "3,1520.5", "4,N/A")
+        RunProcess(Frm, "Log Impression Update", "impressions.csv")
+        Same("1520.50|", Core("SELECT a.novernightimp1, b.novernightimp1 FROM posttime a, posttime b WHERE a.ntimeid = 3 AND b.ntimeid = 4"), "the impressions of logs 3 and 4")
+        Frm.Close()
+    End Sub
+
+    ''' <summary>F14, FRAF: the marked lines of a web access log with a US query become rows of the formatted CSV.</summary>
+    Public Sub ReadWebRawAccess()
+        Dim Frm = OpenScreen()
+        Dim Query = "app_id=42&app_name=Demo&city=Austin&ip_address=203.0.113.7&event=install HTTP/1.1"" 200 512"
+        Put(Frm, "access.log", "203.0.113.7 - - [05/Mar/2026:13:45:10 +0000] ""GET /sydenia/track?country=us&" & Query,
+            "198.51.100.20 - - [05/Mar/2026:13:50:00 +0000] ""GET /sydenia/track?country=ca&" & Query,
+            "198.51.100.20 - - [05/Mar/2026:13:55:00 +0000] ""GET /other/track?country=us&" & Query)
+        RunProcess(Frm, "Read Web Raw Access", "access.log")
+        Dim Lines = File.ReadAllLines(Path.Combine(Frm.TslOpenDir.Text, "access_Formatted.CSV"))
+        Same(2, Lines.Length, "the header and the one US line")
+        Dim Fields = Lines(1).Split(","c)
+        Same(33, Fields.Length, "fields")
+        Same(CStr(#3/5/2026 3:45:10 PM#) & "|""42""|""Demo""|""203.0.113.7""|""us""|""Austin""", String.Join("|", Fields(0), Fields(1), Fields(2), Fields(7), Fields(9), Fields(11)), "the line's fields")
+        Frm.Close()
+    End Sub
+
+    ''' <summary>F15, DATGM: tag rows get the location of their address, from the ip lookup API or from isplocmap.</summary>
+    Public Sub TagGeoMapping()
+        Dim Frm = OpenScreen()
+        QueryDatabaseData("INSERT INTO isplocmap (ispip, continant, country, state, city, postalcode, lat, [long]) VALUES ('198.51.100.20', 'North America', 'United States', 'Ohio', 'Dayton', '45402', '39.7', '-84.2')", _StrDADSQLCon)
+        Dim Header = "event,timestamp,advertiserid,clientuuid,sessionid,ip,useragent,referrerurl,hostname,pagepath,visittype,utm_campaign,utm_term,utm_medium,utm_source,productsku,transactionid,transactionrevenue,transactions,ordercouponcode,conversionid,conversionname,isbot"
+        Dim Row = "pageview,2026-12-08T14:30:00Z,ADV1,u1,s1,{0},Mozilla,https://ref.example,shop.example,/,new,winter,,cpc,search,,,,,,,,FALSE"
+        Put(Frm, "tags.csv", Header, String.Format(Row, "203.0.113.7"), String.Format(Row, "198.51.100.20"), String.Format(Row, "99.1.2.3"))
+        Empty(Frm.TslSaveDir.Text)
+        RunProcess(Frm, "DA Tag Geo Mapping", "tags.csv")
+        Dim Lines = OnlyFile(Frm.TslSaveDir.Text, Format(Now, "yyMMdd") & "_DATagData_261208_261208.csv")
+        Same(4, Lines.Length, "the header and the three rows")
+        Check(Lines.All(Function(l) l.Split(","c).Length = 27), "27 fields on every line: " & String.Join("|", Lines))
+        Check(Lines(1).Contains("""198.51.100.20""") AndAlso Lines(1).EndsWith(",North America,United States,Ohio,Dayton,45402"), "the cached address: " & Lines(1))
+        Check(Lines(2).Contains("""203.0.113.7""") AndAlso Lines(2).EndsWith(",North America,United States,Texas,Austin,78701"), "the looked up address: " & Lines(2))
+        Check(Lines(3).Contains("""99.1.2.3""") AndAlso Lines(3).EndsWith(""",,,,,"), "the unknown address: " & Lines(3))
+        Same("Austin|", String.Join("|", QueryDatabaseData("SELECT city, [long] FROM isplocmap WHERE ispip = '203.0.113.7'", _StrDADSQLCon).Rows(0).ItemArray), "the looked up address is kept")
+        Frm.Close()
+    End Sub
+
+    ''' <summary>F16, CSF: a call file becomes CORE call records on the call files share.</summary>
+    Public Sub CoreStandardFeed()
+        Dim Frm = OpenScreen()
+        Dim Share = "/fileserver01.example/D/Processing/Processing/call_files"
+        Empty(Share)
+        Put(Frm, "feed.csv", "dnis,date,time,aniareacode,callid", "5550101,12/08/2026,08:15:30,212,C0001")
+        RunProcess(Frm, "CORE Standard Feed", "feed.csv")
+        Same("INHS5550101202612081015CALL1           00000212C0001", String.Join("|", OnlyFile(Share, "SampleClientCalls_*.NEW")), "the call record")
+        Frm.Close()
+    End Sub
+
+    ''' <summary>F17, QBIF: the checked order file becomes a QuickBooks import file through the chosen client and station maps.</summary>
+    Public Sub QuickBooksImportFile()
+        Dim Frm = OpenScreen()
+        Put(Frm, "clients_map.csv", "Core,QB", "BETA,Beta Incorporated")
+        Put(Frm, "stations_map.csv", "CoreStationCode,QuickBooksVendorName", "KTLA,KTLA Television")
+        Put(Frm, "orders.csv", "Invoice,Client,Station,Month,Net$,Memo", "INV1,BETA,KTLA,MAR/26,1500.00,Spring flight")
+        Pump(1500) ' the folder's watcher rebuilds the list (and its checks) for the new files before Process
+        Dim Maps As New FileAnswer("clients_map.csv", "stations_map.csv")
+        RunProcess(Frm, "QuickBooks Import File", "orders.csv")
+        Dim Output = Directory.GetFiles(Frm.TslOpenDir.Text, "orders_*_Import.csv").Single()
+        Check(Text.RegularExpressions.Regex.IsMatch(Path.GetFileName(Output), "^orders_\d{12}_Import\.csv$"), "the stamp: " & Output)
+        Same("Ref No,mVendor,Date,Account,Amount,Customer,Memo|INV1,""KTLA Television"",03/01/2026,Media Purchased For Clients,1500.00,""Beta Incorporated"",Spring flight",
+             String.Join("|", File.ReadAllLines(Output)), "the import file")
+        Frm.Close()
+    End Sub
+
+    ''' <summary>F18, CBE: with no Python on this machine the export ends in its own message.</summary>
+    Public Sub CoreBuyExportNeedsPython()
+        Dim Frm = OpenScreen()
+        Dim Message As New MessageAnswer(DialogResult.OK)
+        RunProcess(Frm, "CORE Buy Export")
+        Same("Cannot Find Python", Message.Text, "the message")
+        Frm.Close()
+    End Sub
 End Module

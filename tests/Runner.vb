@@ -128,14 +128,15 @@ Public Module Windows
     End Sub
 End Module
 
-''' <summary>Answers the next file dialog the program shows with a file name.</summary>
+''' <summary>Answers the next file dialogs the program shows with a file name each.</summary>
 Public Class FileAnswer
     Private WithEvents Tick As New Timer With {.Interval = 100}
-    Private ReadOnly FileName As String
+    Private ReadOnly FileNames As Queue(Of String)
     Private Seen As Date = Date.MinValue
+    Private Answered As Form
 
-    Public Sub New(fileName As String)
-        Me.FileName = fileName
+    Public Sub New(ParamArray fileNames As String())
+        Me.FileNames = New Queue(Of String)(fileNames)
         Tick.Start()
     End Sub
 
@@ -145,7 +146,7 @@ Public Class FileAnswer
 
     Private Sub Tick_Tick(sender As Object, e As EventArgs) Handles Tick.Tick
         For Each F As Form In Application.OpenForms
-            If Not F.Visible OrElse Not All(F).OfType(Of ComboBox).Any() OrElse F.Text.StartsWith("ZenbeTor") Then Continue For
+            If Not F.Visible OrElse F Is Answered OrElse Not All(F).OfType(Of ComboBox).Any() OrElse F.Text.StartsWith("ZenbeTor") Then Continue For
             Dim Name = All(F).OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
             Dim Accept = All(F).OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Save" OrElse b.Text.Replace("&", "") = "Open")
             If Name Is Nothing OrElse Accept Is Nothing Then Continue For
@@ -153,8 +154,10 @@ Public Class FileAnswer
             ' done deadlocks the dialog, so the answer waits a moment as a person would.
             If Seen = Date.MinValue Then Seen = Date.Now
             If Date.Now < Seen.AddSeconds(2) Then Return
-            Tick.Stop()
-            Name.Text = FileName
+            Name.Text = FileNames.Dequeue()
+            If FileNames.Count = 0 Then Tick.Stop()
+            Answered = F
+            Seen = Date.MinValue
             Accept.PerformClick()
             Return
         Next

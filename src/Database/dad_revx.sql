@@ -16,3 +16,8 @@ CREATE TABLE value_exceptions (
     except2_value VARCHAR(255)
 )
 GO
+
+-- The log impression update (FrmFile LIU) writes posttime through this database's connection:
+-- the view serves CORE_SQL's table here.
+CREATE VIEW posttime AS SELECT * FROM CORE_SQL.dbo.posttime
+GO

@@ -132,6 +132,15 @@ Namespace My
                 Return CType(Me("MailerPingHost"),String)
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://api.ipgeolocation.io/ipgeo")>  _
+        Public ReadOnly Property IpLookupUrl() As String
+            Get
+                Return CType(Me("IpLookupUrl"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 

@@ -88,6 +88,7 @@ Public Module Rewriter
             If I >= T.Count Then Continue For
             If T(I).Text = "." AndAlso I + 1 < T.Count AndAlso (Bare(T(I + 1)) = "dbo" OrElse T(I + 1).Text = ".") Then
                 T.RemoveAt(I + 1)
+                If I + 1 < T.Count AndAlso T(I + 1).Text = "." Then T.RemoveAt(I + 1)
             ElseIf Bare(T(I)) = "dbo" AndAlso I + 1 < T.Count AndAlso T(I + 1).Text = "." AndAlso (I = 0 OrElse T(I - 1).Text <> ".") Then
                 T.RemoveRange(I, 2)
             End If
@@ -100,6 +101,8 @@ Public Module Rewriter
                     Tk.Text = DateLiteral(Tk.Text)
                 Case K.Word
                     If Tk.Is_("ISNULL") AndAlso NextSig(T, I) = "(" Then Tk.Text = "IFNULL"
+                    ' LONG is a plain name in T-SQL but a type word in MariaDB.
+                    If Tk.Is_("LONG") Then Tk.Text = """long"""
                     If Tk.Is_("DATEDIFF") AndAlso NextSig(T, I) = "(" Then Tk.Text = "TSQL_DATEDIFF"
                     If (Tk.Is_("DATEADD") OrElse Tk.Is_("TSQL_DATEDIFF")) AndAlso NextSig(T, I) = "(" Then
                         Dim P = NextSigIndex(T, NextSigIndex(T, I))
