@@ -108,6 +108,7 @@ Partial Public Class FrmReport
 
         Next
 
+        CboTimeZone.Items.Clear()
         For ICnt = 0 To DtTZMap.Rows.Count - 1
 
             CboTimeZone.Items.Add(DtTZMap.Rows(ICnt).Item(0).ToString)
@@ -120,6 +121,7 @@ Partial Public Class FrmReport
         CboTimeZone.Items.Add("Station")
 
         StrFile = _StrProgShareDirectory & "Report_Filters.txt"
+        TsCboFilter.Items.Clear()
         If FileIO.FileSystem.FileExists(StrFile) = True Then
             IFile = FreeFile()
             ILine = 0
@@ -150,19 +152,20 @@ Partial Public Class FrmReport
         TsCboDateRangeFrmt.Items.Clear()
         TsCboDatetimeFrmt.Items.Clear()
 
-        ' This needs a DFRMT row in _DtPrgDet. Its comma list fills both the date and the date
+        ' This needs a DFRMT row in _DtPrgDet. Its ";" list fills both the date and the date
         ' range boxes.
         DrArray = _DtPrgDet.Select("type = 'DFRMT'")
-        StrArray = Split(DrArray(0).Item("disptext").ToString, ",")
+        StrArray = Split(DrArray(0).Item("disptext").ToString, ";")
         TsCboDateFrmt.Items.AddRange(StrArray)
         TsCboDateRangeFrmt.Items.AddRange(StrArray)
 
         DrArray = _DtPrgDet.Select("type = 'DTFRMT'")
-        StrArray = Split(DrArray(0).Item("disptext").ToString, ",")
+        StrArray = Split(DrArray(0).Item("disptext").ToString, ";")
         TsCboDatetimeFrmt.Items.AddRange(StrArray)
 
 
         If File.Exists(_StrProgShareDirectory & "Report_Scheduler.txt") = True Then
+            DgvSchedule.Rows.Clear()
             FillDataGridRows(DgvSchedule, _StrProgShareDirectory & "Report_Scheduler.txt")
         End If
 

@@ -158,7 +158,7 @@ Partial Public Class FrmReport
             For rc As Integer = 0 To dtcurrent.Count - 1
                 UpdateStatus("Exporting Record#" & Trim(rc + 1) & " Out Of " & Trim(dtcurrent.Count), 0, 0)
                 If StrDateParam <> "" And StrTimeParam <> "" Then
-                    dtcurrent(rc).Item(StrTimeParam) = dtcurrent(rc).Item(StrTimeParam).ToString.Insert(2, ":")
+                    dtcurrent(rc).Item(StrTimeParam) = dtcurrent(rc).Item(StrTimeParam).ToString.PadLeft(4, "0"c).Insert(2, ":")
                     Dim dtDateTime As Date
                     If InStr(dtcurrent(rc).Item(StrDateParam), ":") = 0 Then
                         dtDateTime = CDate(dtcurrent(rc).Item(StrDateParam) & Space(1) & dtcurrent(rc).Item(StrTimeParam))

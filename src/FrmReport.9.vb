@@ -211,11 +211,11 @@ Partial Public Class FrmReport
     End Sub
 
     Private Sub TsCboFileNameFrmt_Insert(ByVal sender As Object, ByVal e As System.EventArgs)
-        ' sender.Tag holds the _DtPrgDet type key. disptext and prgcnst are parallel comma lists,
+        ' sender.Tag holds the _DtPrgDet type key. disptext and prgcnst are parallel ";" lists,
         ' so index Idx pairs a menu text with its constant.
         Dim ARowPrgDet() As DataRow = _DtPrgDet.Select("type = '" & sender.tag & "'")
-        Dim AStrDispName() As String = Split(ARowPrgDet(0).Item("disptext").ToString, ",")
-        Dim AStrConstName() As String = Split(ARowPrgDet(0).Item("prgcnst").ToString, ",")
+        Dim AStrDispName() As String = Split(ARowPrgDet(0).Item("disptext").ToString, ";")
+        Dim AStrConstName() As String = Split(ARowPrgDet(0).Item("prgcnst").ToString, ";")
 
         For Idx = 0 To AStrDispName.GetUpperBound(0)
             If AStrDispName(Idx) = sender.Text Then

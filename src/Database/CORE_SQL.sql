@@ -17,7 +17,7 @@ CREATE TABLE posttime (
     date DATETIME,
     bcdate DATETIME,
     dtspot DATETIME,
-    milltime NUMERIC(18,0),
+    milltime VARCHAR(4),
     nbuyrate NUMERIC(18,2),
     novernightimp1 NUMERIC(18,2),
     source VARCHAR(20),

@@ -201,7 +201,14 @@ CREATE TABLE rpttbl (
     tbla VARCHAR(20),
     disptext VARCHAR(100),
     joinparam VARCHAR(500),
-    seltbl VARCHAR(2000)
+    seltbl VARCHAR(2000),
+    -- One column per table a report joins: the columns of this table that meet that table.
+    posttime VARCHAR(200),
+    station VARCHAR(200),
+    client VARCHAR(200),
+    product VARCHAR(200),
+    respdet VARCHAR(200),
+    tapesent VARCHAR(200)
 )
 GO
 
@@ -308,10 +315,10 @@ INSERT INTO prgdet (type, disptext, prgcnst) VALUES
     ('FILEPROC', 'CORE Standard Feed', 'CSF'),
     ('FILEPROC', 'QuickBooks Import File', 'QBIF'),
     ('FILEPROC', 'CORE Buy Export', 'CBE'),
-    ('DFRMT', 'MM/dd/yyyy,yyyy-MM-dd,yyyyMMdd', 'MM/dd/yyyy,yyyy-MM-dd,yyyyMMdd'),
-    ('DTFRMT', 'MM/dd/yyyy HH:mm:ss,yyyy-MM-dd HH:mm:ss', 'MM/dd/yyyy HH:mm:ss,yyyy-MM-dd HH:mm:ss'),
-    ('NFRMT', '0,0.00,#,##0', '0,0.00,#,##0'),
-    ('TFRMT', 'HH:mm:ss,hh:mm tt', 'HH:mm:ss,hh:mm tt')
+    ('DFRMT', 'MM/dd/yyyy;yyyy-MM-dd;M/d/yyyy;yyyyMMdd', 'MM/dd/yyyy;yyyy-MM-dd;M/d/yyyy;yyyyMMdd'),
+    ('DTFRMT', 'MM/dd/yyyy HH:mm;yyyy-MM-dd HH:mm:ss;M/d/yyyy h:mm tt', 'MM/dd/yyyy HH:mm;yyyy-MM-dd HH:mm:ss;M/d/yyyy h:mm tt'),
+    ('NFRMT', 'General Number;0;#,##0;0.0;0.00', 'General Number;0;#,##0;0.0;0.00'),
+    ('TFRMT', 'HH:mm;hh:mm tt;HHmm', 'HH:mm;hh:mm tt;HHmm')
 GO
 INSERT INTO tzmap (tzname, stdtime, Eastern, Central, Mountain, Pacific) VALUES
     ('Eastern', 'Eastern', 0, -1, -2, -3),
@@ -325,4 +332,76 @@ INSERT INTO dataproc (paramtype, opt1, opt2) VALUES
     ('Time', '', ''),
     ('Phone', '', ''),
     ('Expression', 'EXP', '')
+GO
+
+-- Report definitions: the tables a report reads (posttime is the base; the others join it),
+-- the parameters of the tree, and the three reports whose queries the program holds.
+INSERT INTO rpttbl (tbln, tbla, disptext, joinparam, seltbl, posttime, station, client, product, respdet, tapesent) VALUES
+    ('posttime', 'pt', 'Logs', '', '', '', 'cmedia,cmarket,cstation', 'cmedia,cclient', 'cmedia,cclient,cproduct', 'ntimeid', ''),
+    ('station', 'stn#', 'Stations', '', '', 'cmedia,cmarket,cstation', '', '', '', '', ''),
+    ('client', 'clnt#', 'Clients', '', '', 'cmedia,cclient', '', '', '', '', ''),
+    ('product', 'prod#', 'Products', '', '', 'cmedia,cclient,cproduct', '', '', '', '', ''),
+    ('respdet', 'rd#', 'Responses', '', '', 'ntimeid', '', '', '', '', ''),
+    ('tapesent', 'ts', 'Tapes Sent', '', '', '', '', '', '', '', '')
+GO
+INSERT INTO rptparam (mapid, disptext, ctrlname, ctrltype, joinparam, qrytbl, tblalis, opts, vartype, tblparam, qrytype, lst) VALUES
+    (1, 'Air Date', 'Header;Default Value;Format;Base Date;Week Of', 'TB;TB;DFRMT;CB;CB', '', '', '', '', 'DATE', 'date', '', ''),
+    (1, 'Broadcast Date', 'Header;Default Value;Format;Base Date;Week Of', 'TB;TB;DFRMT;CB;CB', '', '', '', '', 'DATE', 'bcdate', '', ''),
+    (1, 'Air Time', 'Header;Default Value;Format', 'TB;TB;TFRMT', '', '', '', '', 'TIME', 'milltime', '', ''),
+    (1, 'Client', 'Header;Default Value', 'TB;TB', '', '', '', '', 'CHR', 'cclient', '', ''),
+    (1, 'Station', 'Header;Default Value', 'TB;TB', '', '', '', '', 'CHR', 'cstation', '', ''),
+    (1, 'Program', 'Header;Default Value', 'TB;TB', '', '', '', '', 'CHR', 'cprgname', '', ''),
+    (1, 'Rate', 'Header;Default Value;Format', 'TB;TB;NFRMT', '', '', '', '', 'DBL', 'nbuyrate', '', ''),
+    (1, 'Spots', 'Header;Default Value', 'TB;TB', '', '', '', '', 'SPOT', 'pt.nbuydetid', '', ''),
+    (2, 'Station Name', 'Header;Default Value', 'TB;TB', '', '', '', '', 'CHR', 'cname', '', ''),
+    (3, 'Client Name', 'Header;Default Value', 'TB;TB', '', '', '', '', 'CHR', 'cname', '', ''),
+    (4, 'Product Name', 'Header;Default Value', 'TB;TB', '', '', '', '', 'CHR', 'cname', '', ''),
+    (5, 'Responses', 'Header;Default Value;Format;Response Codes', 'TB;TB;NFRMT;TB', '', '', '', '', 'INT', 'responses', '', ''),
+    (6, 'Sent Date', 'Header;Default Value;Format;Base Date;Week Of', 'TB;TB;DFRMT;CB;CB', '', '', '', '', 'DATE', 'dsent', '', ''),
+    (6, 'Tape Detail', 'Header;Default Value', 'TB;TB', '', '', '', '', 'CHR', 'ctype', '', '')
+GO
+INSERT INTO rpthdr (paramid, hdrval, defval, opt1, opt2, opt3, opt4, opt5, opt6, opt7, opt8, opt9, opt10) VALUES
+    (5, 'Station', '', '', '', '', '', '', '', '', '', '', ''),
+    (9, 'Station Name', '', '', '', '', '', '', '', '', '', '', ''),
+    (11, 'Product', '', '', '', '', '', '', '', '', '', '', ''),
+    (1, 'Date', '', 'MM/dd/yyyy', 'True', 'False', '', '', '', '', '', '', ''),
+    (3, 'Time', '', 'HH:mm', '', '', '', '', '', '', '', '', ''),
+    (7, 'Cost', '', '0.00', '', '', '', '', '', '', '', '', ''),
+    (12, 'Clicks', '0', '0', 'UCLK', '', '', '', '', '', '', '', ''),
+    (12, 'Leads', '0', '0', 'LEAD', '', '', '', '', '', '', '', ''),
+    (12, 'Sales', '0', '0', 'SIGN', '', '', '', '', '', '', '', ''),
+    (14, 'Client', '', '', '', '', '', '', '', '', '', '', ''),
+    (14, 'Product', '', '', '', '', '', '', '', '', '', '', ''),
+    (14, 'Estimate', '', '', '', '', '', '', '', '', '', '', ''),
+    (14, 'Market', '', '', '', '', '', '', '', '', '', '', ''),
+    (14, 'Access', '', '', '', '', '', '', '', '', '', '', ''),
+    (14, 'Tape Code', '', '', '', '', '', '', '', '', '', '', ''),
+    (14, 'Tape Name', '', '', '', '', '', '', '', '', '', '', ''),
+    (14, 'Station', '', '', '', '', '', '', '', '', '', '', ''),
+    (14, 'Length', '', '', '', '', '', '', '', '', '', '', ''),
+    (14, 'Phone', '', '', '', '', '', '', '', '', '', '', ''),
+    (14, 'DNIS', '', '', '', '', '', '', '', '', '', '', ''),
+    (14, 'Telemarketer', '', '', '', '', '', '', '', '', '', '', ''),
+    (14, 'URL', '', '', '', '', '', '', '', '', '', '', ''),
+    (14, 'Sent As', '', '', '', '', '', '', '', '', '', '', ''),
+    (13, 'Sent', '', 'MM/dd/yyyy', 'True', 'False', '', '', '', '', '', '', ''),
+    (4, 'Buyer', '', '', '', '', '', '', '', '', '', '', ''),
+    (4, 'Client', '', '', '', '', '', '', '', '', '', '', ''),
+    (4, 'Product', '', '', '', '', '', '', '', '', '', '', ''),
+    (2, 'Week', '', 'MM/dd/yyyy', 'True', 'True', '', '', '', '', '', '', ''),
+    (5, 'Station', '', '', '', '', '', '', '', '', '', '', ''),
+    (5, 'Station Name', '', '', '', '', '', '', '', '', '', '', ''),
+    (4, 'Length', '', '', '', '', '', '', '', '', '', '', ''),
+    (4, 'Access', '', '', '', '', '', '', '', '', '', '', ''),
+    (4, 'Access Name', '', '', '', '', '', '', '', '', '', '', ''),
+    (7, 'Buy Rate', '', '0.00', '', '', '', '', '', '', '', '', ''),
+    (7, 'Rate', '', '0.00', '', '', '', '', '', '', '', '', ''),
+    (8, 'Spots', '', '', '', '', '', '', '', '', '', '', ''),
+    (4, 'Days', '', '', '', '', '', '', '', '', '', '', ''),
+    (4, 'Time', '', '', '', '', '', '', '', '', '', '', '')
+GO
+INSERT INTO rptdet (rptname, filetype, filename, hdrindx) VALUES
+    ('Sparks DA Data Feed', 'CSV', 'Sparks_{DR|yyyyMMdd}', '1,2,3,4,5,6,7,8,9'),
+    ('Traffic Overview', 'CSV', 'Traffic_Overview_{DR|yyyyMMdd}', '10,11,12,13,14,15,16,17,18,19,20,21,22,23,24'),
+    ('Media Schedule', 'CSV', 'Media_Schedule_{DR|yyyyMMdd}', '25,26,27,28,29,30,31,32,33,34,35,36,37,38')
 GO

@@ -63,3 +63,7 @@ INSERT INTO tapeasgn (nbuyid, cmedia, cmarket, cclient, cproduct, cestimate, cac
     (1, 'TV', 'NY', 'ACME', 'WID', '01', 'A1', 'WABC', 'T100', 'TM1', '800-555-0101', '5550101', 'acme.example/tv', '2026-12-01', '2026-12-31'),
     (2, 'TV', 'LA', 'BETA', 'GAD', '02', 'B1', 'KTLA', 'T200', 'TM2', '800-555-0202', '5550202', 'beta.example/tv', '2026-12-01', '2026-12-31')
 GO
+INSERT INTO tapesent (nbuyid, ctype, dsent) VALUES
+    (1, 'Email', '2026-12-08'),
+    (2, 'FTP', '2026-12-09')
+GO

@@ -1,0 +1,171 @@
+Imports System.Reflection
+Imports Nevron.UI.WinForm.Controls
+
+' The report screen's jobs R1-R5 on the report definitions of src/Database/DAD.sql and the sample rows of stubs/data.
+
+Public Module ReportTests
+    Private Function OpenScreen() As FrmReport
+        Started()
+        Dim Frm = My.MyProject.Forms.FrmReport
+        Frm.Show()
+        Pump()
+        Return Frm
+    End Function
+
+    ' The report's expanders, without the bar's fixed first child.
+    Private Function Expanders(frm As FrmReport) As List(Of NExpander)
+        Return frm.EbSelectParams.Controls.OfType(Of NExpander).ToList()
+    End Function
+
+    ' Clicks a parameter's check box as a user does: the press selects the node, the release ticks it.
+    Private Sub Tick(frm As FrmReport, table As String, parameter As String)
+        frm.TvParams.ExpandAll()
+        Dim Node = frm.TvParams.Nodes.Cast(Of NTreeNode).Single(Function(n) n.Text = table).Nodes.Cast(Of NTreeNode).Single(Function(n) n.Text = parameter)
+        Dim Args As New MouseEventArgs(MouseButtons.Left, 1, Node.Bounds.Left - 8, Node.Bounds.Top + Node.Bounds.Height \ 2, 0)
+        For Each Handler In {"OnMouseDown", "OnMouseUp"}
+            GetType(Control).GetMethod(Handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.TvParams, {Args})
+        Next
+    End Sub
+
+    ' Picks a saved report, adds the week of 12/07/2026 and runs it; gives the lines of the file it wrote.
+    Private Function RunReport(frm As FrmReport, report As String, fileName As String) As String()
+        frm.CboRepName.SelectedIndex = frm.CboRepName.Items.IndexOf(report)
+        frm.CboOptDateRange.Items.Add(#12/7/2026# & "-" & #12/13/2026#)
+        Dim Output = Path.Combine(_DrUserInfo("frmreport_save").ToString, fileName)
+        If File.Exists(Output) Then File.Delete(Output)
+        frm.CmdProcess.PerformClick()
+        Return File.ReadAllLines(Output)
+    End Function
+
+    ''' <summary>R1: the screen opens with the parameter tree, the reports, time zones, formats and the schedule file's rows; Refresh keeps one of each.</summary>
+    Public Sub OpensWithDefinitions()
+        Started()
+        Dim Schedule = _StrProgShareDirectory & "Report_Scheduler.txt"
+        File.WriteAllText(Schedule, "Run,True,100,15,Never,Pending,Weekly,Monday|Friday,,0,0,-1,0,06:00,07:00,/tmp/brilatia/files/report/save/,,," & vbCrLf)
+        Try
+            Dim Frm = OpenScreen()
+            Same("Logs,Stations,Clients,Products,Responses,Tapes Sent", String.Join(",", Frm.TvParams.Nodes.Cast(Of NTreeNode).Select(Function(n) n.Text)), "the tables")
+            Same("Air Date,Air Time,Broadcast Date,Client,Program,Rate,Spots,Station", String.Join(",", Frm.TvParams.Nodes(0).Nodes.Cast(Of NTreeNode).Select(Function(n) n.Text)), "the parameters of Logs")
+            Same(3, Frm.CboRepName.Items.Count, "reports")
+            Same("M/d/yyyy,MM/dd/yyyy,yyyyMMdd,yyyy-MM-dd", String.Join(",", Frm.TsCboDateFrmt.Items.Cast(Of Object)), "date formats, sorted")
+            Frm.TsbRefReport.PerformClick()
+            Same("Central,Eastern,Mountain,Pacific,Station", String.Join(",", Frm.CboTimeZone.Items.Cast(Of Object).Take(4).OrderBy(Function(z) z.ToString)) & "," & Frm.CboTimeZone.Items(4).ToString, "time zones after Refresh, Station last")
+            Same(1, Frm.DgvSchedule.RowCount, "schedule rows after Refresh")
+            Same("Weekly", Frm.DgvSchedule.Rows(0).Cells(6).Value, "the scheduled map")
+            Frm.Close()
+        Finally
+            File.Delete(Schedule)
+        End Try
+    End Sub
+
+    ''' <summary>R2: ticked parameters become expanders, which move, expand, collapse, check and go.</summary>
+    Public Sub ParametersBecomeExpanders()
+        Dim Frm = OpenScreen()
+        Tick(Frm, "Logs", "Air Date")
+        Tick(Frm, "Logs", "Station")
+        Tick(Frm, "Stations", "Station Name")
+        Frm.TsbAdd.PerformClick()
+        Same("Logs-Air Date,Logs-Station,Stations-Station Name", String.Join(",", Expanders(Frm).Select(Function(x) x.Text)), "the expanders, in tick order")
+        Same(ItemCheckState.Unchecked, Frm.TvParams.Nodes(0).Nodes(0).CheckState, "the tree after Add")
+        CType(Expanders(Frm)(1).Controls(0), CheckBox).Checked = True
+        Frm.TsbUp.PerformClick()
+        Same("Logs-Station,Logs-Air Date,Stations-Station Name", String.Join(",", Expanders(Frm).Select(Function(x) x.Text)), "after moving Station up")
+        Frm.TsbDown.PerformClick()
+        Same("Logs-Air Date,Logs-Station,Stations-Station Name", String.Join(",", Expanders(Frm).Select(Function(x) x.Text)), "after moving it down")
+        Frm.TsbExpand.PerformClick()
+        Check(Expanders(Frm).All(Function(x) x.State = ExpanderState.Expanded), "all expanded")
+        Frm.TsbColapse.PerformClick()
+        Check(Expanders(Frm).All(Function(x) x.State = ExpanderState.Collapsed), "all collapsed")
+        Frm.TsbCheck.PerformClick()
+        Frm.TsbRemove.PerformClick()
+        Same(0, Expanders(Frm).Count, "expanders after checking all and removing")
+        Frm.Close()
+    End Sub
+
+    ''' <summary>R3: a saved report and a saved map come back as expanders with their saved values.</summary>
+    Public Sub LoadsSavedReportAndMap()
+        QueryDatabaseData("INSERT INTO rptproc (rptid, mapname, fltrname, filetype, filename, hdrindx, prevdays, cntdays, prevweeks, cntweeks, rsltmax, tz) VALUES (1, 'Sparks Weekly', '', 'CSV', 'Sparks_Weekly', '4,5', '0', '0', '-1', '0', '500', 'Pacific')", _StrDADSQLCon)
+        Dim Frm = OpenScreen()
+        Frm.CboRepName.SelectedIndex = Frm.CboRepName.Items.IndexOf("Sparks DA Data Feed")
+        Same(9, Expanders(Frm).Count, "the report's expanders")
+        Dim DateParam = Expanders(Frm)(3)
+        Same("Logs-Air Date|Date|MM/dd/yyyy|True", DateParam.Text & "|" & DateParam.Controls(2).Text & "|" & DateParam.Controls(6).Text & "|" & CType(DateParam.Controls(8), CheckBox).Checked, "the date parameter")
+        Same("Sparks_{DR|yyyyMMdd}", Frm.TxtExportFilename.Text, "the report's file name")
+        Frm.CboMapName.SelectedIndex = Frm.CboMapName.Items.IndexOf("Sparks Weekly")
+        Same("Logs-Air Date,Logs-Air Time", String.Join(",", Expanders(Frm).Select(Function(x) x.Text)), "the map's expanders")
+        Same("Sparks_Weekly|-1|500|Pacific", Frm.TxtExportFilename.Text & "|" & Frm.NudOptPrevWeeks.Value & "|" & Frm.NudOptMaxRecs.Value & "|" & Frm.CboTimeZone.Text, "the map's settings")
+        Frm.Close()
+    End Sub
+
+    ''' <summary>R4 and R5: a report built from the tree is saved with its map, then run to its file.</summary>
+    Public Sub SavedReportRuns()
+        Dim Frm = OpenScreen()
+        Tick(Frm, "Logs", "Air Date")
+        Tick(Frm, "Logs", "Station")
+        Tick(Frm, "Logs", "Rate")
+        Frm.TsbAdd.PerformClick()
+        Dim Params = Expanders(Frm)
+        CType(Params(0).Controls(8), CheckBox).Checked = True
+        Params(0).Controls(6).Text = "yyyy-MM-dd"
+        Params(2).Controls(2).Text = "Cost"
+        Params(2).Controls(6).Text = "0.00"
+        Frm.CboRepName.Text = "Log Detail"
+        Frm.TxtExportFilename.Text = "LogDetail_"
+        Frm.TxtExportFilename.SelectionStart = Frm.TxtExportFilename.Text.Length
+        Frm.TsCboDateFrmt.SelectedIndex = Frm.TsCboDateFrmt.Items.IndexOf("yyyyMMdd")
+        Frm.CboFileType.Text = "CSV"
+        Frm.CboMapName.Text = "Log Detail Weekly"
+        Frm.CmdSaveProc.PerformClick()
+        Dim Saved = QueryDatabaseData("SELECT hdrindx, filename FROM rptdet WHERE rptname = 'Log Detail'", _StrDADSQLCon).Rows(0)
+        Same("LogDetail_{D|yyyyMMdd}", Saved("filename"), "the saved report, its name stamped from the date menu")
+        Same(Saved("hdrindx").ToString, QueryDatabaseData("SELECT hdrindx FROM rptproc WHERE mapname = 'Log Detail Weekly'", _StrDADSQLCon).Rows(0)(0).ToString, "the map keeps the report's headers")
+        Same("Air Date|yyyy-MM-dd|True", String.Join("|", QueryDatabaseData("SELECT h.hdrval, h.opt1, h.opt2 FROM rpthdr h WHERE h.tblid = " & Saved("hdrindx").ToString.Split(","c)(0), _StrDADSQLCon).Rows(0).ItemArray), "the first header")
+        Check(Frm.CboRepName.Items.Contains("Log Detail"), "the report is listed after the save")
+        Dim Lines = RunReport(Frm, "Log Detail", "LogDetail_" & Format(Now, "yyyyMMdd") & ".csv")
+        Same("Air Date,Station,Cost", Lines(0), "the header")
+        Check(Lines.Contains("""2026-12-10"",KTLA,""210.00"""), "the KTLA log: " & String.Join("|", Lines))
+        Frm.Close()
+    End Sub
+
+    ''' <summary>R5, Sparks DA Data Feed: the week's logs with their click, lead and sale counts; a three-digit time gets its leading zero.</summary>
+    Public Sub SparksDataFeed()
+        QueryDatabaseData("INSERT INTO posttime (nbuydetid, cmedia, cmarket, cclient, cproduct, caccess, cstation, date, bcdate, milltime, nbuyrate) VALUES (2, 'TV', 'LA', 'BETA', 'GAD', 'B1', 'KTLA', '2026-12-09', '2026-12-09', '930', 99)", _StrCORESQLCon)
+        Try
+            Dim Frm = OpenScreen()
+            Dim Lines = RunReport(Frm, "Sparks DA Data Feed", "Sparks_20261207_20261213.csv")
+            Same("Station,Station Name,Product,Date,Time,Cost,Clicks,Leads,Sales", Lines(0), "the header")
+            Check(Lines.Contains("KTLA,KTLA Los Angeles,Gadgets,""12/10/2026"",""13:05"",""210.00"",""7"",""0"",""0"""), "the KTLA log with its clicks: " & String.Join("|", Lines))
+            Check(Lines.Contains("KTLA,KTLA Los Angeles,Gadgets,""12/09/2026"",""09:30"",""99.00"",""0"",""0"",""0"""), "the 9:30 log: " & String.Join("|", Lines))
+            Frm.Close()
+        Finally
+            QueryDatabaseData("DELETE FROM posttime WHERE milltime = '930'", _StrCORESQLCon)
+        End Try
+    End Sub
+
+    ''' <summary>R5, Traffic Overview: the tapes sent in the week, with their assignment and station.</summary>
+    Public Sub TrafficOverview()
+        Dim Frm = OpenScreen()
+        Dim Lines = RunReport(Frm, "Traffic Overview", "Traffic_Overview_20261207_20261213.csv")
+        Same("Client,Product,Estimate,Market,Access,Tape Code,Tape Name,Station,Length,Phone,DNIS,Telemarketer,URL,Sent As,Sent", Lines(0), "the header")
+        Same("BETA,GAD,02,LA,B1,T200,Gadget Launch,KTLA Los Angeles,60,800-555-0202,5550202,TM2,beta.example/tv,FTP,""12/09/2026""", Lines(2), "the KTLA tape, after WABC's by station name")
+        Frm.Close()
+    End Sub
+
+    ''' <summary>R5, Media Schedule: a buy line of the week with its logs' week and the spots of that week (the access name joins on the estimate, which differs here).</summary>
+    Public Sub MediaSchedule()
+        QueryDatabaseData("INSERT INTO posttime (nbuydetid, cmedia, cmarket, cclient, cproduct, cestimate, caccess, cstation, clength, date, bcdate, milltime, nbuyrate) VALUES (2, 'TV', 'LA', 'BETA', 'GAD', 'Q423', 'B1', 'KTLA', '60', '2026-12-16', '2026-12-16', '1300', 210)", _StrCORESQLCon)
+        Try
+            Dim Frm = OpenScreen()
+            Frm.CboRepName.SelectedIndex = Frm.CboRepName.Items.IndexOf("Media Schedule")
+            Frm.CboOptDateRange.Items.Add(#12/14/2026# & "-" & #12/20/2026#)
+            Dim Output = Path.Combine(_DrUserInfo("frmreport_save").ToString, "Media_Schedule_20261214_20261220.csv")
+            Frm.CmdProcess.PerformClick()
+            Dim Lines = File.ReadAllLines(Output)
+            Same("Buyer,Client,Product,Week,Station,Station Name,Length,Access,Access Name,Buy Rate,Rate,Spots,Days,Time", Lines(0), "the header")
+            Same("Lee,Beta Inc,Gadgets,""12/14/2026"",KTLA,KTLA Los Angeles,60,B1,,""210.00"",""210.00"",3,M-F,1300", String.Join("|", Lines.Skip(1)), "the buy line")
+            Frm.Close()
+        Finally
+            QueryDatabaseData("DELETE FROM posttime WHERE cestimate = 'Q423'", _StrCORESQLCon)
+        End Try
+    End Sub
+End Module
