@@ -37,7 +37,7 @@ Partial Public Class FrmReport
                         ' A row is eligible when it is Pending or Working, or when its last-run
                         ' date in cell 4 is before today. Once stamped Complete with today's date,
                         ' it will not run again until tomorrow.
-                        If .Cells(5).Value = "Pending" Or .Cells(5).Value = "Working" Or CDate(.Cells(4).Value) < CDate(StrDateNow) Then
+                        If .Cells(5).Value = "Pending" OrElse .Cells(5).Value = "Working" OrElse CDate(.Cells(4).Value) < CDate(StrDateNow) Then
                             For z = 0 To DgvDaysCell.Items.Count - 1
                                 ' The window times in cells 13 and 14 lose their colon and become
                                 ' numbers in the same form as HHmm. For example, "08:30" becomes
@@ -62,9 +62,9 @@ Partial Public Class FrmReport
                                     ' Pending window messages from the filter and combo changes
                                     ' above are handled before the query is built.
                                     Application.DoEvents()
-                                    BuildQuery()
                                     StrSendType = .Cells(17).Value
                                     StrSendTo = .Cells(18).Value
+                                    BuildQuery()
                                     ' Stamping today's date and "Complete" is what keeps the check
                                     ' on cell 4 from selecting this row again today.
                                     .Cells(4).Value = StrDateNow
@@ -346,9 +346,9 @@ Partial Public Class FrmReport
         Dim InRowCnt As Integer = 0
         Dim NewArray() As String
         For i = 0 To AStrFilters.Length - 1
-            ' Any saved entry that contains the trimmed filter name followed by a comma is
-            ' dropped.
-            If InStr(AStrFilters(i), Trim(TsCboFilter.Text) & ",") = 0 Then
+            ' Any saved entry whose name (the text before its first comma) is the trimmed filter
+            ' name is dropped.
+            If Split(AStrFilters(i), ",")(0) <> Trim(TsCboFilter.Text) Then
                 ReDim Preserve NewArray(InRowCnt)
                 NewArray(InRowCnt) = AStrFilters(i)
                 InRowCnt += 1
@@ -468,8 +468,8 @@ Partial Public Class FrmReport
                 StrTable = "c" & LCase(TsCboParameters.Text.ToString)
         End Select
         TsCboSelections.Items.Clear()
-        ' Backticks in the column name are doubled so the name stays inside its quoted identifier.
-        StrQuery = "SELECT DISTINCT pt.`" & Replace(StrTable, "`", "``") & "` FROM posttime AS pt"
+        ' A "]" in the column name is doubled so the name stays inside its quoted identifier.
+        StrQuery = "SELECT DISTINCT pt.[" & Replace(StrTable, "]", "]]") & "] FROM posttime AS pt"
         Dim dtQuery As DataTable = QueryDatabaseData(StrQuery, _StrCORESQLCon, "SELECT", Nothing)
         ' The old choices are already cleared, but the list is only shown when the query returns
         ' rows.
@@ -500,7 +500,7 @@ Partial Public Class FrmReport
                 StrTable = "c" & LCase(TsCboParameters.Text.ToString)
         End Select
         TsCboSelections.Items.Clear()
-        StrQuery = "SELECT DISTINCT pt.`" & Replace(StrTable, "`", "``") & "` FROM posttime AS pt"
+        StrQuery = "SELECT DISTINCT pt.[" & Replace(StrTable, "]", "]]") & "] FROM posttime AS pt"
         Dim dtQuery As DataTable = QueryDatabaseData(StrQuery, _StrCORESQLCon, "SELECT", Nothing)
         If dtQuery.Rows.Count <> 0 Then
             For i = 0 To dtQuery.Rows.Count - 1

@@ -217,9 +217,9 @@ Partial Public Class FrmReport
         If DgvQryFltrs.RowCount <> 0 And StrFilter <> "" Then
             If IsNothing(AStrFilters) = False Then
                 For ICnt = 0 To AStrFilters.Length - 1
-                    ' The first stored line that contains the name followed by a comma is
+                    ' The first stored line whose name (the text before its first comma) matches is
                     ' replaced.
-                    If InStr(AStrFilters(ICnt), StrFilter & ",") <> 0 Then
+                    If Split(AStrFilters(ICnt), ",")(0) = StrFilter Then
                         IArray = ICnt
                         Exit For
                     End If

@@ -233,6 +233,7 @@ Partial Public Class FrmReport
         For y = 0 To DgvQryFltrs.RowCount - 1
             StrCond = StrTblAls & "c" & LCase(DgvQryFltrs.Rows(y).Cells(0).Value.ToString)
             If Trim(LCase(DgvQryFltrs.Rows(y).Cells(0).Value.ToString)) = "source" Then StrCond = StrTblAls & LCase(DgvQryFltrs.Rows(y).Cells(0).Value.ToString)
+            If Trim(DgvQryFltrs.Rows(y).Cells(0).Value.ToString) = "Tape Code" Then StrCond = StrTblAls & "tape"
             StrVal = StrCond
             If InStr(DgvQryFltrs.Rows(y).Cells(1).Value, "Contains") <> 0 Then
                 StrCond = "CHARINDEX" & "('" & Replace(Trim(DgvQryFltrs.Rows(y).Cells(2).Value.ToString), "'", "''") & "'," & StrVal & ") <> 0"
@@ -291,6 +292,7 @@ Partial Public Class FrmReport
         StrQuery &= " AND " & StrWhere1
 
         If StrWhere2 <> "" And StrQuery <> "" Then
+            If StrWhere1 <> "" Then StrQuery &= " AND "
             StrQuery &= StrWhere2
             If InStrRev(StrQuery, ")") <> Len(StrQuery) Then StrQuery &= ")"
         ElseIf StrWhere2 <> "" Then

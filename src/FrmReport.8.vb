@@ -519,11 +519,18 @@ Partial Public Class FrmReport
 
             FileClose(ofile)
             If StrSendType = "E-Mail" Then SendEMail("ZenbeTor Report is attached for date range " & AStrDateRange(0, 0) & "-" & AStrDateRange(1, 0), StrSendTo, StrFileName)
+            ' Send To holds port;server;folder;user;password, in the order of UploadFTPFiles' parameters.
+            If StrSendType = "FTP\SFTP" Then
+                Dim AStrFtp() As String = Split(StrSendTo, ";")
+                UploadFTPFiles(StrFileName, StrFullPath, AStrFtp(0), AStrFtp(1), AStrFtp(2), AStrFtp(3), AStrFtp(4))
+            End If
 
             UpdateStatus("", 0, 0)
         Else
             UpdateStatus("Process Failed", 0, 0)
         End If
+        ' A send is made once: a later run sends only when its schedule row says so again.
+        StrSendType = ""
     End Sub
 
 End Class

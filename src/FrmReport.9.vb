@@ -220,8 +220,9 @@ Partial Public Class FrmReport
         For Idx = 0 To AStrDispName.GetUpperBound(0)
             If AStrDispName(Idx) = sender.Text Then
                 ' The token goes in at the caret. With "report_.csv" and the caret at 7, inserting
-                ' "{D|X}" gives "report_{D|X}.csv".
-                TxtExportFilename.Text = TxtExportFilename.Text.Insert(TxtExportFilename.SelectionStart, "{D|" & AStrConstName(Idx) & "}")
+                ' "{D|X}" gives "report_{D|X}.csv"; the date range and date-time boxes insert {DR|X}
+                ' and {DT|X}.
+                TxtExportFilename.Text = TxtExportFilename.Text.Insert(TxtExportFilename.SelectionStart, "{" & If(sender Is TsCboDateRangeFrmt, "DR", If(sender Is TsCboDatetimeFrmt, "DT", "D")) & "|" & AStrConstName(Idx) & "}")
                 Exit For
             End If
         Next

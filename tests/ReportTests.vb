@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports Nevron.UI.WinForm.Controls
 
-' The report screen's jobs R1-R5 on the report definitions of src/Database/DAD.sql and the sample rows of stubs/data.
+' The report screen's jobs R1-R8 on the report definitions of src/Database/DAD.sql and the sample rows of stubs/data.
 
 Public Module ReportTests
     Private Function OpenScreen() As FrmReport
@@ -167,5 +167,153 @@ Public Module ReportTests
         Finally
             QueryDatabaseData("DELETE FROM posttime WHERE cestimate = 'Q423'", _StrCORESQLCon)
         End Try
+    End Sub
+
+    ' Adds a filter row through the filter bar, as a user picks a parameter, an expression and a value.
+    Private Sub AddFilter(frm As FrmReport, parameter As String, expression As String, value As String)
+        frm.TsCboParameters.SelectedIndex = frm.TsCboParameters.Items.IndexOf(parameter)
+        frm.TsCboExpression.Text = expression
+        frm.TsTxtValue.Text = value
+        frm.TsCboSelections.Text = value
+        frm.TsbAddFilter.PerformClick()
+    End Sub
+
+    ''' <summary>R6: a parameter's value list, filters added, imported, saved by name, loaded back and deleted by name alone.</summary>
+    Public Sub FiltersAreSavedLoadedAndDeleted()
+        Started()
+        Dim Filters = _StrProgShareDirectory & "Report_Filters.txt"
+        If File.Exists(Filters) Then File.Delete(Filters)
+        Dim Frm = OpenScreen()
+        Frm.TsCboParameters.SelectedIndex = Frm.TsCboParameters.Items.IndexOf("Station")
+        Check(Frm.TsCboSelections.Items.Contains("KTLA"), "the stations of the logs in the value list")
+        AddFilter(Frm, "Station", "(=) Equal To", "KTLA")
+        Frm.TsCboFilter.Text = "West"
+        Frm.TsbSave.PerformClick()
+        Frm.TsCboFilter.Text = "NorthWest"
+        Frm.TsbSave.PerformClick()
+        File.WriteAllText(Path.Combine(_DrUserInfo("frmreport_open").ToString, "stations.txt"), "KTLA" & vbCrLf)
+        Dim Dialog As New FileAnswer("stations.txt")
+        Frm.TsbImport.PerformClick()
+        Same("Station|(=) Equal To|stations.txt", Frm.DgvQryFltrs.Rows(1).Cells(0).Value & "|" & Frm.DgvQryFltrs.Rows(1).Cells(1).Value & "|" & Path.GetFileName(Frm.DgvQryFltrs.Rows(1).Cells(2).Value.ToString), "the imported list")
+        Dim Append As New MessageAnswer(DialogResult.Yes)
+        Frm.TsCboFilter.Text = "West"
+        Same("Apped Filters to list?", Append.Text, "picking a saved filter over the rows asks")
+        Frm.TsbDelete.PerformClick()
+        Same("NorthWest,Station,(=) Equal To,KTLA", String.Join("|", File.ReadAllLines(Filters)), "the filter file after deleting West")
+        Frm.Close()
+        Frm = OpenScreen()
+        Frm.TsCboFilter.SelectedIndex = Frm.TsCboFilter.Items.IndexOf("NorthWest")
+        Same("Station|(=) Equal To|KTLA", Frm.DgvQryFltrs.Rows(0).Cells(0).Value & "|" & Frm.DgvQryFltrs.Rows(0).Cells(1).Value & "|" & Frm.DgvQryFltrs.Rows(0).Cells(2).Value, "the loaded filter")
+        Frm.Close()
+        File.Delete(Filters)
+    End Sub
+
+    ''' <summary>R6: a run keeps the logs that pass every filter: one value of a column, any of several values of another, a tape code.</summary>
+    Public Sub FilteredReportKeepsMatchingLogs()
+        Dim Frm = OpenScreen()
+        Frm.CboRepName.SelectedIndex = Frm.CboRepName.Items.IndexOf("Sparks DA Data Feed")
+        AddFilter(Frm, "Client", "(=) Equal To", "BETA")
+        AddFilter(Frm, "Station", "(=) Equal To", "KTLA")
+        AddFilter(Frm, "Station", "(=) Equal To", "WABC")
+        AddFilter(Frm, "Tape Code", "(=) Equal To", "T200")
+        Dim Lines = RunReport(Frm, "Sparks DA Data Feed", "Sparks_20261207_20261213.csv")
+        Same(2, Lines.Length, "the header and the one BETA log of the week: " & String.Join("|", Lines))
+        Check(Lines(1).StartsWith("KTLA,"), "the KTLA log: " & Lines(1))
+        Frm.Close()
+    End Sub
+
+    ''' <summary>The date stamp menus insert their own token: the date range box {DR|...}.</summary>
+    Public Sub DateRangeStampInFileName()
+        Dim Frm = OpenScreen()
+        Frm.TxtExportFilename.Text = "Weekly_"
+        Frm.TxtExportFilename.SelectionStart = 7
+        Frm.TsCboDateRangeFrmt.SelectedIndex = Frm.TsCboDateRangeFrmt.Items.IndexOf("yyyyMMdd")
+        Same("Weekly_{DR|yyyyMMdd}", Frm.TxtExportFilename.Text, "the file name")
+        Frm.Close()
+    End Sub
+
+    ' A schedule row for the map Weekly Feed over the week of 12/07/2026, run any time today, that sends as it is told.
+    Private Function AddScheduleRow(frm As FrmReport, sendType As String, sendTo As String) As DataGridViewRow
+        frm.CboMapName.SelectedIndex = frm.CboMapName.Items.IndexOf("Weekly Feed")
+        frm.CboOptDateRange.Items.Clear()
+        frm.CboOptDateRange.Items.Add(#12/7/2026# & "-" & #12/13/2026#)
+        frm.TxtSaveDirectory.Text = _DrUserInfo("frmreport_save").ToString
+        For i = 0 To frm.ClstDays.Items.Count - 1
+            frm.ClstDays.SetItemChecked(i, frm.ClstDays.Items(i).ToString = Now.DayOfWeek.ToString)
+        Next
+        frm.TxtStartTime.Text = "0000"
+        frm.TxtEndTime.Text = "2359"
+        frm.NTabControl1.SelectedTab = frm.NTabPage2
+        Pump()
+        frm.CmdAddSchd.PerformClick()
+        Dim Row = frm.DgvSchedule.Rows(frm.DgvSchedule.RowCount - 1)
+        Row.Cells(17).Value = sendType
+        Row.Cells(18).Value = sendTo
+        Return Row
+    End Function
+
+    Private Function ScheduleScreen() As FrmReport
+        QueryDatabaseData("DELETE FROM rptproc WHERE mapname = 'Weekly Feed'", _StrDADSQLCon)
+        QueryDatabaseData("INSERT INTO rptproc (rptid, mapname, fltrname, filetype, filename, hdrindx, prevdays, cntdays, prevweeks, cntweeks, rsltmax, tz) VALUES (1, 'Weekly Feed', '', 'CSV', 'Weekly_{DR|yyyyMMdd}', '1,4,6', '0', '0', '0', '0', '100', 'Eastern')", _StrDADSQLCon)
+        Dim Frm = OpenScreen()
+        If File.Exists(Weekly) Then File.Delete(Weekly)
+        Return Frm
+    End Function
+
+    Private ReadOnly Property Weekly As String
+        Get
+            Return Path.Combine(_DrUserInfo("frmreport_save").ToString, "Weekly_20261207_20261213.csv")
+        End Get
+    End Property
+
+    ''' <summary>R7 and R8: a schedule row runs from its Run button, a due row runs on the timer and mails its file through Outlook, and closing keeps the rows.</summary>
+    Public Sub ScheduleRunsAndMails()
+        Dim Outlook = "/tmp/brilatia/outlook-report"
+        Environment.SetEnvironmentVariable("OUTLOOK_STANDIN", Outlook)
+        If Directory.Exists(Outlook) Then Directory.Delete(Outlook, True)
+        Dim Frm = ScheduleScreen()
+        Dim ByHand = AddScheduleRow(Frm, "", "")
+        GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Frm.DgvSchedule, {New DataGridViewCellEventArgs(0, ByHand.Index)})
+        Same("Complete", ByHand.Cells(5).Value, "the row run by hand")
+        Same("Station,Date,Cost", File.ReadAllLines(Weekly)(0), "its report")
+        File.Delete(Weekly)
+        ByHand.Cells(1).Value = False
+        Dim Timed = AddScheduleRow(Frm, "E-Mail", "traffic@client.example")
+        Timed.Cells(3).Value = "0"
+        Frm.ChkRunActive.Checked = True
+        Dim Until = Now.AddSeconds(10)
+        Do While Timed.Cells(5).Value.ToString <> "Complete" AndAlso Now < Until
+            Pump(100)
+        Loop
+        Frm.ChkRunActive.Checked = False
+        Same("Complete|" & Format(Now, "yyyy-MM-dd"), Timed.Cells(5).Value & "|" & Timed.Cells(4).Value, "the row the timer ran")
+        Check(File.Exists(Weekly), "its report")
+        Frm.NTabControl1.SelectedTab = Frm.NTabPage1
+        Pump()
+        Frm.CmdProcess.PerformClick() ' a run by hand afterwards sends nothing
+        Dim Mail = File.ReadAllText(Directory.GetFiles(Path.Combine(Outlook, "outbox"), "*.txt").Single())
+        Check(Mail.Contains("To: traffic@client.example") AndAlso Mail.Contains("Subject: ZenbeTor Report") AndAlso Mail.Contains("Attachment: " & Weekly) AndAlso Mail.Contains("for date range 2026-12-07-2026-12-13"), "the mail: " & Mail)
+        Frm.Close()
+        Frm = OpenScreen()
+        Same(2, Frm.DgvSchedule.RowCount, "the rows kept in the schedule file")
+        Frm.DgvSchedule.Rows.Clear()
+        Frm.Close()
+    End Sub
+
+    ''' <summary>R8: a row's report goes to the SFTP server (a port above 22) and to the FTP server (22 or below).</summary>
+    Public Sub ScheduleSendsByFtpAndSftp()
+        Dim Frm = ScheduleScreen()
+        Dim Sftp = "/home/brilatia/Weekly_20261207_20261213.csv"
+        Dim Ftp = "/tmp/brilatia/ftp/upload/Weekly_20261207_20261213.csv"
+        If File.Exists(Sftp) Then File.Delete(Sftp)
+        If File.Exists(Ftp) Then File.Delete(Ftp)
+        For Each SendTo In {"2222;127.0.0.1;/home/brilatia/;brilatia;brilatia", "21;127.0.0.1;/upload/;brilatia;brilatia"}
+            Dim Row = AddScheduleRow(Frm, "FTP\SFTP", SendTo)
+            GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Frm.DgvSchedule, {New DataGridViewCellEventArgs(0, Row.Index)})
+        Next
+        Same(File.ReadAllText(Weekly), File.ReadAllText(Sftp), "the file on the SFTP server")
+        Same(File.ReadAllText(Weekly), File.ReadAllText(Ftp), "the file on the FTP server")
+        Frm.DgvSchedule.Rows.Clear()
+        Frm.Close()
     End Sub
 End Module
