@@ -252,6 +252,11 @@ Public Module ReportTests
         Return Row
     End Function
 
+    ' Presses a schedule row's Run button.
+    Private Sub PressRun(frm As FrmReport, row As DataGridViewRow)
+        GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.DgvSchedule, {New DataGridViewCellEventArgs(0, row.Index)})
+    End Sub
+
     Private Function ScheduleScreen() As FrmReport
         QueryDatabaseData("DELETE FROM rptproc WHERE mapname = 'Weekly Feed'", _StrDADSQLCon)
         QueryDatabaseData("INSERT INTO rptproc (rptid, mapname, fltrname, filetype, filename, hdrindx, prevdays, cntdays, prevweeks, cntweeks, rsltmax, tz) VALUES (1, 'Weekly Feed', '', 'CSV', 'Weekly_{DR|yyyyMMdd}', '1,4,6', '0', '0', '0', '0', '100', 'Eastern')", _StrDADSQLCon)
@@ -273,7 +278,7 @@ Public Module ReportTests
         If Directory.Exists(Outlook) Then Directory.Delete(Outlook, True)
         Dim Frm = ScheduleScreen()
         Dim ByHand = AddScheduleRow(Frm, "", "")
-        GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Frm.DgvSchedule, {New DataGridViewCellEventArgs(0, ByHand.Index)})
+        PressRun(Frm, ByHand)
         Same("Complete", ByHand.Cells(5).Value, "the row run by hand")
         Same("Station,Date,Cost", File.ReadAllLines(Weekly)(0), "its report")
         File.Delete(Weekly)
@@ -309,7 +314,7 @@ Public Module ReportTests
         If File.Exists(Ftp) Then File.Delete(Ftp)
         For Each SendTo In {"2222;127.0.0.1;/home/brilatia/;brilatia;brilatia", "21;127.0.0.1;/upload/;brilatia;brilatia"}
             Dim Row = AddScheduleRow(Frm, "FTP\SFTP", SendTo)
-            GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Frm.DgvSchedule, {New DataGridViewCellEventArgs(0, Row.Index)})
+            PressRun(Frm, Row)
         Next
         Same(File.ReadAllText(Weekly), File.ReadAllText(Sftp), "the file on the SFTP server")
         Same(File.ReadAllText(Weekly), File.ReadAllText(Ftp), "the file on the FTP server")
