@@ -13,6 +13,8 @@ Public Module ExtrasTests
         Main.TsmCalulator.PerformClick()
         Same(Shown, Main.Calc.Visible, "after two clicks")
         If Not Main.Calc.Visible Then Main.TsmCalulator.PerformClick()
+        Dim Face = Main.Calc.RectangleToScreen(Main.Calc.ClientRectangle)
+        Check(Main.Calc.Controls.Find("Key=", True).Concat(Main.Calc.Controls.Find("Key+", True)).All(Function(k) Face.Contains(k.RectangleToScreen(k.ClientRectangle))), "the keys inside the calculator")
         For Each Key In "12+30*2="
             CType(Main.Calc.Controls.Find("Key" & Key, True)(0), Button).PerformClick()
         Next

@@ -24,6 +24,7 @@ Public Module FileTests
     Public Sub OpensWithProcessesAndFiles()
         Dim Frm = OpenScreen()
         Same(15, Frm.CboProcType.Items.Count, "processes")
+        Check(Frm.NTabPage1.RectangleToScreen(Frm.NTabPage1.ClientRectangle).Contains(Frm.CmdProcess.RectangleToScreen(Frm.CmdProcess.ClientRectangle)), "the Process button inside its tab page")
         Same(_DrUserInfo("frmfile_open").ToString, Frm.FswFileList.Path, "the watched folder")
         Same("calls.csv,notes.txt", Listed(Frm), "files of the open folder")
         Frm.TsbRefresh.PerformClick()

@@ -74,6 +74,7 @@ Public Module ReportTests
         Same("Logs-Air Date,Logs-Station,Stations-Station Name", String.Join(",", Expanders(Frm).Select(Function(x) x.Text)), "after moving it down")
         Frm.TsbExpand.PerformClick()
         Check(Expanders(Frm).All(Function(x) x.State = ExpanderState.Expanded), "all expanded")
+        Check(Expanders(Frm).Skip(1).Zip(Expanders(Frm), Function(x, above) x.Top >= above.Bottom).All(Function(b) b), "expanded expanders one below another")
         Frm.TsbColapse.PerformClick()
         Check(Expanders(Frm).All(Function(x) x.State = ExpanderState.Collapsed), "all collapsed")
         Frm.TsbCheck.PerformClick()

@@ -172,15 +172,9 @@ Namespace Nevron.UI.WinForm.Controls
                 Alignment = CType(CInt(value), TabAlignment)
             End Set
         End Property
-        ''' <summary>The space around the pages, as a WinForms Padding.</summary>
+        ''' <summary>Nevron's inset of the pages; kept apart from WinForms' padding around each tab's text,
+        ''' which stays at its default so that the tab headers keep their usual height.</summary>
         Public Shadows Property Padding As Padding
-            Get
-                Return New Padding(MyBase.Padding.X, MyBase.Padding.Y, MyBase.Padding.X, MyBase.Padding.Y)
-            End Get
-            Set(value As Padding)
-                MyBase.Padding = New Point(value.Left, value.Top)
-            End Set
-        End Property
     End Class
 
     ''' <summary>A list item with a text and a check mark.</summary>
@@ -545,6 +539,8 @@ Namespace Nevron.UI.WinForm.Controls
                 If value = ExpState Then Return
                 ExpState = value
                 MyBase.SetBoundsCore(Left, Top, Width, If(value = ExpanderState.Expanded, FullHeight, HeaderHeight), BoundsSpecified.Height)
+                ' The bar places its expanders again at once, as Nevron's explorer bar does.
+                If Parent IsNot Nothing Then Parent.PerformLayout()
                 RaiseEvent StateChanged(Me, EventArgs.Empty)
             End Set
         End Property

@@ -13,6 +13,9 @@ Namespace Nevron.UI.WinForm.Controls
 
         Public Sub New()
             Dim Grid As New TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = 4, .RowCount = 5}
+            ' Even shares of the control, so that every key lies inside it.
+            For I = 1 To 4 : Grid.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 25)) : Next
+            For I = 1 To 5 : Grid.RowStyles.Add(New RowStyle(SizeType.Percent, 20)) : Next
             For Each Key In "C,/,*,-,7,8,9,+,4,5,6,.,1,2,3,=,0".Split(","c)
                 Dim B As New Button With {.Text = Key, .Dock = DockStyle.Fill, .Name = "Key" & Key}
                 AddHandler B.Click, Sub(s, e) Press(CType(s, Button).Text)
