@@ -19,7 +19,6 @@ Public Class FrmDatabase
         SetFormLoc(Me)
         InitControls()
 
-        AddHandler TslOpenDir.Click, AddressOf TslDir_Click
         AddHandler TslSaveDir.Click, AddressOf TslDir_Click
         AddHandler TsCboParameters.LostFocus, AddressOf TsCboParameters_ValueChanged
         AddHandler TsCboParameters.SelectedIndexChanged, AddressOf TsCboParameters_ValueChanged

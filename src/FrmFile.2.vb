@@ -15,7 +15,6 @@ Partial Public Class FrmFile
         InitControls()
         ' Open and save share one handler, so anything that differs between the two has to be
         ' worked out from sender.
-        AddHandler TslOpenDir.Click, AddressOf TslDir_Click
         AddHandler TslSaveDir.Click, AddressOf TslDir_Click
         ' All four watcher events go to one handler. Renamed passes RenamedEventArgs, which
         ' derives from FileSystemEventArgs, so one signature fits them all. A single save to disk

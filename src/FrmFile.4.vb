@@ -33,7 +33,7 @@ Partial Public Class FrmFile
         FileName = "D:\Processing\UpdateLogs_" & CurrentDateTime & ".csv"
 
         strEventDate = ModFunc.GetDateRange(CboOptDateRange)
-        If IsNothing(strEventDate(1, 0)) Then
+        If IsNothing(strEventDate) OrElse IsNothing(strEventDate(1, 0)) Then
             MsgBox("No date ranges are selected.", MsgBoxStyle.Information, "GARDEZO Information Message")
         Else
             StrSQl = "SELECT ntimeid,date,bcdate,cstation,cprgname,'time' = CAST(milltime AS int) FROM posttime WHERE cprgname = '' " &

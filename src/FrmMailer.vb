@@ -43,7 +43,6 @@ Public Class FrmMailer
         AddHandler TsmStationName.Click, AddressOf InsertFieldStamp
         AddHandler TsmStationCode.Click, AddressOf InsertFieldStamp
         AddHandler TsmWeekOf.Click, AddressOf InsertFieldStamp
-        AddHandler TslOpenDir.Click, AddressOf TslDir_Click
         AddHandler TslSaveDir.Click, AddressOf TslDir_Click
 
 

@@ -93,7 +93,7 @@ Public Class FrmMain
                     StrFrm = "frm" & LCase(Trim(CboInterfaces.Items(counter).Text))
 
                     For FrmIndex = 0 To FcolOpenForms.Count - 1
-                        If FcolOpenForms(FrmIndex).Name = StrFrm Then
+                        If LCase(FcolOpenForms(FrmIndex).Name) = StrFrm Then
                             If MsgBox(CStr(Trim(CboInterfaces.Text)) & " Interface is open is open Close the interface", MsgBoxStyle.YesNo, "GARDEZO Information Message") = MsgBoxResult.Yes Then
                                 FcolOpenForms(FrmIndex).Close()
                                 Exit For

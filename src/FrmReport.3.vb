@@ -14,7 +14,6 @@ Partial Public Class FrmReport
         ModSubs.SetFormLoc(Me)
 
         ' One handler serves both directory labels, so it has to tell them apart by sender.
-        AddHandler TslOpenDir.Click, AddressOf TslDir_Click
         AddHandler TslSaveDir.Click, AddressOf TslDir_Click
         AddHandler TxtExportFilename.MouseHover, AddressOf TextBoxMouseHover
 

@@ -74,7 +74,6 @@ Partial Public Class FrmStations
         AddHandler TsCboFilter.SelectedIndexChanged, AddressOf TsCboFilter_ValueChanged
 
         ' Both labels share one click handler, which has to tell them apart by sender.
-        AddHandler TslOpenDir.Click, AddressOf TslDir_Click
         AddHandler TslSaveDir.Click, AddressOf TslDir_Click
 
         '   Station Logo

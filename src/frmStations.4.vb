@@ -333,6 +333,7 @@ Partial Public Class FrmStations
         Next
         'Load Station logo directory drop down
         Dim FileInfo = FileIO.FileSystem.GetFiles(StrLogoDir)
+        CboStnLogo.Items.Clear()
         For X As Integer = 0 To FileInfo.Count - 1
             CboStnLogo.Items.Add(FileInfo(X).ToString)
         Next

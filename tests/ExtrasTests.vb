@@ -60,6 +60,8 @@ Public Module ExtrasTests
                 Dim Label = CType(Screen.GetType().GetProperty(Link, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(Screen), ToolStripStatusLabel)
                 Label.PerformClick()
                 Check(WindowAppears("Explorer stand-in - " & Label.Text), Screen.Name & "." & Link & " opens " & Label.Text)
+                Pump(2000)
+                Same("1", Run("pgrep", "-fc explorer.exe"), Screen.Name & "." & Link & ": Explorers started by one click")
                 EndStandIns()
             Next
             Screen.Close()

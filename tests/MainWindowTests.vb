@@ -66,12 +66,20 @@ Public Module MainWindowTests
         Same("40,30,0", Row("frmfile_loc"), "frmfile_loc")
         Same("/tmp/brilatia/files/main/open/", Row("frmmain_open"), "another interface's folder")
 
+        ' All offers to close an open screen first, so that its close does not overwrite the new position.
+        Main.TsmFile.PerformClick()
+        Pump()
+        Dim Screen = My.MyProject.Forms.FrmFile
+        Screen.Location = New Point(300, 200)
         Main.CboInterfaces.SelectedIndex = 0
         Directory.CreateDirectory("/tmp/brilatia/files/out/")
         Main.TxtSaveDirectory.Text = "/tmp/brilatia/files/out/"
-        Done = New MessageAnswer(DialogResult.OK)
+        Dim CloseIt As New MessageAnswer(DialogResult.Yes)
+        Done = New MessageAnswer(DialogResult.Yes)
         Main.CmdSave.PerformClick()
+        Check(Screen.IsDisposed, "the open File screen closed")
         Row = QueryDatabaseData("SELECT * FROM _user", _StrDADSQLCon).Rows(0)
+        Same("40,30,0", Row("frmfile_loc"), "frmfile_loc after All")
         For Each Name In {"buyer", "campaign", "data", "database", "file", "report", "viewer", "mailer", "stations"}
             Same("/tmp/brilatia/files/out/", Row("frm" & Name & "_save"), "frm" & Name & "_save after All")
         Next

@@ -9,7 +9,7 @@ Module Runner
     <STAThread>
     Function Main(args As String()) As Integer
         ' The program started as a child process reads the same settings as these tests.
-        File.Copy(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile, Path.Combine(Home, "BRILATIA.exe.config"), True)
+        File.Copy(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile, Path.Combine(Home, "ZenbeTor Interface.exe.config"), True)
         Dim Passed = 0, Failed = 0
         For Each T In GetType(Runner).Assembly.GetTypes().Where(Function(x) x.Name.EndsWith("Tests")).OrderBy(Function(x) x.Name)
             For Each M In T.GetMethods(BindingFlags.Public Or BindingFlags.Static Or BindingFlags.DeclaredOnly)
@@ -102,7 +102,7 @@ Public Class MessageAnswer
 
     Private Sub Tick_Tick(sender As Object, e As EventArgs) Handles Tick.Tick
         For Each F As Form In Application.OpenForms
-            If F.GetType().Name <> "MessageBoxForm" OrElse Not F.Visible Then Continue For
+            If F.GetType().Name <> "MessageBoxForm" OrElse Not F.Visible OrElse F.DialogResult <> DialogResult.None Then Continue For
             Tick.Stop()
             Caption = F.Text
             Text = CStr(F.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(F))

@@ -4,9 +4,9 @@ Imports Nevron.UI.WinForm.Controls
 Public Module StartTests
     ''' <summary>M2: with the database down (its port closed), the start shows the not-authorized message and the program ends.</summary>
     Public Sub UnknownUserIsRefusedAndProgramEnds()
-        Dim Config = Path.Combine(Home, "BRILATIA.exe.config")
+        Dim Config = Path.Combine(Home, "ZenbeTor Interface.exe.config")
         File.WriteAllText(Config, File.ReadAllText(Config).Replace("127.0.0.1,14330", "127.0.0.1,9"))
-        Dim Prog = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Home, "BRILATIA.exe") & """") With {.UseShellExecute = False})
+        Dim Prog = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Home, "ZenbeTor Interface.exe") & """") With {.UseShellExecute = False})
         Dim Window = ""
         For Try1 = 1 To 120
             Window = Run("xdotool", "search --name ""GARDEZO Information Message""")

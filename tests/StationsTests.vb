@@ -200,6 +200,8 @@ Public Module StationsTests
         Check(Frm.CboStnLogo.Text.EndsWith("wide.png"), "the logo picked: " & Frm.CboStnLogo.Text)
         Frm.TsmCopy.PerformClick()
         Check(Clipboard.ContainsImage(), "the logo on the clipboard")
+        Frm.TsmSave.PerformClick()
+        Same(Directory.GetFiles("/fileserver.example/stnlogo").Length, Frm.CboStnLogo.Items.Count, "logos listed after a Save")
         CloseScreen(Frm)
     End Sub
 End Module
