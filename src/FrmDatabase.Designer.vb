@@ -469,7 +469,7 @@ Partial Class FrmDatabase
         Me.TsCboParameters.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
         Me.TsCboParameters.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
         Me.TsCboParameters.Font = New System.Drawing.Font("Verdana", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TsCboParameters.Items.AddRange(New Object() {"Access", "Client", "Estimate", "File", "Market", "Product", "Source ", "Spot Type", "Station", "Tape Code", "Tape Name"})
+        Me.TsCboParameters.Items.AddRange(New Object() {"Access", "Client", "Estimate", "File", "Market", "Product", "Source", "Spot Type", "Station", "Tape Code", "Tape Name"})
         Me.TsCboParameters.Name = "TsCboParameters"
         Me.TsCboParameters.Size = New System.Drawing.Size(225, 31)
         Me.TsCboParameters.Sorted = True

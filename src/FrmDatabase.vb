@@ -99,7 +99,7 @@ Public Class FrmDatabase
         ' Mono raises this event again for the moddate value set below; that change is not an edit.
         If DgvTblData.Columns(e.ColumnIndex).Name = "moddate" Then Exit Sub
         If TsCboTbls.Text = "Model Definition" And e.ColumnIndex <> 0 Then
-            If DgvTblData.Rows(e.RowIndex).Cells(e.ColumnIndex).GetType().ToString() = "System.Windows.Forms.DataGridViewComboBoxCell" And DgvTblData.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = "*Add New Value*" Then
+            If DgvTblData.Rows(e.RowIndex).Cells(e.ColumnIndex).GetType().ToString() = "System.Windows.Forms.DataGridViewComboBoxCell" AndAlso DgvTblData.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = "*Add New Value*" Then
                 Dim StrNewVal As String = InputBox("Enter the value to be added")
                 If StrNewVal <> "" Then
                     Dim CboCell As New DataGridViewComboBoxCell
@@ -164,13 +164,15 @@ Public Class FrmDatabase
             If DgvQryFltrs.Rows(i).Cells(0).Value.ToString <> "File" Then
                 Select Case DgvQryFltrs.Rows(i).Cells(0).Value.ToString
                     Case "Tape Code"
-                        StrColName = "tape"
+                        StrColName = "pt.tape"
                     Case "Tape Name"
-                        StrColName = "name" : BolIncTapeDet = True
+                        StrColName = "td.name" : BolIncTapeDet = True
                     Case "Source"
-                        StrColName = "source"
+                        StrColName = "pt.source"
+                    Case "Spot Type"
+                        StrColName = "pt.cspotcode"
                     Case Else
-                        StrColName = "c" + LCase(DgvQryFltrs.Rows(i).Cells(0).Value.ToString)
+                        StrColName = "pt.c" + LCase(DgvQryFltrs.Rows(i).Cells(0).Value.ToString)
                 End Select
                 StrCurCompare = StrColName
                 If InStr(DgvQryFltrs.Rows(i).Cells(1).Value, "Contains") <> 0 Then
@@ -256,6 +258,8 @@ Public Class FrmDatabase
                             StrColName = "name" : BolIncTapeDet = True
                         Case "Source"
                             StrColName = "source"
+                        Case "Spot Type"
+                            StrColName = "cspotcode"
                         Case Else
                             StrColName = "c" + LCase(DtNwFiler.Columns(j).ColumnName)
                     End Select
@@ -333,18 +337,17 @@ Public Class FrmDatabase
                 Dim dtClone As Data.DataTable
                 Dim ADrFiltered() As Data.DataRow
 
-                dtClone = New Data.DataTable
-                dtClone = DtLogs.Clone()
-
                 For i As Integer = 0 To AStrFiltrValsTmp.Length - 1
                     If InStr(AStrFiltrValsTmp(i), "<>") <> 0 Then
-                        DtLogs = DtLogs.Select(AStrFiltrValsTmp(i)).CopyToDataTable()
+                        DtLogs = New Data.DataView(DtLogs, AStrFiltrValsTmp(i), "", DataViewRowState.CurrentRows).ToTable()
                     Else
+                        ' Only an equal-to file collects its matches into the clone that replaces the logs.
+                        If dtClone Is Nothing Then dtClone = DtLogs.Clone()
                         ADrFiltered = DtLogs.Select(AStrFiltrValsTmp(i))
                         For j As Integer = 0 To ADrFiltered.Length - 1
                             dtClone.LoadDataRow(ADrFiltered(j).ItemArray, True)
                         Next
-                        DtLogs = DtLogs.Select(Replace(AStrFiltrValsTmp(i), "=", "<>")).CopyToDataTable()
+                        DtLogs = New Data.DataView(DtLogs, Replace(AStrFiltrValsTmp(i), "=", "<>"), "", DataViewRowState.CurrentRows).ToTable()
                     End If
                 Next
                 If IsNothing(dtClone) = False Then
@@ -486,12 +489,17 @@ Public Class FrmDatabase
                 End If
             Next
 
+            ' Loading is no edit: Mono raises CellValueChanged for each value of a row added with its
+            ' values, where Windows raises none, and opens an empty editor on the first cell.
+            RemoveHandler DgvTblData.CellValueChanged, AddressOf DgvTblData_CellValueChanged
             For i As Integer = 0 To DtTblData.Rows.Count - 1
                 Dim intRow As Integer = DgvTblData.Rows.Add(DtTblData.Rows(i).ItemArray)
                 Dim CboCell As New DataGridViewComboBoxCell
                 CboCell = DgvTblData.Rows(intRow).Cells(5)
 
             Next
+            DgvTblData.CancelEdit()
+            AddHandler DgvTblData.CellValueChanged, AddressOf DgvTblData_CellValueChanged
 
             DgvTblData.Columns(0).Visible = False
             DgvTblData.EditMode = DataGridViewEditMode.EditOnEnter
@@ -758,6 +766,8 @@ Public Class FrmDatabase
                     StrColName = "name"
                 Case "Source"
                     StrColName = "source"
+                Case "Spot Type"
+                    StrColName = "cspotcode"
                 Case "File"
                     Exit Sub
                 Case Else
@@ -765,7 +775,7 @@ Public Class FrmDatabase
             End Select
 
             TsCboSelections.Items.Clear()
-            ParamType = "SELECT DISTINCT pt." + StrColName + " FROM posttime AS pt LEFT JOIN tapedetl AS td ON td.tapecd = pt.tape AND td.startdate <= bcdate AND td.enddate >= bcdate"
+            ParamType = "SELECT DISTINCT " + IIf(StrColName = "name", "td.", "pt.") + StrColName + " FROM posttime AS pt LEFT JOIN tapedetl AS td ON td.tapecd = pt.tape AND td.startdate <= bcdate AND td.enddate >= bcdate"
             If CboOptDateRange.Items.Count <> 0 Then
                 ParamType &= " WHERE bcdate >= '" & ObjDtRange(0, 0) & "' AND  bcdate <= '" & ObjDtRange(1, 0) & "'"
             End If

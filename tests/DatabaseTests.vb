@@ -55,6 +55,16 @@ Public Module DatabaseTests
         Frm.DgvQryFltrs.Rows.Add("Tape Name", "(=) Equal To", "Gadget Launch")
         Frm.TsbRunQuery.PerformClick()
         Same(1, Frm.DgvLogs.RowCount, "logs of the tape running that week")
+        ' Source, Spot Type and Tape Name list their values and filter, also beside a client.
+        Frm.DgvQryFltrs.Rows.Clear()
+        For Each Param In {"Source|WEB", "Spot Type|2", "Tape Name|Gadget Launch"}
+            Frm.TsCboParameters.SelectedIndex = Frm.TsCboParameters.Items.IndexOf(Param.Split("|"c)(0))
+            Check(Frm.TsCboSelections.Items.Contains(Param.Split("|"c)(1)), Param & " among the values listed")
+            Frm.DgvQryFltrs.Rows.Add(Frm.TsCboParameters.Text, "(=) Equal To", Param.Split("|"c)(1))
+        Next
+        Frm.DgvQryFltrs.Rows.Add("Client", "(=) Equal To", "BETA")
+        Frm.TsbRunQuery.PerformClick()
+        Same(1, Frm.DgvLogs.RowCount, "the BETA log by web, of spot type 2 and tape Gadget Launch")
         Frm.Close()
     End Sub
 
@@ -68,6 +78,16 @@ Public Module DatabaseTests
         Frm.DgvQryFltrs.Rows.Add("File", "(=) Equal To", Values)
         Frm.TsbRunQuery.PerformClick()
         Same(2, Frm.DgvLogs.RowCount, "logs of KTLA/BETA and WNBC/ACME")
+        ' A file of 50 values or more filters the logs that were read.
+        Dim Others = String.Join(vbCrLf, Enumerable.Range(1, 50).Select(Function(n) "X" & n))
+        For Each Pass In {"(=) Equal To|WABC,WNBC,KTLA|3", "(<>) Not Equal To|KTLA|2"}
+            Dim Parts = Pass.Split("|"c)
+            File.WriteAllText(Values, "Station" & vbCrLf & Parts(1).Replace(",", vbCrLf) & vbCrLf & Others & vbCrLf)
+            Frm.DgvQryFltrs.Rows.Clear()
+            Frm.DgvQryFltrs.Rows.Add("File", Parts(0), Values)
+            Frm.TsbRunQuery.PerformClick()
+            Same(CInt(Parts(2)), Frm.DgvLogs.RowCount, "logs of a long file " & Parts(0))
+        Next
         Frm.Close()
     End Sub
 
@@ -144,6 +164,12 @@ Public Module DatabaseTests
         Frm.TsbSaveTbl.PerformClick()
         Same(1, CInt(QueryDatabaseData("SELECT COUNT(*) FROM prgdet WHERE prgcnst = 'Edited'", _StrDADSQLCon).Rows(0)(0)), "rows edited")
         Same(1, CInt(QueryDatabaseData("SELECT COUNT(*) FROM prgdet WHERE type = 'NEWTYPE' AND disptext = 'Added'", _StrDADSQLCon).Rows(0)(0)), "rows added")
+        ' Model Definition, whose grid takes its columns from the code's field kinds.
+        Frm.TsCboTbls.Text = "Model Definition"
+        Frm.TsbRefresh.PerformClick()
+        Grid.Rows(0).Cells("fld02").Value = "Edited model"
+        Frm.TsbSaveTbl.PerformClick()
+        Same("Edited model", QueryDatabaseData("SELECT fld02 FROM moddef", _StrDADSQLCon).Rows(0)(0), "the model edited")
         Frm.Close()
     End Sub
 End Module

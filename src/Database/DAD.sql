@@ -112,7 +112,8 @@ CREATE TABLE mailproc (
 GO
 
 -- Model definitions (FrmDatabase table editor): the code names no columns, only their kinds
--- (n number, v text, b yes/no, l pick list), in this order.
+-- (n number, v text, b yes/no, l pick list), in this order; its last kind is the editor's own
+-- moddate column, which the editor adds after these.
 CREATE TABLE moddef (
     tblid INT IDENTITY(1,1) PRIMARY KEY,
     fld01 INT,
@@ -151,8 +152,7 @@ CREATE TABLE moddef (
     fld34 VARCHAR(100),
     fld35 VARCHAR(100),
     fld36 VARCHAR(100),
-    fld37 VARCHAR(100),
-    fld38 VARCHAR(100)
+    fld37 VARCHAR(100)
 )
 GO
 

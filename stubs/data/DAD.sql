@@ -9,3 +9,8 @@ INSERT INTO stndet (stationlogo, bltype, dma, localflag, station, stanetprg, sub
     ('\\fileserver.example\stnlogo\blank.png', 'Linear', 'New York', 'Local', 'WNBC', 'NBC', '6500000', '47', '64000', '47', '53', 'Dana', 'Late-night leader.', '', 'English', 'Rep One', '1', 'NY', 'NBC', '0', '0', '40', '85', '12', '7', '30', '2026-12-01 10:00:00'),
     ('\\fileserver.example\stnlogo\blank.png', 'Digital', 'Los Angeles', 'National', 'KTLA', 'CW', '5000000', '41', '70000', '50', '50', 'Lee', 'West coast daytime.', '', 'Spanish', 'Rep Two', '2', 'CA', 'CW', '1', '2', '30', '75', '8', '5', '60', '2026-12-01 10:00:00')
 GO
+
+-- A sample model definition for the table editor.
+INSERT INTO moddef (fld01, fld02, fld03, fld04, fld05, fld06, fld07, fld08, fld09, fld10, fld11, fld12, fld13, fld14, fld15, fld16, fld17, fld18, fld19, fld20, fld21, fld22, fld23, fld24, fld25, fld26, fld27, fld28, fld29, fld30, fld31, fld32, fld33, fld34, fld35, fld36, fld37) VALUES
+    (1, 'Direct response TV', 1, 0, 'TV', 'Linear', 'Weekly', 1, 30, 'CORE', 0, 'Eastern', 1, 'Leads', 'Calls', 'Web', 'Spots', 'Rate', 'Station', 'Program', 'Daypart', 'Spot model for DR TV.', 'Default', 'ACME', 'WID', 1, 0, 1, 'Daily', 'CSV', 'Local', 'Gross', 1, 'Low', 'Medium', 'High', 'None')
+GO
