@@ -43,6 +43,7 @@ Public Class FrmMailer
         AddHandler TsmStationName.Click, AddressOf InsertFieldStamp
         AddHandler TsmStationCode.Click, AddressOf InsertFieldStamp
         AddHandler TsmWeekOf.Click, AddressOf InsertFieldStamp
+        AddHandler tsmTable.Click, AddressOf InsertFieldStamp
         AddHandler TslSaveDir.Click, AddressOf TslDir_Click
 
 
@@ -59,8 +60,6 @@ Public Class FrmMailer
         ' reads it back by splitting on "|" and then on ",". Line breaks and tabs are stripped
         ' because a break inside a field would start a new record.
         Dim NodCurNode As NTreeNodeCollection = TvEMailAddr.Nodes(3).Nodes
-        ' With no collections the file is never opened, so its previous contents stay.
-        If NodCurNode.Count = 0 Then Exit Sub
         Dim StrCurFile As String = _StrProgShareDirectory & "Mailer_myCols.txt"
         Dim IntCurFile As Integer = FreeFile()
         Dim IntLoop As Integer
@@ -71,7 +70,11 @@ Public Class FrmMailer
         For IntLoop = 0 To NodCurNode.Count - 1
             ' The collection is checked so that GetCheckedFolders visits all of its children.
             NodCurNode(IntLoop).CheckState = ItemCheckState.Checked
+            ' Each walk starts clean, as TsmAddCollection_Click's does, so that nothing pending
+            ' from an earlier walk joins this collection.
             IntEMailGrpCount = 0
+            StrFolders = ""
+            ReDim AStrFolders(0)
             GetCheckedFolders(NodCurNode(IntLoop).Nodes)
             StrTemp = CType(NodCurNode(IntLoop), NLightUIItem).Text
             For IntLooper As Integer = 0 To AStrFolders.Length - 1
@@ -227,8 +230,9 @@ Public Class FrmMailer
                 Dim StrBPart2 As String
                 Dim IntLoop As Integer
 
-                'gets only the body text and strips out some buffer
-                StrBody = Replace(StrBody.Substring(InStr(StrBody, "fs20"), Len(StrBody) - InStr(StrBody, "fs20")), "s20", "")
+                'gets only the body text: what follows the font size (\fs20 for 9.75 points on Windows, \fs19 under
+                'Mono, which cuts half points where Windows rounds them) up to the closing brace of the RTF
+                StrBody = System.Text.RegularExpressions.Regex.Match(StrBody, "\\fs\d+ (.*)}", System.Text.RegularExpressions.RegexOptions.Singleline).Groups(1).Value
 
                 ' "\b0" must be replaced before "\b". In the other order, "\b0" would become
                 ' "<b>0" instead of "</b>".
@@ -273,21 +277,27 @@ Public Class FrmMailer
                         Next
 
                         UpdateStatus("Sending E-Mail To " & Trim(DrDRStest(0).Item("stnname").ToString), IntLoop + 1, AStrFolders.Length)
-                        Dim OMailItem As Outlook.MailItem = AppOutlook.CreateItem(Outlook.OlItemType.olMailItem)
-                        OMailItem.Subject = StrTFilter
-                        OMailItem.BodyFormat = Outlook.OlBodyFormat.olFormatHTML
-                        OMailItem.HTMLBody = Replace(StrEBody, "{MSG}", Replace(StrBodyText, "[TABLE]", StrTmp & StrMsgTmp & StrTREn))
-
-                        OMailItem.CC = TxtCC.Text
-                        OMailItem.BCC = TxtBCC.Text
+                        Dim OMailItem As Outlook.MailItem = Nothing
 
                         For IntLooper As Integer = 1 To DaAStrTmp.Length - 1
+                            ' A sent item cannot be changed or sent again, so without bulk send every
+                            ' address gets a mail item of its own.
+                            If OMailItem Is Nothing Then
+                                OMailItem = AppOutlook.CreateItem(Outlook.OlItemType.olMailItem)
+                                OMailItem.Subject = StrTFilter
+                                OMailItem.BodyFormat = Outlook.OlBodyFormat.olFormatHTML
+                                OMailItem.HTMLBody = Replace(StrEBody, "{MSG}", Replace(StrBodyText, "[TABLE]", StrTmp & StrMsgTmp & StrTREn))
+
+                                OMailItem.CC = TxtCC.Text
+                                OMailItem.BCC = TxtBCC.Text
+                            End If
+
                             'build the looper based on either bulk send or individual send
                             OMailItem.Recipients.Add(DaAStrTmp(IntLooper))
 
                             ' With bulk send, all addresses go on one message, which is resolved
                             ' and sent or shown after the last address is added. Without it,
-                            ' resolving and sending run after every added address, on the same
+                            ' resolving and sending run after every added address, each on its own
                             ' mail item.
                             If ChkBulkSend.Checked = False Or (ChkBulkSend.Checked = True And IntLooper = DaAStrTmp.Length - 1) Then
                                 ' If any recipient fails to resolve, nothing is sent for this
@@ -304,6 +314,7 @@ Public Class FrmMailer
                                     Dim StrError As String = " Unable to send E-Mail for Station: " & Trim(DaAStrTmp(0)) & vbCrLf & OMailItem.To & vbCrLf & "Please check the above e-mail adresses."
                                     MsgBox(StrError, vbInformation, "GARDEZO Information Message")
                                 End If
+                                OMailItem = Nothing
                             End If
 
 
@@ -395,7 +406,7 @@ Public Class FrmMailer
     Private Sub TsCboMailType1_Click(sender As Object, e As EventArgs) Handles TsCboMailType1.Click
         If TvEMailAddr.SelectedNodes.Length = 0 Then Exit Sub
         If CType(TvEMailAddr.SelectedNodes(0), NLightUIItem).Index = 2 Then
-            Dim StrMailType As String = TsCboMailType.Text
+            Dim StrMailType As String = TsCboMailType1.Text
             ' Picks stations whose buy lines lie wholly within 15 days either side of today. A
             ' line that started 20 days ago, or ends 16 days ahead, does not count.
             Dim DtStationAddr As DataTable = QueryDatabaseData("SELECT DISTINCT cstation FROM buyhead JOIN buydet ON buydet.nbuyid = buyhead.nbuyid WHERE dstartdate >= '" & Format(Now.AddDays(-15), "yyyy-MM-dd") & "' AND denddate <= '" & Format(Now.AddDays(15), "yyyy-MM-dd") & "'", _StrCORESQLCon, "SELECT", Nothing)
@@ -708,7 +719,7 @@ Public Class FrmMailer
             NodClntFolderNode = NodEMaster.Nodes(IntRemoveEnd)
 
             ' Entries whose address lookup throws are skipped by the Catch.
-            For IntLoop As Integer = 1 To OAddrEntries.Count - 1
+            For IntLoop As Integer = 1 To OAddrEntries.Count
                 UpdateStatus("Updating Address list", IntLoop, OAddrEntries.Count)
                 Try
                     Dim StrGlobalAddr As String = OAddrEntries.Item(IntLoop).GetExchangeUser().PrimarySmtpAddress.ToString
@@ -742,7 +753,7 @@ Public Class FrmMailer
             IntRemoveEnd = NodEMaster.Nodes.Add(NodParentNode)
             NodClntFolderNode = NodEMaster.Nodes(IntRemoveEnd)
 
-            For IntLoop As Integer = 1 To OMailItems.Count - 1
+            For IntLoop As Integer = 1 To OMailItems.Count
                 If OMailItems.Item(IntLoop).Email1Address <> "" Then
                     NodParentNode = New NTreeNode With {
                         .Text = OMailItems.Item(IntLoop).Email1Address,
@@ -859,7 +870,7 @@ Public Class FrmMailer
             Case "TsmWeekOf"
                 StrStamp = "[WEEK]"
 
-            Case "TsmTable"
+            Case "tsmTable"
                 StrStamp = "[TABLE]"
 
         End Select

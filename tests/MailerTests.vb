@@ -7,7 +7,7 @@ Public Module MailerTests
         Started()
         Environment.SetEnvironmentVariable("OUTLOOK_STANDIN", Outlook)
         Directory.CreateDirectory(Outlook)
-        File.WriteAllText(Path.Combine(Outlook, "addresses.txt"), "gal,boss@corp.example" & vbLf & "gal,me@corp.example" & vbLf & "gal,x@other.example" & vbLf & "contact,friend@else.example" & vbLf & "contact,pal@else.example" & vbLf)
+        File.WriteAllText(Path.Combine(Outlook, "addresses.txt"), "gal,boss@corp.example" & vbLf & "gal,x@other.example" & vbLf & "gal,me@corp.example" & vbLf & "contact,friend@else.example" & vbLf & "contact,pal@else.example" & vbLf)
         Dim Frm = My.MyProject.Forms.FrmMailer
         Frm.Show()
         Pump()
@@ -21,6 +21,7 @@ Public Module MailerTests
         Dim Roots = Frm.TvEMailAddr.Nodes
         Same("Acme Corp (ACME)", Roots(0).Nodes(0).Text, "first client")
         Same("Internal", Roots(1).Nodes(0).Text, "Outlook's address list")
+        Same("boss@corp.example,me@corp.example|friend@else.example,pal@else.example", String.Join("|", {0, 1}.Select(Function(i) String.Join(",", Roots(1).Nodes(i).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text)))), "Outlook's internal addresses and contacts, the last ones too")
         Same("ABC New York (WABC)", Roots(2).Nodes(0).Text, "first station")
         Same("Main (MN)", Roots(2).Nodes(0).Nodes(0).Text, "its first address type")
         Same("sales@wabc.example", Roots(2).Nodes(0).Nodes(0).Nodes(0).Text, "its address")
@@ -64,11 +65,19 @@ Public Module MailerTests
         Check(Mail.Contains("To: traffic@wabc.example"), "to the station's traffic address: " & Mail)
         Check(Mail.Contains("-Logs for ABC New York"), "the subject's placeholders")
         Check(Mail.Contains("Station WABC") AndAlso Mail.Contains("800-555-0101") AndAlso Mail.Contains("Acme Corp"), "the body's placeholders and buy table: " & Mail)
+        Check(Mail.Contains("<body> Station WABC <table") AndAlso Not Mail.Contains("\") AndAlso Not Mail.Contains("}"), "a body of the text alone: " & Mail)
+        ' Without bulk send, each address of the station gets one mail of its own.
+        Directory.Delete(Outbox, True)
+        Frm.TvEMailAddr.Nodes(2).Nodes(0).CheckState = Nevron.UI.WinForm.Controls.ItemCheckState.Checked
+        Frm.ChkBulkSend.Checked = False
+        Frm.CmdProcess.PerformClick()
+        Same("To: sales@wabc.example|To: traffic@wabc.example", String.Join("|", Directory.GetFiles(Outbox, "*.txt").Select(Function(m) File.ReadAllLines(m)(0)).OrderBy(Function(t) t)), "one mail per address")
         Frm.Close()
     End Sub
 
     ''' <summary>ML6: a collection of checked stations keeps every station's addresses, is saved at close and read back.</summary>
     Public Sub CollectionKeepsEveryStation()
+        Started()
         File.Delete(_StrProgShareDirectory & "Mailer_myCols.txt")
         Dim Frm = OpenScreen()
         Dim Stations = Frm.TvEMailAddr.Nodes(2).Nodes
@@ -84,6 +93,21 @@ Public Module MailerTests
         Check(Saved.StartsWith("West|WABC,sales@wabc.example,traffic@wabc.example|KTLA,traffic@ktla.example"), "the saved line: " & Saved)
         Frm = OpenScreen()
         Same(2, Frm.TvEMailAddr.Nodes(3).Nodes(0).Nodes.Count, "stations read back")
+        ' A second collection keeps only its own stations; deleting every collection sticks.
+        Frm.TvEMailAddr.Nodes(2).Nodes(2).CheckState = Nevron.UI.WinForm.Controls.ItemCheckState.Checked
+        Name = New InputAnswer("East")
+        Frm.TsmAddCollection.PerformClick()
+        Frm.Close()
+        Saved = File.ReadAllText(_StrProgShareDirectory & "Mailer_myCols.txt")
+        Check(Saved.Contains(vbCrLf & "East|WNBC,traffic@wnbc.example" & vbCrLf), "the second collection's line: " & Saved)
+        Frm = OpenScreen()
+        For Each Collection In Frm.TvEMailAddr.Nodes(3).Nodes
+            Collection.CheckState = Nevron.UI.WinForm.Controls.ItemCheckState.Checked
+        Next
+        Frm.TsmDeleteSelected.PerformClick()
+        Frm.Close()
+        Frm = OpenScreen()
+        Same(0, Frm.TvEMailAddr.Nodes(3).Nodes.Count, "collections after deleting them all")
         Frm.Close()
     End Sub
 
@@ -108,6 +132,8 @@ Public Module MailerTests
         Same("Logs [STNNAME]", Frm.TxtSubject.Text, "placeholder in the subject")
         Frm.TsmStationCode.PerformClick()
         Same("Logs [STNNAME][STNCD]", Frm.TxtSubject.Text, "station code placeholder")
+        Frm.tsmTable.PerformClick()
+        Same("Logs [STNNAME][STNCD][TABLE]", Frm.TxtSubject.Text, "table placeholder")
         Frm.Close()
     End Sub
 
@@ -131,6 +157,9 @@ Public Module MailerTests
         Roots(2).Selected = True
         Frm.TsCboMailType1.SelectedIndex = Frm.TsCboMailType1.Items.IndexOf("Shortform Instructions (TI)")
         Same("NBC New York (WNBC)|Checked", Roots(2).Nodes(2).Text & "|" & Roots(2).Nodes(2).Nodes(0).CheckState.ToString, "the station with a buy line this fortnight")
+        Frm.TsmUnSelectAll.PerformClick()
+        Frm.TsCboMailType1.PerformClick()
+        Same(Nevron.UI.WinForm.Controls.ItemCheckState.Checked, Roots(2).Nodes(2).Nodes(0).CheckState, "a click on that combo picks by its own mail type")
 
         Dim Clients = Path.Combine(Frm.TslSaveDir.Text, "clients.csv")
         File.WriteAllText(Clients, "client" & vbCrLf & "BETA" & vbCrLf)

@@ -1,7 +1,8 @@
 ' Stand-in for Microsoft.Office.Interop.Outlook (the Outlook mail program), which cannot be had here.
 ' Its folder is $OUTLOOK_STANDIN (default: <temp>/outlook-standin). addresses.txt there lists the
 ' address book, one "gal,<address>" or "contact,<address>" a line; Send writes each message as a
-' text file in outbox/ showing every field; Display shows the same text in a window.
+' text file in outbox/ showing every field; Display shows the same text in a window. As in Outlook,
+' a sent item is not changed or sent again.
 Imports System.IO
 
 Namespace Microsoft.Office.Interop.Outlook
@@ -115,7 +116,12 @@ Namespace Microsoft.Office.Interop.Outlook
 
     Public Class Recipients
         Friend ReadOnly Names As New List(Of String)
+        Private ReadOnly Owner As MailItem
+        Friend Sub New(owner As MailItem)
+            Me.Owner = owner
+        End Sub
         Public Function Add(name As String) As Object
+            Owner.RefuseWhenSent()
             Names.Add(name)
             Return name
         End Function
@@ -142,8 +148,18 @@ Namespace Microsoft.Office.Interop.Outlook
         Public Property Body As String = ""
         Public Property HTMLBody As String = ""
         Public Property BodyFormat As OlBodyFormat = OlBodyFormat.olFormatPlain
-        Public ReadOnly Property Recipients As New Recipients
+        Public ReadOnly Property Recipients As Recipients
         Public ReadOnly Property Attachments As New Attachments
+        Private Sent As Boolean
+
+        Public Sub New()
+            Recipients = New Recipients(Me)
+        End Sub
+
+        ' As in Outlook, a sent item is gone from the program: it is not changed, sent or shown again.
+        Friend Sub RefuseWhenSent()
+            If Sent Then Throw New InvalidOperationException("The item has been moved or deleted.")
+        End Sub
 
         ''' <summary>The message as text, every field on its own line.</summary>
         Public Function Render() As String
@@ -162,6 +178,8 @@ Namespace Microsoft.Office.Interop.Outlook
         End Function
 
         Public Sub Send()
+            RefuseWhenSent()
+            Sent = True
             Dim Outbox = Path.Combine(StandIn.Folder, "outbox")
             Directory.CreateDirectory(Outbox)
             Dim Name = Path.Combine(Outbox, Date.Now.ToString("yyyyMMddHHmmssfff") & "_" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".txt")
@@ -172,6 +190,7 @@ Namespace Microsoft.Office.Interop.Outlook
         End Sub
 
         Public Sub Display()
+            RefuseWhenSent()
             Dim Frm As New Form With {.Text = "Message - " & Subject, .Width = 640, .Height = 480}
             Frm.Controls.Add(New TextBox With {.Multiline = True, .ReadOnly = True, .Dock = DockStyle.Fill, .ScrollBars = ScrollBars.Both, .Text = Render().Replace(vbLf, vbCrLf).Replace(vbCr & vbCrLf, vbCrLf)})
             Frm.Show()
