@@ -415,6 +415,9 @@ Partial Public Class FrmReport
                 StrLastFilter = ""
                 ' Assigned after the clears above so they cannot blank it.
                 TsCboFilter.Text = row.Cells(16).Value
+                ' Applied as the timer applies it: Mono's combo keeps the name picked last through the
+                ' clearing above, so setting that name again raises no change.
+                SetFilters()
 
                 NudOptMaxRecs.Value = row.Cells(2).Value
                 Dim dgvComboCell As DataGridViewComboBoxCell = DirectCast(row.Cells(7), DataGridViewComboBoxCell)

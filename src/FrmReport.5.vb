@@ -453,8 +453,9 @@ Partial Public Class FrmReport
         Dim StrTable As String = ""
         Dim StrQuery As String
         DaDateRange = GetDateRange(CboOptDateRange)
-        ' Known display names map to posttime columns, and any other name maps to "c" plus its
-        ' lowercase text. "File" has no column, because its values come from Import.
+        ' Known display names map to posttime columns (Tape Name to the name of tapedetl, joined by
+        ' tape), and any other name maps to "c" plus its lowercase text. "File" has no column,
+        ' because its values come from Import.
         Select Case Trim(TsCboParameters.Text.ToString)
             Case "Tape Code"
                 StrTable = "tape"
@@ -462,6 +463,8 @@ Partial Public Class FrmReport
                 StrTable = "name"
             Case "Source"
                 StrTable = "source"
+            Case "Spot Type"
+                StrTable = "cspotcode"
             Case "File"
                 Exit Sub
             Case Else
@@ -469,7 +472,7 @@ Partial Public Class FrmReport
         End Select
         TsCboSelections.Items.Clear()
         ' A "]" in the column name is doubled so the name stays inside its quoted identifier.
-        StrQuery = "SELECT DISTINCT pt.[" & Replace(StrTable, "]", "]]") & "] FROM posttime AS pt"
+        StrQuery = "SELECT DISTINCT " & IIf(StrTable = "name", "td", "pt") & ".[" & Replace(StrTable, "]", "]]") & "] FROM posttime AS pt LEFT JOIN tapedetl AS td ON td.tapecd = pt.tape"
         Dim dtQuery As DataTable = QueryDatabaseData(StrQuery, _StrCORESQLCon, "SELECT", Nothing)
         ' The old choices are already cleared, but the list is only shown when the query returns
         ' rows.
@@ -494,13 +497,15 @@ Partial Public Class FrmReport
                 StrTable = "name"
             Case "Source"
                 StrTable = "source"
+            Case "Spot Type"
+                StrTable = "cspotcode"
             Case "File"
                 Exit Sub
             Case Else
                 StrTable = "c" & LCase(TsCboParameters.Text.ToString)
         End Select
         TsCboSelections.Items.Clear()
-        StrQuery = "SELECT DISTINCT pt.[" & Replace(StrTable, "]", "]]") & "] FROM posttime AS pt"
+        StrQuery = "SELECT DISTINCT " & IIf(StrTable = "name", "td", "pt") & ".[" & Replace(StrTable, "]", "]]") & "] FROM posttime AS pt LEFT JOIN tapedetl AS td ON td.tapecd = pt.tape"
         Dim dtQuery As DataTable = QueryDatabaseData(StrQuery, _StrCORESQLCon, "SELECT", Nothing)
         If dtQuery.Rows.Count <> 0 Then
             For i = 0 To dtQuery.Rows.Count - 1

@@ -234,12 +234,21 @@ Partial Public Class FrmReport
             StrCond = StrTblAls & "c" & LCase(DgvQryFltrs.Rows(y).Cells(0).Value.ToString)
             If Trim(LCase(DgvQryFltrs.Rows(y).Cells(0).Value.ToString)) = "source" Then StrCond = StrTblAls & LCase(DgvQryFltrs.Rows(y).Cells(0).Value.ToString)
             If Trim(DgvQryFltrs.Rows(y).Cells(0).Value.ToString) = "Tape Code" Then StrCond = StrTblAls & "tape"
+            If Trim(DgvQryFltrs.Rows(y).Cells(0).Value.ToString) = "Spot Type" Then StrCond = StrTblAls & "cspotcode"
+            ' The tape name is tapedetl's, for the tape the log ran on that day.
+            If Trim(DgvQryFltrs.Rows(y).Cells(0).Value.ToString) = "Tape Name" Then StrCond = "(SELECT MAX(td.name) FROM tapedetl AS td WHERE td.tapecd = " & StrTblAls & "tape AND td.startdate <= " & StrTblAls & "bcdate AND td.enddate >= " & StrTblAls & "bcdate)"
             StrVal = StrCond
             If InStr(DgvQryFltrs.Rows(y).Cells(1).Value, "Contains") <> 0 Then
                 StrCond = "CHARINDEX" & "('" & Replace(Trim(DgvQryFltrs.Rows(y).Cells(2).Value.ToString), "'", "''") & "'," & StrVal & ") <> 0"
             Else
                 StrCond &= DgvQryFltrs.Rows(y).Cells(1).Value.ToString.Substring(1, InStr(DgvQryFltrs.Rows(y).Cells(1).Value.ToString, ")") - 2)
                 If IsNumeric(DgvQryFltrs.Rows(y).Cells(2).Value) Then StrCond &= DgvQryFltrs.Rows(y).Cells(2).Value.ToString Else StrCond &= "'" & Replace(DgvQryFltrs.Rows(y).Cells(2).Value.ToString, "'", "''") & "'"
+            End If
+            ' An imported list (TsbImport) holds its file's name: as FrmDatabase's file rows do, the
+            ' condition takes each line of the file as a value, any of them, or none for a not-equal row.
+            If IO.File.Exists(DgvQryFltrs.Rows(y).Cells(2).Value.ToString) Then
+                Dim StrOne As String = Replace(StrCond, "'" & Replace(DgvQryFltrs.Rows(y).Cells(2).Value.ToString, "'", "''") & "'", "'{0}'")
+                StrCond = "(" & String.Join(If(InStr(DgvQryFltrs.Rows(y).Cells(1).Value, "<>") <> 0, " AND ", " OR "), IO.File.ReadAllLines(DgvQryFltrs.Rows(y).Cells(2).Value.ToString).Where(Function(l) Trim(l) <> "").Select(Function(l) String.Format(StrOne, Replace(Trim(l), "'", "''")))) & ")"
             End If
             If y + 1 <= (DgvQryFltrs.RowCount - 1) Then
                 IndxFwd = y + 1

@@ -136,6 +136,8 @@ Partial Public Class FrmReport
                         End If
                     Else
                         StrQuery = AStrSelTbls(m).ToString
+                        ' CORE unless the query reads dmadet, whatever an earlier column's query used.
+                        StrSqlCon = _StrCORESQLCon
                         If InStr(StrQuery, "dmadet") <> 0 Then
                             StrSqlCon = _StrDADSQLCon
                         End If
@@ -418,7 +420,7 @@ Partial Public Class FrmReport
                             End If
 
                         Case "DP"
-                            Dim StrFilter = "milistart <= " & Trim(Val(dtcurrent(rc).Item("milltime"))) & " AND miliend >= " & Trim(Val(dtcurrent(rc).Item("milltime")))
+                            Dim StrFilter = "milistart <= " & Trim(Val(Replace(dtcurrent(rc).Item("milltime").ToString, ":", ""))) & " AND miliend >= " & Trim(Val(Replace(dtcurrent(rc).Item("milltime").ToString, ":", "")))
                             Dim drcartrnd As DataRow() = ds.Tables(intFreeFile).Select(StrFilter)
                             If drcartrnd.Length <> 0 Then
                                 Dim crtrndsplit As String() = Split(drcartrnd(0).Item(1).ToString, " ")
@@ -428,7 +430,7 @@ Partial Public Class FrmReport
                                 Next
                                 StrLine &= Trim(struccrtrnd)
                             Else
-                                If Val(dtcurrent(rc).Item("milltime")) >= 2200 Then
+                                If Val(Replace(dtcurrent(rc).Item("milltime").ToString, ":", "")) >= 2200 Then
                                     StrLine &= "Late Fringe"
                                 Else
                                     StrLine &= dr2.Item("defval")

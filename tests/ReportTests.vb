@@ -21,6 +21,7 @@ Public Module ReportTests
     Private Sub Tick(frm As FrmReport, table As String, parameter As String)
         frm.TvParams.ExpandAll()
         Dim Node = frm.TvParams.Nodes.Cast(Of NTreeNode).Single(Function(n) n.Text = table).Nodes.Cast(Of NTreeNode).Single(Function(n) n.Text = parameter)
+        Node.EnsureVisible()
         Dim Args As New MouseEventArgs(MouseButtons.Left, 1, Node.Bounds.Left - 8, Node.Bounds.Top + Node.Bounds.Height \ 2, 0)
         For Each Handler In {"OnMouseDown", "OnMouseUp"}
             GetType(Control).GetMethod(Handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.TvParams, {Args})
@@ -44,8 +45,8 @@ Public Module ReportTests
         File.WriteAllText(Schedule, "Run,True,100,15,Never,Pending,Weekly,Monday|Friday,,0,0,-1,0,06:00,07:00,/tmp/brilatia/files/report/save/,,," & vbCrLf)
         Try
             Dim Frm = OpenScreen()
-            Same("Logs,Stations,Clients,Products,Responses,Tapes Sent", String.Join(",", Frm.TvParams.Nodes.Cast(Of NTreeNode).Select(Function(n) n.Text)), "the tables")
-            Same("Air Date,Air Time,Broadcast Date,Client,Program,Rate,Spots,Station", String.Join(",", Frm.TvParams.Nodes(0).Nodes.Cast(Of NTreeNode).Select(Function(n) n.Text)), "the parameters of Logs")
+            Same("Logs,Stations,Clients,Products,Responses,Tapes Sent,Dayparts", String.Join(",", Frm.TvParams.Nodes.Cast(Of NTreeNode).Select(Function(n) n.Text)), "the tables")
+            Same("Access,Air Date,Air Time,Average Responses Per Spots,Broadcast Date,Cleared(%),Client,Cost Per-Response,Creative,Day Type,Default Calc,End Time,Fixed Value,MER,Nielsen Impressions,Nielsen Ratings,Product,Program,Projections,Rate,Response Delta,Spots,Station,Total Responses", String.Join(",", Frm.TvParams.Nodes(0).Nodes.Cast(Of NTreeNode).Select(Function(n) n.Text)), "the parameters of Logs")
             Same(3, Frm.CboRepName.Items.Count, "reports")
             Same("M/d/yyyy,MM/dd/yyyy,yyyyMMdd,yyyy-MM-dd", String.Join(",", Frm.TsCboDateFrmt.Items.Cast(Of Object)), "date formats, sorted")
             Frm.TsbRefReport.PerformClick()
@@ -104,12 +105,14 @@ Public Module ReportTests
         Tick(Frm, "Logs", "Air Date")
         Tick(Frm, "Logs", "Station")
         Tick(Frm, "Logs", "Rate")
+        Tick(Frm, "Logs", "Total Responses")
         Frm.TsbAdd.PerformClick()
         Dim Params = Expanders(Frm)
         CType(Params(0).Controls(8), CheckBox).Checked = True
         Params(0).Controls(6).Text = "yyyy-MM-dd"
         Params(2).Controls(2).Text = "Cost"
         Params(2).Controls(6).Text = "0.00"
+        Params(3).Controls(8).Text = "UCLK"
         Frm.CboRepName.Text = "Log Detail"
         Frm.TxtExportFilename.Text = "LogDetail_"
         Frm.TxtExportFilename.SelectionStart = Frm.TxtExportFilename.Text.Length
@@ -123,8 +126,8 @@ Public Module ReportTests
         Same("Air Date|yyyy-MM-dd|True", String.Join("|", QueryDatabaseData("SELECT h.hdrval, h.opt1, h.opt2 FROM rpthdr h WHERE h.tblid = " & Saved("hdrindx").ToString.Split(","c)(0), _StrDADSQLCon).Rows(0).ItemArray), "the first header")
         Check(Frm.CboRepName.Items.Contains("Log Detail"), "the report is listed after the save")
         Dim Lines = RunReport(Frm, "Log Detail", "LogDetail_" & Format(Now, "yyyyMMdd") & ".csv")
-        Same("Air Date,Station,Cost", Lines(0), "the header")
-        Check(Lines.Contains("""2026-12-10"",KTLA,""210.00"""), "the KTLA log: " & String.Join("|", Lines))
+        Same("Air Date,Station,Cost,Total Responses", Lines(0), "the header")
+        Check(Lines.Contains("""2026-12-10"",KTLA,""210.00"",7.00"), "the KTLA log with its clicks counted: " & String.Join("|", Lines))
         Frm.Close()
     End Sub
 
@@ -220,6 +223,19 @@ Public Module ReportTests
         Dim Lines = RunReport(Frm, "Sparks DA Data Feed", "Sparks_20261207_20261213.csv")
         Same(2, Lines.Length, "the header and the one BETA log of the week: " & String.Join("|", Lines))
         Check(Lines(1).StartsWith("KTLA,"), "the KTLA log: " & Lines(1))
+        ' An imported list of stations, with a tape name and a spot type picked from their value lists.
+        Frm.DgvQryFltrs.Rows.Clear()
+        File.WriteAllText(Path.Combine(_DrUserInfo("frmreport_open").ToString, "listed.txt"), "WNBC" & vbCrLf & "KTLA" & vbCrLf)
+        Frm.TsCboParameters.SelectedIndex = Frm.TsCboParameters.Items.IndexOf("Station")
+        Frm.TsCboExpression.Text = "(=) Equal To"
+        Dim Dialog As New FileAnswer("listed.txt")
+        Frm.TsbImport.PerformClick()
+        For Each Picked In {"Tape Name|Gadget Launch", "Spot Type|2"}
+            AddFilter(Frm, Picked.Split("|"c)(0), "(=) Equal To", Picked.Split("|"c)(1))
+            Check(Frm.TsCboSelections.Items.Contains(Picked.Split("|"c)(1)), Picked & " among the values listed")
+        Next
+        Lines = RunReport(Frm, "Sparks DA Data Feed", "Sparks_20261207_20261213.csv")
+        Same("KTLA", String.Join("|", Lines.Skip(1).Select(Function(l) l.Split(","c)(0))), "the logs of the listed stations with that tape and spot type")
         Frm.Close()
     End Sub
 
@@ -277,11 +293,18 @@ Public Module ReportTests
         Dim Outlook = "/tmp/brilatia/outlook-report"
         Environment.SetEnvironmentVariable("OUTLOOK_STANDIN", Outlook)
         If Directory.Exists(Outlook) Then Directory.Delete(Outlook, True)
+        Started()
+        File.WriteAllText(_StrProgShareDirectory & "Report_Filters.txt", "OnlyKTLA,Station,(=) Equal To,KTLA" & vbCrLf)
         Dim Frm = ScheduleScreen()
         Dim ByHand = AddScheduleRow(Frm, "", "")
+        ' The row's filter is the one picked last.
+        ByHand.Cells(16).Value = "OnlyKTLA"
+        Frm.TsCboFilter.SelectedIndex = Frm.TsCboFilter.Items.IndexOf("OnlyKTLA")
         PressRun(Frm, ByHand)
+        File.Delete(_StrProgShareDirectory & "Report_Filters.txt")
         Same("Complete", ByHand.Cells(5).Value, "the row run by hand")
         Same("Station,Date,Cost", File.ReadAllLines(Weekly)(0), "its report")
+        Same("KTLA", String.Join("|", File.ReadAllLines(Weekly).Skip(1).Select(Function(l) l.Split(","c)(0)).Distinct()), "its logs, of the filter's station")
         File.Delete(Weekly)
         ByHand.Cells(1).Value = False
         Dim Timed = AddScheduleRow(Frm, "E-Mail", "traffic@client.example")

@@ -185,7 +185,8 @@ GO
 CREATE TABLE daytempd (
     ctempcode VARCHAR(10),
     milistart NUMERIC(18,0),
-    miliend NUMERIC(18,0)
+    miliend NUMERIC(18,0),
+    cdesc VARCHAR(50)
 )
 GO
 

@@ -250,7 +250,7 @@ GO
 CREATE TABLE rptdet (
     tblid INT IDENTITY(1,1) PRIMARY KEY,
     rptname VARCHAR(255),
-    filetype VARCHAR(20),
+    filetype VARCHAR(50),
     filename VARCHAR(255),
     hdrindx VARCHAR(2000)
 )
@@ -261,7 +261,7 @@ CREATE TABLE rptproc (
     rptid INT,
     mapname VARCHAR(255),
     fltrname VARCHAR(255),
-    filetype VARCHAR(20),
+    filetype VARCHAR(50),
     filename VARCHAR(255),
     hdrindx VARCHAR(2000),
     prevdays VARCHAR(10),
@@ -334,15 +334,17 @@ INSERT INTO dataproc (paramtype, opt1, opt2) VALUES
     ('Expression', 'EXP', '')
 GO
 
--- Report definitions: the tables a report reads (posttime is the base; the others join it),
--- the parameters of the tree, and the three reports whose queries the program holds.
+-- Report definitions: the tables a report reads (posttime is the base; the others join it, and
+-- Dayparts is read by its own query), the parameters of the tree (the computed columns among them:
+-- vartype CALC, DEF and DP), and the three reports whose queries the program holds.
 INSERT INTO rpttbl (tbln, tbla, disptext, joinparam, seltbl, posttime, station, client, product, respdet, tapesent) VALUES
     ('posttime', 'pt', 'Logs', '', '', '', 'cmedia,cmarket,cstation', 'cmedia,cclient', 'cmedia,cclient,cproduct', 'ntimeid', ''),
     ('station', 'stn#', 'Stations', '', '', 'cmedia,cmarket,cstation', '', '', '', '', ''),
     ('client', 'clnt#', 'Clients', '', '', 'cmedia,cclient', '', '', '', '', ''),
     ('product', 'prod#', 'Products', '', '', 'cmedia,cclient,cproduct', '', '', '', '', ''),
     ('respdet', 'rd#', 'Responses', '', '', 'ntimeid', '', '', '', '', ''),
-    ('tapesent', 'ts', 'Tapes Sent', '', '', '', '', '', '', '', '')
+    ('tapesent', 'ts', 'Tapes Sent', '', '', '', '', '', '', '', ''),
+    ('daytempd', 'dp', 'Dayparts', '', 'SELECT ctempcode,cdesc,milistart,miliend FROM daytempd WHERE ctempcode = "TBLU"', '', '', '', '', '', '')
 GO
 INSERT INTO rptparam (mapid, disptext, ctrlname, ctrltype, joinparam, qrytbl, tblalis, opts, vartype, tblparam, qrytype, lst) VALUES
     (1, 'Air Date', 'Header;Default Value;Format;Base Date;Week Of', 'TB;TB;DFRMT;CB;CB', '', '', '', '', 'DATE', 'date', '', ''),
@@ -358,7 +360,24 @@ INSERT INTO rptparam (mapid, disptext, ctrlname, ctrltype, joinparam, qrytbl, tb
     (4, 'Product Name', 'Header;Default Value', 'TB;TB', '', '', '', '', 'CHR', 'cname', '', ''),
     (5, 'Responses', 'Header;Default Value;Format;Response Codes', 'TB;TB;NFRMT;TB', '', '', '', '', 'INT', 'responses', '', ''),
     (6, 'Sent Date', 'Header;Default Value;Format;Base Date;Week Of', 'TB;TB;DFRMT;CB;CB', '', '', '', '', 'DATE', 'dsent', '', ''),
-    (6, 'Tape Detail', 'Header;Default Value', 'TB;TB', '', '', '', '', 'CHR', 'ctype', '', '')
+    (6, 'Tape Detail', 'Header;Default Value', 'TB;TB', '', '', '', '', 'CHR', 'ctype', '', ''),
+    (1, 'Access', 'Header;Default Value', 'TB;TB', '', '', '', '', 'CHR', 'caccess', '', ''),
+    (1, 'Product', 'Header;Default Value', 'TB;TB', '', '', '', '', 'CHR', 'cproduct', '', ''),
+    (1, 'Total Responses', 'Header;Default Value;Format;Response Codes', 'TB;TB;NFRMT;TB', '', '', '', '', 'CALC', '', '', ''),
+    (1, 'Average Responses Per Spots', 'Header;Default Value;Format;Response Codes', 'TB;TB;NFRMT;TB', '', '', '', '', 'CALC', '', '', ''),
+    (1, 'Response Delta', 'Header;Default Value;Format;Response Codes;Less Response Codes', 'TB;TB;NFRMT;TB;TB', '', '', '', '', 'CALC', '', '', ''),
+    (1, 'Cost Per-Response', 'Header;Default Value;Format;Rate Factor;Response Codes', 'TB;TB;NFRMT;TB;TB', '', '', '', '', 'CALC', '', '', ''),
+    (1, 'Cleared(%)', 'Header;Default Value;Format', 'TB;TB;NFRMT', '', '', '', '', 'CALC', '', '', ''),
+    (1, 'MER', 'Header;Default Value;Format;Response Codes;Rate Factor', 'TB;TB;NFRMT;TB;TB', '', '', '', '', 'CALC', '', '', ''),
+    (1, 'Default Calc', 'Header;Default Value;Format;Rate Factor', 'TB;TB;NFRMT;TB', '', '', '', '', 'CALC', '', '', ''),
+    (1, 'Projections', 'Header;Default Value;Format;Response Code', 'TB;TB;NFRMT;TB', '', '', '', '', 'CALC', '', '', ''),
+    (1, 'Nielsen Impressions', 'Header;Default Value;Demographic', 'TB;TB;DEMO', '', '', '', 'House Hold', 'CALC', '', '', ''),
+    (1, 'Nielsen Ratings', 'Header;Default Value;Demographic', 'TB;TB;DEMO', '', '', '', 'House Hold', 'CALC', '', '', ''),
+    (1, 'Creative', 'Header;Default Value', 'TB;TB', '', '', '', '', 'DEF', 'def1', '', ''),
+    (1, 'Day Type', 'Header;Default Value', 'TB;TB', '', '', '', '', 'DEF', 'def2', '', ''),
+    (1, 'End Time', 'Header;Default Value', 'TB;TB', '', '', '', '', 'DEF', 'def3', '', ''),
+    (1, 'Fixed Value', 'Header;Default Value', 'TB;TB', '', '', '', '', 'DEF', 'def4', '', ''),
+    (7, 'Daypart', 'Header;Default Value', 'TB;TB', '', '', '', '', 'DP', 'dp', '', '')
 GO
 INSERT INTO rpthdr (paramid, hdrval, defval, opt1, opt2, opt3, opt4, opt5, opt6, opt7, opt8, opt9, opt10) VALUES
     (5, 'Station', '', '', '', '', '', '', '', '', '', '', ''),

@@ -1,15 +1,18 @@
 -- Sample operations data: four spots (logs) of two clients in the week of 12/07/2026, their
 -- responses, a tape, stations with their contacts, clients, buys.
 INSERT INTO posttime (nbuydetid, cmedia, cmarket, cclient, cproduct, cestimate, caccess, cstation, cprgname, cspotcode, tape, clength, date, bcdate, dtspot, milltime, nbuyrate, source, cmedia2, cmarket2, cstation2) VALUES
-    (1, 'TV', 'NY', 'ACME', 'WID', '01', 'A1', 'WABC', 'Morning News', '2', 'T100', '30', '2026-12-08 08:15:00', '2026-12-08', '2026-12-08 08:15:00', 815, 150.00, 'CORE', 'TV', 'NY', 'WABC-DT'),
-    (1, 'TV', 'NY', 'ACME', 'WID', '01', 'A1', 'WNBC', 'Late Show', '1', 'T100', '30', '2026-12-09 23:40:00', '2026-12-09', '2026-12-09 23:40:00', 2340, 90.50, 'CORE', 'TV', 'NY', 'WNBC-DT'),
-    (2, 'TV', 'LA', 'BETA', 'GAD', '02', 'B1', 'KTLA', 'Daytime, Live', '2', 'T200', '60', '2026-12-10 13:05:00', '2026-12-10', '2026-12-10 13:05:00', 1305, 210.00, 'WEB', 'TV', 'LA', 'KTLA-DT'),
-    (2, 'TV', 'LA', 'BETA', 'GAD', '02', 'B1', 'KTLA', 'Evening', '2', 'T200', '60', '2026-11-20 19:00:00', '2026-11-20', '2026-11-20 19:00:00', 1900, 180.00, 'WEB', 'TV', 'LA', 'KTLA-DT')
+    (4, 'TV', 'NY', 'ACME', 'WID', '01', 'A1', 'WABC', 'Morning News', '2', 'T100', '30', '2026-12-08', '2026-12-08', '2026-12-08 08:15:00', 815, 150.00, 'CORE', 'TV', 'NY', 'WABC-DT'),
+    (6, 'TV', 'NY', 'ACME', 'WID', '01', 'A1', 'WNBC', 'Late Show', '1', 'T100', '30', '2026-12-09', '2026-12-09', '2026-12-09 23:40:00', 2340, 90.50, 'CORE', 'TV', 'NY', 'WNBC-DT'),
+    (5, 'TV', 'LA', 'BETA', 'GAD', '02', 'B1', 'KTLA', 'Daytime, Live', '2', 'T200', '60', '2026-12-10', '2026-12-10', '2026-12-10 13:05:00', 1305, 210.00, 'WEB', 'TV', 'LA', 'KTLA-DT'),
+    (5, 'TV', 'LA', 'BETA', 'GAD', '02', 'B1', 'KTLA', 'Evening', '2', 'T200', '60', '2026-11-20', '2026-11-20', '2026-11-20 19:00:00', 1900, 180.00, 'WEB', 'TV', 'LA', 'KTLA-DT'),
+    -- A log of another client two months back, with its calls: the history FrmReport's Projections read.
+    (0, 'TV', 'NY', 'LWKR', 'LWP', '01', 'L1', 'WABC', 'Paid Program', '2', 'T900', '30', DATEADD(day, -60, CAST(GETDATE() AS DATE)), DATEADD(day, -60, CAST(GETDATE() AS DATE)), DATEADD(day, -60, CAST(GETDATE() AS DATE)), 830, 100.00, 'CORE', 'TV', 'NY', 'WABC-DT')
 GO
 INSERT INTO respdet (ntimeid, nbuydetid, cmedia, cmarket, cclient, cproduct, cestimate, caccess, cstation, date, dtresponse, milltime, respcd, responses) VALUES
     (1, 1, 'TV', 'NY', 'ACME', 'WID', '01', 'A1', 'WABC', '2026-12-08', '2026-12-08 08:20:00', 820, 'LEAD', 3),
     (1, 1, 'TV', 'NY', 'ACME', 'WID', '01', 'A1', 'WABC', '2026-12-08', '2026-12-08 08:31:00', 831, 'SIGN', 1),
-    (3, 2, 'TV', 'LA', 'BETA', 'GAD', '02', 'B1', 'KTLA', '2026-12-10', '2026-12-10 13:10:00', 1310, 'UCLK', 7)
+    (3, 2, 'TV', 'LA', 'BETA', 'GAD', '02', 'B1', 'KTLA', '2026-12-10', '2026-12-10 13:10:00', 1310, 'UCLK', 7),
+    (5, 0, 'TV', 'NY', 'LWKR', 'LWP', '01', 'L1', 'WABC', DATEADD(day, -60, CAST(GETDATE() AS DATE)), DATEADD(day, -60, CAST(GETDATE() AS DATE)), 835, 'CALL', 10)
 GO
 INSERT INTO respchld (nrespid, cziparea, area_code, ccli_code1, ctelemark) VALUES
     (1, '10001', '212', 'CLI1', 'TM1'),
@@ -57,7 +60,17 @@ GO
 INSERT INTO buydet (nbuyid, dstartdate, denddate, cday, ctime, nbuyrate1, nwk1) VALUES
     (1, '2026-12-14', '2026-12-20', 'M-F', '0800', 150.00, 5),
     (2, '2026-12-14', '2026-12-20', 'M-F', '1300', 210.00, 3),
-    (3, GETDATE(), DATEADD(day, 3, GETDATE()), 'M-F', '2300', 90.00, 2)
+    (3, GETDATE(), DATEADD(day, 3, GETDATE()), 'M-F', '2300', 90.00, 2),
+    (1, '2026-12-07', '2026-12-13', 'M-F', '0800', 300.00, 2),
+    (2, '2026-12-07', '2026-12-13', 'M-F', '1300', 210.00, 1),
+    (3, '2026-12-07', '2026-12-13', 'M-F', '2300', 90.50, 1)
+GO
+-- Dayparts: the template TBLU of FrmReport's Projections and Daypart columns.
+INSERT INTO daytempd (ctempcode, milistart, miliend, cdesc) VALUES
+    ('TBLU', 600, 859, 'EARLY MORNING'),
+    ('TBLU', 900, 1559, 'DAYTIME'),
+    ('TBLU', 1600, 1959, 'EARLY FRINGE'),
+    ('TBLU', 2000, 2159, 'PRIME TIME')
 GO
 INSERT INTO tapeasgn (nbuyid, cmedia, cmarket, cclient, cproduct, cestimate, caccess, cstation, tapecd, ctelemark, cphone, cdnis, curladdr, dstartdate, denddate) VALUES
     (1, 'TV', 'NY', 'ACME', 'WID', '01', 'A1', 'WABC', 'T100', 'TM1', '800-555-0101', '5550101', 'acme.example/tv', '2026-12-01', '2026-12-31'),

@@ -14,3 +14,14 @@ GO
 INSERT INTO moddef (fld01, fld02, fld03, fld04, fld05, fld06, fld07, fld08, fld09, fld10, fld11, fld12, fld13, fld14, fld15, fld16, fld17, fld18, fld19, fld20, fld21, fld22, fld23, fld24, fld25, fld26, fld27, fld28, fld29, fld30, fld31, fld32, fld33, fld34, fld35, fld36, fld37) VALUES
     (1, 'Direct response TV', 1, 0, 'TV', 'Linear', 'Weekly', 1, 30, 'CORE', 0, 'Eastern', 1, 'Leads', 'Calls', 'Web', 'Spots', 'Rate', 'Station', 'Program', 'Daypart', 'Spot model for DR TV.', 'Default', 'ACME', 'WID', 1, 0, 1, 'Daily', 'CSV', 'Local', 'Gross', 1, 'Low', 'Medium', 'High', 'None')
 GO
+
+-- Nielsen ratings and impressions of the sample logs' half hours (FrmReport's Nielsen columns).
+INSERT INTO rtgimp (cmedia, cmarket, stnname, cstation, bcdate, starttime, endtime, hh_rat, hh_imp) VALUES
+    ('TV', 'NY', 'ABC New York', 'WABC', '2026-12-08', 800, 829, 2.40, 18000),
+    ('TV', 'LA', 'KTLA Los Angeles', 'KTLA', '2026-12-10', 1300, 1329, 1.10, 7500)
+GO
+-- The creative and brand of the sample clients' access codes (FrmReport's Creative column, no map).
+INSERT INTO rptexcpt (maptype, excpttype, comp1_value, comp2_value, except1_value, except2_value) VALUES
+    ('', 'BRNCRTV', 'ACME', 'A1', 'Widget Spring', 'Acme Widgets'),
+    ('', 'BRNCRTV', 'BETA', 'B1', 'Gadget Launch', 'Beta Gadgets')
+GO
