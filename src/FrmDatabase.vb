@@ -252,16 +252,16 @@ Public Class FrmDatabase
                     If StrWhereTmp <> "" Then StrWhereTmp += " AND "
                     Dim StrFilterColumnName As String = DtNwFiler.Columns(j).ColumnName
                     Select Case StrFilterColumnName
-                        Case "Tape Code"
-                            StrColName = "tape"
-                        Case "Tape Name"
+                        Case "Tape Code", "tapecode"
+                            StrColName = "pt.tape"
+                        Case "Tape Name", "tapename"
                             StrColName = "name" : BolIncTapeDet = True
-                        Case "Source"
-                            StrColName = "source"
-                        Case "Spot Type"
-                            StrColName = "cspotcode"
+                        Case "Source", "source"
+                            StrColName = "pt.source"
+                        Case "Spot Type", "spottype"
+                            StrColName = "pt.cspotcode"
                         Case Else
-                            StrColName = "c" + LCase(DtNwFiler.Columns(j).ColumnName)
+                            StrColName = "pt.c" + LCase(DtNwFiler.Columns(j).ColumnName)
                     End Select
                     StrWhereTmp &= StrColName & StrCompareOp & "'{" & Trim(j) & "}'"
                 Next
@@ -286,7 +286,7 @@ Public Class FrmDatabase
                 Else
                     For j As Integer = 0 To DtRowsFltrs.Count - 1
                         ReDim Preserve AStrFiltrValsTmp(IntArrLen)
-                        AStrFiltrValsTmp(IntArrLen) = String.Format(StrWhereTmp, QuoteFilterValues(DtRowsFltrs(j).ItemArray))
+                        AStrFiltrValsTmp(IntArrLen) = String.Format(Replace(StrWhereTmp, "pt.", ""), QuoteFilterValues(DtRowsFltrs(j).ItemArray))
                         IntArrLen += 1
                     Next
                 End If
@@ -347,7 +347,7 @@ Public Class FrmDatabase
                         For j As Integer = 0 To ADrFiltered.Length - 1
                             dtClone.LoadDataRow(ADrFiltered(j).ItemArray, True)
                         Next
-                        DtLogs = New Data.DataView(DtLogs, Replace(AStrFiltrValsTmp(i), "=", "<>"), "", DataViewRowState.CurrentRows).ToTable()
+                        DtLogs = New Data.DataView(DtLogs, "NOT (" & AStrFiltrValsTmp(i) & ")", "", DataViewRowState.CurrentRows).ToTable()
                     End If
                 Next
                 If IsNothing(dtClone) = False Then
@@ -530,9 +530,9 @@ Public Class FrmDatabase
         Dim BolUpdRec As Boolean
 
         For i As Integer = 0 To DgvTblData.RowCount - 1
-            If DgvTblData.Rows(i).Cells("moddate").Value.ToString <> "" Then
+            If Convert.ToString(DgvTblData.Rows(i).Cells("moddate").Value) <> "" Then
                 StrInsVals = " VALUES ("
-                BolUpdRec = DgvTblData.Rows(i).Cells(0).Value.ToString <> ""
+                BolUpdRec = Convert.ToString(DgvTblData.Rows(i).Cells(0).Value) <> ""
                 If BolUpdRec = True Then
                     StrQry = "UPDATE " + StrTableName + " SET "
                 Else
@@ -540,7 +540,7 @@ Public Class FrmDatabase
                 End If
                 For x As Integer = 1 To DgvTblData.ColumnCount - 2
                     ReDim Preserve AStrVals(x - 1)
-                    AStrVals(x - 1) = Replace(DgvTblData.Rows(i).Cells(x).Value.ToString, "'", Chr(34))
+                    AStrVals(x - 1) = Replace(Convert.ToString(DgvTblData.Rows(i).Cells(x).Value), "'", Chr(34))
                     If BolUpdRec = True Then
                         StrQry += DgvTblData.Columns.Item(x).Name + " = " + "'{" + Trim(x - 1) + "}',"
                     Else

@@ -78,15 +78,22 @@ Public Module DatabaseTests
         Frm.DgvQryFltrs.Rows.Add("File", "(=) Equal To", Values)
         Frm.TsbRunQuery.PerformClick()
         Same(2, Frm.DgvLogs.RowCount, "logs of KTLA/BETA and WNBC/ACME")
+        ' A header of the reader's own form (Tape Code), the file beside a Tape Name row that joins tapedetl.
+        File.WriteAllText(Values, "Product,Tape Code" & vbCrLf & "WID,T100" & vbCrLf)
+        Frm.DgvQryFltrs.Rows.Add("Tape Name", "(=) Equal To", "Widget Spring")
+        Frm.TsbRunQuery.PerformClick()
+        Same(2, Frm.DgvLogs.RowCount, "logs of WID on tape T100")
         ' A file of 50 values or more filters the logs that were read.
         Dim Others = String.Join(vbCrLf, Enumerable.Range(1, 50).Select(Function(n) "X" & n))
-        For Each Pass In {"(=) Equal To|WABC,WNBC,KTLA|3", "(<>) Not Equal To|KTLA|2"}
+        ' A log that matches one column of a pair stays for the next pair.
+        For Each Pass In {"(=) Equal To|Station|WABC/WNBC/KTLA|3", "(<>) Not Equal To|Station|KTLA|2", "(=) Equal To|Station,Product|WABC,GAD/WABC,WID/KTLA,GAD|2"}
             Dim Parts = Pass.Split("|"c)
-            File.WriteAllText(Values, "Station" & vbCrLf & Parts(1).Replace(",", vbCrLf) & vbCrLf & Others & vbCrLf)
+            Dim Filler = If(Parts(1).Contains(","), ",Y", "")
+            File.WriteAllText(Values, Parts(1) & vbCrLf & Parts(2).Replace("/", vbCrLf) & vbCrLf & Others.Replace(vbCrLf, Filler & vbCrLf) & Filler & vbCrLf)
             Frm.DgvQryFltrs.Rows.Clear()
             Frm.DgvQryFltrs.Rows.Add("File", Parts(0), Values)
             Frm.TsbRunQuery.PerformClick()
-            Same(CInt(Parts(2)), Frm.DgvLogs.RowCount, "logs of a long file " & Parts(0))
+            Same(CInt(Parts(3)), Frm.DgvLogs.RowCount, "logs of a long file " & Parts(0) & " " & Parts(2))
         Next
         Frm.Close()
     End Sub
@@ -170,6 +177,12 @@ Public Module DatabaseTests
         Grid.Rows(0).Cells("fld02").Value = "Edited model"
         Frm.TsbSaveTbl.PerformClick()
         Same("Edited model", QueryDatabaseData("SELECT fld02 FROM moddef", _StrDADSQLCon).Rows(0)(0), "the model edited")
+        Same(False, QueryDatabaseData("SELECT fld04 FROM moddef", _StrDADSQLCon).Rows(0)(0), "a BIT saved as it was read")
+        ' A new model row, its untyped cells going in empty.
+        Frm.TsbAddRec.PerformClick()
+        Grid.Rows(Grid.RowCount - 1).Cells("fld02").Value = "New model"
+        Frm.TsbSaveTbl.PerformClick()
+        Same(1, CInt(QueryDatabaseData("SELECT COUNT(*) FROM moddef WHERE fld02 = 'New model'", _StrDADSQLCon).Rows(0)(0)), "models added")
         Frm.Close()
     End Sub
 End Module

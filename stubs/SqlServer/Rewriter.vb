@@ -79,7 +79,7 @@ Public Module Rewriter
         "TRIM", "LTRIM", "RTRIM", "SUBSTRING", "LEFT", "RIGHT", "REPLACE", "UPPER", "LOWER", "SPACE", "STR", "CONCAT", "CHAR", "NCHAR", "FORMAT", "DATENAME", "CONVERT"}
 
     ''' <summary>Rewrites one batch of T-SQL into MariaDB's dialect.</summary>
-    Public Function Rewrite(sql As String) As String
+    Public Function Rewrite(sql As String, Optional bitColumns As Func(Of String, ICollection(Of String)) = Nothing) As String
         Dim T = Tokenize(sql)
         ' SQL Server takes no `quoted` names.
         If T.Any(Function(x) x.Kind = K.Sym AndAlso x.Text = "`") Then Throw New InvalidOperationException("Incorrect syntax near '`'.")
@@ -93,6 +93,7 @@ Public Module Rewriter
                 T.RemoveRange(I, 2)
             End If
         Next
+        If bitColumns IsNot Nothing Then BitLiterals(T, bitColumns)
         For I = 0 To Integer.MaxValue - 1
             If I >= T.Count Then Exit For
             Dim Tk = T(I)
@@ -187,6 +188,65 @@ Public Module Rewriter
         End If
         Return Regex.Replace(s, "^('\d{4}-\d{2}-\d{2}[ T]\d{2}:\d{2}:\d{2}):(\d{1,3}')$", "$1.$2")
     End Function
+
+    ''' <summary>SQL Server stores a string put into a BIT column as 0 or 1 ('True', 'False', '' or a number), where
+    ''' MariaDB would store the string's bytes: INSERT INTO t (a, b) VALUES ('x', 'y') and UPDATE t SET a = 'x' take the bit.</summary>
+    Private Sub BitLiterals(t As List(Of Tok), bitColumns As Func(Of String, ICollection(Of String)))
+        For I = 0 To t.Count - 1
+            Dim IsInsert = t(I).Is_("INSERT") AndAlso NextSig(t, I).Equals("INTO", StringComparison.OrdinalIgnoreCase)
+            If Not IsInsert AndAlso Not t(I).Is_("UPDATE") Then Continue For
+            Dim Table = NextSigIndex(t, If(IsInsert, NextSigIndex(t, I), I))
+            Dim Open = If(Table < 0, -1, NextSigIndex(t, Table))
+            If Open < 0 Then Exit For
+            Dim Bits = bitColumns(Bare(t(Table)))
+            If Bits.Count = 0 Then Continue For
+            If IsInsert AndAlso t(Open).Text = "(" Then
+                Dim Names = Items(t, Open + 1)
+                Dim Values = NextSigIndex(t, MatchingParen(t, Open))
+                While Values > 0 AndAlso (t(Values).Is_("VALUES") OrElse t(Values).Text = ",") AndAlso NextSig(t, Values) = "("
+                    Dim Row = Items(t, NextSigIndex(t, Values) + 1)
+                    For N = 0 To Math.Min(Names.Count, Row.Count) - 1
+                        If Bits.Contains(Bare(t(Names(N)))) Then ToBit(t(Row(N)))
+                    Next
+                    Values = NextSigIndex(t, MatchingParen(t, NextSigIndex(t, Values)))
+                End While
+            ElseIf t(Open).Is_("SET") Then
+                For Each Item In Items(t, Open + 1)
+                    If Bits.Contains(Bare(t(Item))) AndAlso NextSig(t, Item) = "=" Then ToBit(t(NextSigIndex(t, NextSigIndex(t, Item))))
+                Next
+            End If
+        Next
+    End Sub
+
+    ''' <summary>The first token of each item of a comma-separated list, up to the end of its depth or its clause.</summary>
+    Private Function Items(t As List(Of Tok), start As Integer) As List(Of Integer)
+        Dim Result As New List(Of Integer)
+        Dim J = NextSigIndex(t, start - 1)
+        While J >= 0
+            Result.Add(J)
+            J = EndAtDepth(t, J, Function(x) x.Text = "," OrElse x.Text = ";" OrElse x.Is_("WHERE") OrElse x.Is_("FROM"))
+            If J >= t.Count OrElse t(J).Text <> "," Then Exit While
+            J = NextSigIndex(t, J)
+        End While
+        Return Result
+    End Function
+
+    Private Sub ToBit(tk As Tok)
+        If tk.Kind <> K.Str Then Return
+        Dim V = tk.Text.Substring(tk.Text.IndexOf("'"c) + 1)
+        V = V.Substring(0, V.Length - 1).Replace("''", "'").Trim()
+        Dim D As Double
+        If V = "" OrElse V.Equals("FALSE", StringComparison.OrdinalIgnoreCase) Then
+            tk.Text = "0"
+        ElseIf V.Equals("TRUE", StringComparison.OrdinalIgnoreCase) Then
+            tk.Text = "1"
+        ElseIf Double.TryParse(V, Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, D) Then
+            tk.Text = If(D = 0, "0", "1")
+        Else
+            Throw New InvalidOperationException("Conversion failed when converting the varchar value '" & V & "' to data type bit.")
+        End If
+        tk.Kind = K.Num
+    End Sub
 
     ''' <summary>CAST(x AS INT) and its kin take MariaDB's type names.</summary>
     Private Sub CastTypes(t As List(Of Tok))

@@ -178,7 +178,7 @@ Module Tds
     Private Function RunBatch(conn As MySqlConnection, sql As String) As Byte()
         Dim W As New TokenWriter
         Try
-            Dim Text = Rewriter.Rewrite(sql)
+            Dim Text = Rewriter.Rewrite(sql, Function(table) BitColumns(conn, table))
             Using Cmd As New MySqlCommand(Text, conn) With {.CommandTimeout = 1200}
                 Using R = Cmd.ExecuteReader()
                     Do
@@ -206,6 +206,20 @@ Module Tds
         Return W.ToArray()
     End Function
 
+    ''' <summary>The BIT columns of a table of the session's database.</summary>
+    Private Function BitColumns(conn As MySqlConnection, table As String) As ICollection(Of String)
+        Dim Result As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
+        Using Cmd As New MySqlCommand("SELECT COLUMN_NAME FROM information_schema.COLUMNS WHERE TABLE_SCHEMA = DATABASE() AND TABLE_NAME = @t AND DATA_TYPE = 'bit'", conn)
+            Cmd.Parameters.AddWithValue("@t", table)
+            Using R = Cmd.ExecuteReader()
+                While R.Read()
+                    Result.Add(R.GetString(0))
+                End While
+            End Using
+        End Using
+        Return Result
+    End Function
+
     Friend Class Column
         Public Name As String
         Public Kind As Char ' I int, L bigint, B bit, F float, D decimal, T datetime, S text, X binary
@@ -219,7 +233,9 @@ Module Tds
         For I = 0 To r.FieldCount - 1
             Dim C As New Column With {.Name = r.GetName(I)}
             Dim T = r.GetFieldType(I)
-            If T Is GetType(Integer) OrElse T Is GetType(Short) OrElse T Is GetType(SByte) OrElse T Is GetType(Byte) OrElse T Is GetType(UShort) Then
+            If Schema(I).DataTypeName = "BIT" Then
+                C.Kind = "B"c
+            ElseIf T Is GetType(Integer) OrElse T Is GetType(Short) OrElse T Is GetType(SByte) OrElse T Is GetType(Byte) OrElse T Is GetType(UShort) Then
                 C.Kind = "I"c
             ElseIf T Is GetType(Long) OrElse T Is GetType(UInteger) OrElse T Is GetType(ULong) Then
                 C.Kind = "L"c
