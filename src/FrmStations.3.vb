@@ -24,7 +24,7 @@ Partial Public Class FrmStations
         MyDialog.Dispose()
 
         ' Cleans up image from memory.
-        If IsNothing(PicStnLogo.Image) = False Then
+        If IsNothing(PicStnLogo.Image) = False And StrFile <> "" Then
             PicStnLogo.Image.Dispose()
         End If
 

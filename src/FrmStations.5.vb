@@ -55,6 +55,7 @@ Partial Public Class FrmStations
 
             DgvStations.Rows.Add(DtStaitons.Rows(IntX).ItemArray)
         Next
+        DgvStations.ClearSelection()
 
         UpdateStatus("")
     End Sub

@@ -69,6 +69,8 @@ Partial Public Class FrmFile
                                 If ispResponse.StatusCode = HttpStatusCode.OK Then
                                     Dim IspReader As StreamReader = New StreamReader(ispResponse.GetResponseStream)
                                     Dim ispstring As String = Replace(Replace(Replace(IspReader.ReadToEnd(), Chr(34), ""), "{", ""), "'", "`")
+                                    IspReader.Close()
+                                    ispResponse.Close()
                                     If Not IsNothing(ispstring) Then
                                         IspLocation = Split(ispstring, ",")
                                         If IspLocation.GetUpperBound(0) >= 33 Then

@@ -72,6 +72,12 @@ Public Module MailerTests
         Frm.ChkBulkSend.Checked = False
         Frm.CmdProcess.PerformClick()
         Same("To: sales@wabc.example|To: traffic@wabc.example", String.Join("|", Directory.GetFiles(Outbox, "*.txt").Select(Function(m) File.ReadAllLines(m)(0)).OrderBy(Function(t) t)), "one mail per address")
+        ' An address Outlook cannot resolve stops the station's mail, and the message names its recipients.
+        Frm.TvEMailAddr.Nodes(2).Nodes(0).Nodes(0).Nodes(0).Text = "Sam Sales"
+        Frm.ChkBulkSend.Checked = True
+        Dim Answer As New MessageAnswer(DialogResult.OK)
+        Frm.CmdProcess.PerformClick()
+        Check(Answer.Text.Contains("Sam Sales") AndAlso Answer.Text.Contains("@wabc.example"), "the recipients named: " & Answer.Text)
         Frm.Close()
     End Sub
 

@@ -128,7 +128,7 @@ Public Module Windows
     End Sub
 End Module
 
-''' <summary>Answers the next file dialogs the program shows with a file name each.</summary>
+''' <summary>Answers the next file dialogs the program shows with a file name each; Nothing cancels the dialog.</summary>
 Public Class FileAnswer
     Private WithEvents Tick As New Timer With {.Interval = 100}
     Private ReadOnly FileNames As Queue(Of String)
@@ -148,7 +148,8 @@ Public Class FileAnswer
         For Each F As Form In Application.OpenForms
             If Not F.Visible OrElse F Is Answered OrElse Not All(F).OfType(Of ComboBox).Any() OrElse F.Text.StartsWith("ZenbeTor") Then Continue For
             Dim Name = All(F).OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-            Dim Accept = All(F).OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Save" OrElse b.Text.Replace("&", "") = "Open")
+            Dim Buttons = If(FileNames.Peek() Is Nothing, {"Cancel"}, {"Save", "Open"})
+            Dim Accept = All(F).OfType(Of Button).FirstOrDefault(Function(b) Buttons.Contains(b.Text.Replace("&", "")))
             If Name Is Nothing OrElse Accept Is Nothing Then Continue For
             ' Mono's dialog draws thumbnails of images on another thread; answering before it is
             ' done deadlocks the dialog, so the answer waits a moment as a person would.

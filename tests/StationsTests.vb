@@ -180,6 +180,11 @@ Public Module StationsTests
         Dim Rows = QueryDatabaseData("SELECT station, buyer, pgng, avgage, stationdesc FROM stndet WHERE buyer = 'Pat' ORDER BY station", _StrDADSQLCon).Rows
         Same(2, Rows.Count, "rows edited")
         Same("WABC|Pat|9.000|33|Shared note.", String.Join("|", Rows(1).ItemArray), "WABC after the edit")
+        ' The Save's reload leaves no row picked, so leaving the emptied editor a second on changes none.
+        Pump(1100)
+        Leave(Frm.CboBuyer)
+        Frm.TsmSave.PerformClick()
+        Same(2, QueryDatabaseData("SELECT station FROM stndet WHERE buyer = 'Pat'", _StrDADSQLCon).Rows.Count, "rows of Pat after another Save")
         CloseScreen(Frm)
     End Sub
 
@@ -198,6 +203,10 @@ Public Module StationsTests
         End Using
         Same(150, Frm.PicStnLogo.Image.Width, "the logo shown")
         Check(Frm.CboStnLogo.Text.EndsWith("wide.png"), "the logo picked: " & Frm.CboStnLogo.Text)
+        ' A cancelled dialog keeps the logo shown.
+        Dialog = New FileAnswer(CStr(Nothing))
+        Frm.CmdOpenImage.PerformClick()
+        Same(150, Frm.PicStnLogo.Image.Width, "the logo kept")
         Frm.TsmCopy.PerformClick()
         Check(Clipboard.ContainsImage(), "the logo on the clipboard")
         Frm.TsmSave.PerformClick()

@@ -142,7 +142,16 @@ Namespace Microsoft.Office.Interop.Outlook
 
     Public Class MailItem
         Public Property Subject As String = ""
-        Public Property [To] As String = ""
+        ''' <summary>As in Outlook, the To recipients' names, "; " between them; setting it replaces them.</summary>
+        Public Property [To] As String
+            Get
+                Return String.Join("; ", Recipients.Names)
+            End Get
+            Set(value As String)
+                Recipients.Names.Clear()
+                Recipients.Names.AddRange(If(value, "").Split(";"c).Select(Function(n) n.Trim()).Where(Function(n) n <> ""))
+            End Set
+        End Property
         Public Property CC As String = ""
         Public Property BCC As String = ""
         Public Property Body As String = ""
@@ -163,9 +172,8 @@ Namespace Microsoft.Office.Interop.Outlook
 
         ''' <summary>The message as text, every field on its own line.</summary>
         Public Function Render() As String
-            Dim AllTo = String.Join("; ", New String() {[To]}.Where(Function(s) s <> "").Concat(Recipients.Names))
             Dim Text As New Text.StringBuilder
-            Text.AppendLine("To: " & AllTo)
+            Text.AppendLine("To: " & [To])
             Text.AppendLine("CC: " & CC)
             Text.AppendLine("BCC: " & BCC)
             Text.AppendLine("Subject: " & Subject)
