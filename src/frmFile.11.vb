@@ -118,6 +118,8 @@ Partial Public Class FrmFile
                             Next
                             StrUpdString = StrUpdString.Substring(0, Len(StrUpdString) - 1)
                         End If
+                    ElseIf StrPrevIP <> Trim(srr(Intcnt)("ip").ToString) Then
+                        StrUpdString = ""
                     End If
                     If StrUpdString = "" Then StrUpdString = ",,,,"
                     StrField = ""

@@ -285,17 +285,19 @@ Public Module FileTests
         QueryDatabaseData("INSERT INTO isplocmap (ispip, continant, country, state, city, postalcode, lat, [long]) VALUES ('198.51.100.20', 'North America', 'United States', 'Ohio', 'Dayton', '45402', '39.7', '-84.2')", _StrDADSQLCon)
         Dim Header = "event,timestamp,advertiserid,clientuuid,sessionid,ip,useragent,referrerurl,hostname,pagepath,visittype,utm_campaign,utm_term,utm_medium,utm_source,productsku,transactionid,transactionrevenue,transactions,ordercouponcode,conversionid,conversionname,isbot"
         Dim Row = "pageview,2026-12-08T14:30:00Z,ADV1,u1,s1,{0},Mozilla,https://ref.example,shop.example,/,new,winter,,cpc,search,,,,,,,,FALSE"
-        Put(Frm, "tags.csv", Header, String.Format(Row, "203.0.113.7"), String.Format(Row, "198.51.100.20"), String.Format(Row, "99.1.2.3"), String.Format(Row, "198.51.100.21"), String.Format(Row, "203.0.113.8"))
+        Put(Frm, "tags.csv", Header, String.Format(Row, "203.0.113.7"), String.Format(Row, "198.51.100.20"), String.Format(Row, "99.1.2.3"), String.Format(Row, "198.51.100.21"), String.Format(Row, "203.0.113.8"), String.Format(Row, "8.8.8.8"))
         Empty(Frm.TslSaveDir.Text)
         RunProcess(Frm, "DA Tag Geo Mapping", "tags.csv")
         Dim Lines = OnlyFile(Frm.TslSaveDir.Text, Format(Now, "yyMMdd") & "_DATagData_261208_261208.csv")
-        Same(6, Lines.Length, "the header and the five rows")
+        Same(7, Lines.Length, "the header and the six rows")
         Check(Lines.All(Function(l) l.Split(","c).Length = 27), "27 fields on every line: " & String.Join("|", Lines))
         Check(Lines(1).Contains("""198.51.100.20""") AndAlso Lines(1).EndsWith(",North America,United States,Ohio,Dayton,45402"), "the cached address: " & Lines(1))
         Check(Lines(3).Contains("""203.0.113.7""") AndAlso Lines(3).EndsWith(",North America,United States,Texas,Austin,78701"), "the looked up address: " & Lines(3))
         ' Each lookup lets its connection go, so a third one is answered too.
         Check(Lines(2).EndsWith(",Los Angeles,90012") AndAlso Lines(4).Contains("""203.0.113.8""") AndAlso Lines(4).EndsWith(",Austin,78701"), "the next new addresses: " & Lines(2) & "|" & Lines(4))
-        Check(Lines(5).Contains("""99.1.2.3""") AndAlso Lines(5).EndsWith(""",,,,,"), "the unknown address: " & Lines(5))
+        Check(Lines(6).Contains("""99.1.2.3""") AndAlso Lines(6).EndsWith(""",,,,,"), "the unknown address: " & Lines(6))
+        ' 8.8.8.8 is too short to be looked up, and it sorts right after 203.0.113.8.
+        Check(Lines(5).Contains("""8.8.8.8""") AndAlso Lines(5).EndsWith(""",,,,,"), "the skipped address: " & Lines(5))
         Same("Austin|", String.Join("|", QueryDatabaseData("SELECT city, [long] FROM isplocmap WHERE ispip = '203.0.113.7'", _StrDADSQLCon).Rows(0).ItemArray), "the looked up address is kept")
         Frm.Close()
     End Sub
