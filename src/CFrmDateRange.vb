@@ -35,7 +35,7 @@ Public Class CFrmDateRange
         Me.CboFillDateRange = CboDateRanges
         ' Placed 25 pixels below the combo's top.
         Me.Top = FrmCalling.Top + PnlDateSelect.Top + CboDateRanges.Top + 25
-        Me.Left = FrmCalling.Left + PnlDateSelect.Left - CboDateRanges.Left
+        Me.Left = FrmCalling.Left + PnlDateSelect.Left + CboDateRanges.Left
 
     End Sub
 End Class

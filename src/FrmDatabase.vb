@@ -125,7 +125,7 @@ Public Class FrmDatabase
         If IsNothing(AStrFilters) = False Then
             Dim IntIndex As Integer = 0
             For i As Integer = 0 To AStrFilters.Length - 1
-                If InStr(AStrFilters(i), Trim(TsCboFilter.Text) + ",") = 0 Then
+                If Split(AStrFilters(i), ",")(0) <> Trim(TsCboFilter.Text) Then
                     ReDim Preserve AStrTmpStr(IntIndex)
                     AStrTmpStr(IntIndex) = AStrFilters(i)
                     IntIndex += 1
@@ -137,7 +137,7 @@ Public Class FrmDatabase
             TsTxtValue.Text = ""
             TsCboFilter.Items.Clear()
             DgvQryFltrs.Rows.Clear()
-            AStrFilters = AStrTmpStr.Clone
+            AStrFilters = If(AStrTmpStr, New String() {}).Clone
             SaveFilters()
         End If
     End Sub
@@ -397,7 +397,7 @@ Public Class FrmDatabase
         If IsNothing(AStrFilters) = False Then
             Dim IntIndex As Integer = 0
             For i As Integer = 0 To AStrFilters.Length - 1
-                If InStr(AStrFilters(i), Trim(TsCboFilter.Text) + ",") = 0 Then
+                If Split(AStrFilters(i), ",")(0) <> Trim(TsCboFilter.Text) Then
                     ReDim Preserve AStrTmpStr(IntIndex)
                     AStrTmpStr(IntIndex) = AStrFilters(i)
                     IntIndex += 1
@@ -409,7 +409,7 @@ Public Class FrmDatabase
             TsTxtValue.Text = ""
             TsCboFilter.Items.Clear()
             DgvQryFltrs.Rows.Clear()
-            AStrFilters = AStrTmpStr.Clone
+            AStrFilters = If(AStrTmpStr, New String() {}).Clone
             SaveFilters()
         End If
     End Sub
@@ -603,7 +603,7 @@ Public Class FrmDatabase
         If DgvQryFltrs.RowCount <> 0 And StrNewFilter <> "" Then
             If IsNothing(AStrFilters) = False Then
                 For i As Integer = 0 To AStrFilters.Length - 1
-                    If InStr(AStrFilters(i), StrNewFilter + ",") <> 0 Then
+                    If Split(AStrFilters(i), ",")(0) = StrNewFilter Then
                         IntFilterIndex = i
                         Exit For
                     End If

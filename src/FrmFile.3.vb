@@ -12,8 +12,10 @@ Partial Public Class FrmFile
         If CboProcType.Text = "" Then Return
 
         ' The selected text must match a FILEPROC row's disptext, and the first such row is used.
-        ' A text with no matching row makes the (0) index throw.
-        DrCurProc = _DtPrgDet.Select("type = 'FILEPROC' AND disptext = '" & CboProcType.Text & "'")(0)
+        ' A text with no matching row leaves the process as it was.
+        Dim ADrProc() As DataRow = _DtPrgDet.Select("type = 'FILEPROC' AND disptext = '" & Replace(CboProcType.Text, "'", "''") & "'")
+        If ADrProc.Length = 0 Then Return
+        DrCurProc = ADrProc(0)
 
         StrFilePrefix = DrCurProc.Item("prgcnst").ToString
 
@@ -230,9 +232,9 @@ Partial Public Class FrmFile
                 For RwIdx As Integer = 0 To .Count - 1
 
                     ' Rows need a non-blank cid and a stamp whose first 16 characters parse as a
-                    ' date inside the range. The end bound is a date with no time, so it means
-                    ' midnight at the start of that day. A stamp shorter than 16 characters
-                    ' throws.
+                    ' date inside the range. The end bound is a date with no time, so the stamp
+                    ' must come before the midnight that ends that day. A stamp shorter than 16
+                    ' characters throws.
                     UpdateStatus("Exporting records" & Trim(RwIdx + 1) & " Out Of " & Trim(.Count))
                     'columns in the exports are (from left to right)
                     '       - cid
@@ -240,7 +242,7 @@ Partial Public Class FrmFile
 
                     If Trim(.Item(RwIdx)(0).ToString) <> "" And
                        CDate(.Item(RwIdx)(1).ToString.Substring(0, 16)) >= CDate(StrDateRange(0, 0)) And
-                       CDate(.Item(RwIdx)(1).ToString.Substring(0, 16)) <= CDate(StrDateRange(1, 0)) Then
+                       CDate(.Item(RwIdx)(1).ToString.Substring(0, 16)) < CDate(StrDateRange(1, 0)).AddDays(1) Then
                         ' Only the first phone row for a cid is used. A cid with no phone row
                         ' writes no line.
                         Dim DrCid() As DataRow = DtBookend.Select("cid = '" & .Item(RwIdx)(0).ToString & "'")
@@ -334,13 +336,12 @@ Partial Public Class FrmFile
 
                     If StrLastDate <= DrPostTime(0)("date") Then StrLastDate = DrPostTime(0)("date")
 
-                    ' A value is added only when its text does not already appear anywhere in the
-                    ' list, including inside a longer value. Each entry is quoted and ends in a
-                    ' comma, e.g. 'A','B',
-                    If InStr(StrClients, Trim(DrPostTime(0)("cclient").ToString)) = 0 Then StrClients = StrClients & "'" & EscapeSqlText(Trim(DrPostTime(0)("cclient").ToString)) & "',"
-                    If InStr(StrAccess, Trim(DrPostTime(0)("caccess").ToString)) = 0 Then StrAccess = StrAccess & "'" & EscapeSqlText(Trim(DrPostTime(0)("caccess").ToString)) & "',"
-                    If InStr(StrProducts, Trim(DrPostTime(0)("cproduct").ToString)) = 0 Then StrProducts = StrProducts & "'" & EscapeSqlText(Trim(DrPostTime(0)("cproduct").ToString)) & "',"
-                    If InStr(StrStations, Trim(DrPostTime(0)("cstation").ToString)) = 0 Then StrStations = StrStations & "'" & EscapeSqlText(Trim(DrPostTime(0)("cstation").ToString)) & "',"
+                    ' A value is added only when the list does not already hold it, quoted. Each
+                    ' entry is quoted and ends in a comma, e.g. 'A','B',
+                    If InStr(StrClients, "'" & EscapeSqlText(Trim(DrPostTime(0)("cclient").ToString)) & "'") = 0 Then StrClients = StrClients & "'" & EscapeSqlText(Trim(DrPostTime(0)("cclient").ToString)) & "',"
+                    If InStr(StrAccess, "'" & EscapeSqlText(Trim(DrPostTime(0)("caccess").ToString)) & "'") = 0 Then StrAccess = StrAccess & "'" & EscapeSqlText(Trim(DrPostTime(0)("caccess").ToString)) & "',"
+                    If InStr(StrProducts, "'" & EscapeSqlText(Trim(DrPostTime(0)("cproduct").ToString)) & "'") = 0 Then StrProducts = StrProducts & "'" & EscapeSqlText(Trim(DrPostTime(0)("cproduct").ToString)) & "',"
+                    If InStr(StrStations, "'" & EscapeSqlText(Trim(DrPostTime(0)("cstation").ToString)) & "'") = 0 Then StrStations = StrStations & "'" & EscapeSqlText(Trim(DrPostTime(0)("cstation").ToString)) & "',"
                     Dim StrSQLselect As String = "SELECT * FROM respdet WHERE " _
                                                & "cclient = '" & EscapeSqlText(Trim(DrPostTime(0)("cclient").ToString)) & "' AND " _
                                                & "cproduct = '" & EscapeSqlText(Trim(DrPostTime(0)("cproduct").ToString)) & "' AND " _

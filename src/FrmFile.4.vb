@@ -160,9 +160,9 @@ Partial Public Class FrmFile
                                 If Len(CurrentLogs(intNetwestagility)) < 4 Then
                                     CurrentLogs(intNetwestagility) = CurrentLogs(intNetwestagility).PadLeft(4, "0"c)
                                 End If
-                                PostStart = Trim(Replace(CurrentLogs(intNetwestagility), ":", "").Substring(0, 4))
+                                PostStart = If(InStr(CurrentLogs(intNetwestagility), ":") <> 0, Format(CDate(CurrentLogs(intNetwestagility)), "HHmm"), Trim(CurrentLogs(intNetwestagility)).Substring(0, 4))
                                 DateEnd = CurrentLogs(strNetwestcheap)
-                                PostEnd = Trim(Replace(CurrentLogs(intNetwestagilityEnd), ":", "").Substring(0, 4))
+                                PostEnd = If(InStr(CurrentLogs(intNetwestagilityEnd), ":") <> 0, Format(CDate(CurrentLogs(intNetwestagilityEnd)), "HHmm"), Trim(CurrentLogs(intNetwestagilityEnd)).PadLeft(4, "0"c).Substring(0, 4))
 
                                 If InStr(DateAired, "-") = 0 And InStr(DateAired, "/") = 0 Then
                                     DateAired = DateAired.Insert(4, "-").Insert(7, "-")
@@ -212,7 +212,10 @@ Partial Public Class FrmFile
                                 End If
                             End If
                             If Strsearch <> "" And Strsearch <> "cstation = 'N/A'" Then
-                                Strsearch = Strsearch & " AND time >= " & Trim(Val(PostStart) - 5) & " AND time <= " & Trim(Val(PostEnd) + 5) & " AND date >= '" & Replace(DateAired, "'", "''") & "' AND  date <= '" & Replace(DateEnd, "'", "''") & "'"
+                                ' Five minutes either side, counted in minutes so the window crosses the hour: 1402 - 5 gives 1357.
+                                Dim IntStartMin As Integer = (Val(PostStart) \ 100) * 60 + Val(PostStart) Mod 100 - 5
+                                Dim IntEndMin As Integer = (Val(PostEnd) \ 100) * 60 + Val(PostEnd) Mod 100 + 5
+                                Strsearch = Strsearch & " AND time >= " & Trim((IntStartMin \ 60) * 100 + IntStartMin Mod 60) & " AND time <= " & Trim((IntEndMin \ 60) * 100 + IntEndMin Mod 60) & " AND date >= '" & Replace(DateAired, "'", "''") & "' AND  date <= '" & Replace(DateEnd, "'", "''") & "'"
                                 Dim SearchreplaceProgramming() As DataRow
                                 SearchreplaceProgramming = LogsData.Select(Strsearch)
 

@@ -44,7 +44,7 @@ Partial Public Class FrmFile
                 Dim lsstarttime() As String
                 If rtgcols.count - 4 <> lstrtg.Columns.Count - 1 Then
                     For j = rtgcols.count - 4 To lstrtg.Columns.Count - 1
-                        fldAliasName = Trim(LCase(Replace(Replace(colval(j), "-", ""), "+", ""))) & strRatImp & Addstr
+                        fldAliasName = "[" & Replace(Trim(LCase(Replace(Replace(colval(j), "-", ""), "+", ""))) & strRatImp, "]", "]]") & "]" & Addstr
                         Dim usql = QueryDatabaseData("ALTER TABLE rtgimp ADD " & fldAliasName, _StrDADSQLCon, "SELECT", Nothing)
                         If strRatImp = "_rat" Then
                             strRatImp = "_imp"
@@ -59,11 +59,11 @@ Partial Public Class FrmFile
                 Addstr = " numeric(18,2)"
 
                 GoogStr = "INSERT INTO rtgimp (cmedia,cmarket,stnname,cstation,bcdate,starttime,endtime,hh_rat,hh_imp"
-                dgsasa = " VALUES('{0}','{1}','{2}','{3}','{4}',{5},{6},{7},{8}"
+                dgsasa = " VALUES(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8"
                 For j = 6 To (lstrtg.Columns.Count - 1)
-                    GoogStr = GoogStr & "," & Trim(LCase(Replace(Replace(colval(j), "-", ""), "+", ""))) & strRatImp
+                    GoogStr = GoogStr & ",[" & Replace(Trim(LCase(Replace(Replace(colval(j), "-", ""), "+", ""))) & strRatImp, "]", "]]") & "]"
 
-                    dgsasa = dgsasa & ",{" & Trim(j + 3) & "}"
+                    dgsasa = dgsasa & ",@p" & Trim(j + 3)
                     ReDim newcol(j + 3)
                     If strRatImp = "_rat" Then
                         strRatImp = "_imp"
@@ -98,7 +98,7 @@ Partial Public Class FrmFile
 
                         lsstarttime(0) = Trim(starttime_hr) & starttime_min
                     Else
-                        lsstarttime(0) = Trim(Replace(Replace(lsstarttime(0), "AM", ""), ":", ""))
+                        lsstarttime(0) = Format(CDate(Trim(lsstarttime(0))), "HHmm")
 
                     End If
                     newcol(5) = lsstarttime(0)
@@ -114,21 +114,21 @@ Partial Public Class FrmFile
                         End If
                         lsstarttime(1) = Trim(endtime_hr) & endtime_min
                     Else
-                        lsstarttime(1) = Trim(Replace(Replace(lsstarttime(1), "AM", ""), ":", ""))
+                        lsstarttime(1) = Format(CDate(Trim(lsstarttime(1))), "HHmm")
                     End If
                     newcol(6) = lsstarttime(1)
 
-                    arrepg = LstDemo.Select("compstn = '" & Trim(ColumnName(i)(3).ToString) & "'")
+                    arrepg = LstDemo.Select("compstn = '" & Replace(Trim(ColumnName(i)(3).ToString), "'", "''") & "'")
 
 
-                    For k = 0 To arrepg.Count - 1
+                    ' A station with no mapping, or one that CORE does not hold, is imported once as N\A.
+                    For k = 0 To Max(arrepg.Count, 1) - 1
 
+                        Dim ArrCoreStation() As DataRow = {}
 
-                        If arrepg.Count Then
+                        If arrepg.Count Then ArrCoreStation = LstCoreStation.Select("cmedia = '" & "TV" & "'" & " AND cstation = '" & Replace(arrepg(k)("cstation").ToString, "'", "''") & "'")
+                        If ArrCoreStation.Length <> 0 Then
 
-                            Dim ArrCoreStation() As DataRow
-
-                            ArrCoreStation = LstCoreStation.Select("cmedia = '" & "TV" & "'" & " AND cstation = '" & arrepg(k)("cstation").ToString & "'")
                             newcol(0) = Trim(ArrCoreStation(0)("cmedia").ToString)
                             newcol(1) = Trim(ArrCoreStation(0)("cmarket").ToString)
                             newcol(3) = Trim(ArrCoreStation(0)("cstation").ToString)
@@ -143,7 +143,8 @@ Partial Public Class FrmFile
                         For l = 4 To lstrtg.Columns.Count - 1
                             newcol(l + 3) = Trim(ColumnName(i)(l).ToString)
                         Next
-                        Dim res = QueryDatabaseData(GoogStr & String.Format(dgsasa, newcol), _StrDADSQLCon, "SELECT", Nothing)
+                        ' The file's values go in as parameters @p0, @p1, ... of the insert.
+                        Dim res = QueryDatabaseData(GoogStr & dgsasa, _StrDADSQLCon, "SELECT", Nothing, newcol.Select(Function(StrVal, IntIdx) New SqlClient.SqlParameter("@p" & IntIdx, StrVal)).ToArray())
                     Next
 
                 Next

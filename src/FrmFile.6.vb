@@ -23,7 +23,7 @@ Partial Public Class FrmFile
         ' Tape codes are compared with hyphens and H removed, so AB-12H matches AB12. Tape names
         ' lose line feeds, carriage returns and non-breaking spaces so they can be compared with
         ' the trimmed tape name in column 1 of the file.
-        Dim strSQL As String = "SELECT 'INHS',pt.cmedia,pt.cclient,pt.cproduct,pt.cestimate,pt.caccess,pt.cstation,pt.tape,'tapename' = TRIM(UPPER(REPLACE(REPLACE(REPLACE(tapedetl.name, char(10),''),char(13),''),char(160),''))) ,'stnname' = station.cname,pt.clength FROM [posttime] as pt LEFT JOIN tapedetl on TRIM(REPLACE(REPLACE(tapedetl.tapecd,'-',''),'H','')) = TRIM(REPLACE(REPLACE(pt.tape,'-',''),'H','')) and tapedetl.cclient = pt.cclient and tapedetl.cproduct = pt.cproduct and tapedetl.clength = pt.clength JOIN station On pt.cmarket = station.cmarket AND pt.cmedia = station.cmedia AND pt.cstation = station.cstation where pt.date between '{SDATE}' AND '{EDATE}' and pt.cclient = 'BBDY' and pt.cmarket <> '9500' and pt.source <> 'G' group by pt.cmedia,pt.cclient,pt.cproduct,pt.cestimate,pt.caccess,pt.cstation,tapedetl.name,station.cname,pt.clength,pt.tape"
+        Dim strSQL As String = "SELECT 'INHS',pt.cmedia,pt.cclient,pt.cproduct,pt.cestimate,pt.caccess,pt.cstation,pt.tape,'tapename' = TRIM(UPPER(REPLACE(REPLACE(REPLACE(tapedetl.name, char(10),''),char(13),''),char(160),''))) ,'stnname' = station.cname,pt.clength,'dstartdate' = tapedetl.startdate,'denddate' = tapedetl.enddate FROM [posttime] as pt LEFT JOIN tapedetl on TRIM(REPLACE(REPLACE(tapedetl.tapecd,'-',''),'H','')) = TRIM(REPLACE(REPLACE(pt.tape,'-',''),'H','')) and tapedetl.cclient = pt.cclient and tapedetl.cproduct = pt.cproduct and tapedetl.clength = pt.clength JOIN station On pt.cmarket = station.cmarket AND pt.cmedia = station.cmedia AND pt.cstation = station.cstation where pt.date between '{SDATE}' AND '{EDATE}' and pt.cclient = 'BBDY' and pt.cmarket <> '9500' and pt.source <> 'G' group by pt.cmedia,pt.cclient,pt.cproduct,pt.cestimate,pt.caccess,pt.cstation,tapedetl.name,station.cname,pt.clength,pt.tape,tapedetl.startdate,tapedetl.enddate"
         Dim dtCore As New DataTable
         ReadFileToTable(strFileName, dtCore, 12, ",", False, 0, Nothing)
         Dim drCore As DataRowCollection = dtCore.Rows
@@ -85,8 +85,8 @@ Partial Public Class FrmFile
             End Select
             ' AND binds before OR in a DataTable filter, so a cstation match alone is enough,
             ' while a station-name match also needs the tape name to agree.
-            dr = dtPostime.Select("cstation = '" & Trim(drCore(i)(0).ToString()) & "' OR stnname = '" & Trim(drCore(i)(0).ToString()) & "' AND  tapename = '" & Trim(drCore(i)(1).ToString()) & "'")
-            drcorestation = dtCoreStation.Select("cstation = '" & Trim(drCore(i)(0).ToString()) & "' OR cname = '" & Trim(drCore(i)(0).ToString()) & "'")
+            dr = dtPostime.Select("cstation = '" & Replace(Trim(drCore(i)(0).ToString()), "'", "''") & "' OR stnname = '" & Replace(Trim(drCore(i)(0).ToString()), "'", "''") & "' AND  tapename = '" & Replace(Trim(drCore(i)(1).ToString()), "'", "''") & "'")
+            drcorestation = dtCoreStation.Select("cstation = '" & Replace(Trim(drCore(i)(0).ToString()), "'", "''") & "' OR cname = '" & Replace(Trim(drCore(i)(0).ToString()), "'", "''") & "'")
             If dr.Count = 1 Then 'this is a good record
                 i_fileNum = 0
             ElseIf dr.Count = 2 Then
@@ -104,7 +104,7 @@ Partial Public Class FrmFile
                                 i_fileNum = j
                                 Exit For
                             End If
-                        ElseIf InStr(dr(j)("caccess").ToString(), Trim(drCore(i)(9).ToString())) <> 0 And CDate(drCore(i)(16)) >= dr(j)("dstartdate") And CDate(drCore(i)(16)) <= dr(j)("denddate") Then '* $J: Lines the product up init to the SRC and no need to check for a station.
+                        ElseIf InStr(dr(j)("caccess").ToString(), Trim(drCore(i)(9).ToString())) <> 0 AndAlso Not IsDBNull(dr(j)("dstartdate")) AndAlso CDate(drCore(i)(16)) >= dr(j)("dstartdate") AndAlso CDate(drCore(i)(16)) <= dr(j)("denddate") Then '* $J: Lines the product up init to the SRC and no need to check for a station.
                             i_fileNum = j
                             Exit For
                         End If
@@ -129,7 +129,7 @@ Partial Public Class FrmFile
             If i_fileNum = -1 Then
                 'Didn't find the station or client doesn't match the client
                 'could be an error in the core. Ignore the cstation just look for the tapename to match
-                dr = dtPostime.Select("tapename = '" & Trim(drCore(i)(1).ToString()) & "'")
+                dr = dtPostime.Select("tapename = '" & Replace(Trim(drCore(i)(1).ToString()), "'", "''") & "'")
                 If dr.Count = 1 Then
                     i_fileNum = 0
                 ElseIf dr.Count > 1 Then
@@ -150,7 +150,7 @@ Partial Public Class FrmFile
                                     i_fileNum = j
                                     Exit For
                                 End If
-                            ElseIf InStr(dr(j)("caccess").ToString(), Trim(drCore(i)(9).ToString())) <> 0 And CDate(drCore(i)(16)) >= dr(j)("dstartdate") And CDate(drCore(i)(16)) <= dr(j)("denddate") Then '* $J: Lines the product up init to the SRC and no need to check for a station.
+                            ElseIf InStr(dr(j)("caccess").ToString(), Trim(drCore(i)(9).ToString())) <> 0 AndAlso Not IsDBNull(dr(j)("dstartdate")) AndAlso CDate(drCore(i)(16)) >= dr(j)("dstartdate") AndAlso CDate(drCore(i)(16)) <= dr(j)("denddate") Then '* $J: Lines the product up init to the SRC and no need to check for a station.
                                 i_fileNum = j
                                 Exit For
                             End If
@@ -168,7 +168,7 @@ Partial Public Class FrmFile
                 ' TVSR is written only when column 20 is not zero, and column 20 must be numeric
                 ' for this test.
                 If Not Trim(drCore(i)(20).ToString()) = 0 Then
-                    strHeader = strPrefix & "TVSR" & Trim(drCore(i)(20).ToString()).Substring(0, 6).PadLeft(6, "0") & Space(40)
+                    strHeader = strPrefix & "TVSR" & Strings.Left(Trim(drCore(i)(20).ToString()), 6).PadLeft(6, "0") & Space(40)
 
                 End If
                 If strHeader <> "" Then

@@ -17,7 +17,7 @@ Partial Public Class FrmFile
         }
         Dim amonths = Split("JAN,FEB,MAR,APR,MAY,JUN,JUL,AUG,SEP,OCT,NOV,DEC", ",")
         Dim cMonth As String = ""
-        oClientDialog.ShowDialog()
+        If oClientDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
         Dim clientfile As String = oClientDialog.FileName
 
         Dim oStationDialog As New OpenFileDialog With {
@@ -27,7 +27,7 @@ Partial Public Class FrmFile
             .Title = "Open Station Map File"
         }
 
-        oStationDialog.ShowDialog()
+        If oStationDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
         Dim stationfile As String = oStationDialog.FileName
 
         ReadFileToTable(clientfile, oClientMap, 1, ",", False, 0, Nothing)
@@ -66,9 +66,9 @@ Partial Public Class FrmFile
                         ' An empty answer skips the row and adds no mapping, so the next row with
                         ' this client asks again.
                         If cMapData = "" Then GoTo skiprow
-                        ' Commas are removed from the client name so that the joined string splits
-                        ' into the key column and the QB name column.
-                        oClientMap.Rows.Add(Split(Replace(oOrdersfile.Rows(o)("client").ToString(), ",", "") & "," & cMapData, ","))
+                        ' The client name is the key column as it is, commas and all, and the answer
+                        ' the QB name column.
+                        oClientMap.Rows.Add(oOrdersfile.Rows(o)("client").ToString(), cMapData)
                         ' Selecting again picks up the new mapping for this row. Later rows with
                         ' the same client then reuse it without another prompt.
                         crowC = oClientMap.Select("Core = '" & Replace(oOrdersfile.Rows(o)("client").ToString(), "'", "''") & "'")
@@ -76,7 +76,7 @@ Partial Public Class FrmFile
                     If crows.Length = 0 Then
                         StationMapData = InputBox("Enter QB Vendor Name for station named " & oOrdersfile.Rows(o)("station").ToString(), "Enter Station Mapping", "Unknown")
                         If StationMapData = "" Then GoTo skiprow
-                        oStationMap.Rows.Add(Split(oOrdersfile.Rows(o)("station").ToString() & "," & StationMapData, ","))
+                        oStationMap.Rows.Add(oOrdersfile.Rows(o)("station").ToString(), StationMapData)
                         crows = oStationMap.Select("CoreStationCode = '" & Replace(oOrdersfile.Rows(o)("Station").ToString(), "'", "''") & "'")
                     End If
 

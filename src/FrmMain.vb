@@ -36,7 +36,7 @@ Public Class FrmMain
     ''' the fields as they are.
     ''' </summary>
     Private Sub CboInterfaces_LostFocus(sender As Object, e As EventArgs) Handles CboInterfaces.LostFocus
-        If Trim(CboInterfaces.Text) <> "" And Trim(CboInterfaces.Text) <> "All" Then
+        If Trim(CboInterfaces.Text) <> "" And Trim(CboInterfaces.Text) <> "All" AndAlso _DrUserInfo.Table.Columns.Contains("frm" & LCase(Trim(CboInterfaces.Text)) & "_open") Then
             TxtOpenDirectory.Text = _DrUserInfo.Item("frm" & LCase(Trim(CboInterfaces.Text)) & "_open").ToString
             TxtSaveDirectory.Text = _DrUserInfo.Item("frm" & LCase(Trim(CboInterfaces.Text)) & "_save").ToString
             Dim StrLoc = Split(_DrUserInfo.Item("frm" & LCase(Trim(CboInterfaces.Text)) & "_loc").ToString, ",")
@@ -159,7 +159,7 @@ Public Class FrmMain
         ' The stored folder always ends with a backslash.
         TxtSaveDirectory.Text = tfolderDlg.SelectedPath & "\"
 
-        If Trim(CboInterfaces.Text) <> "" And Trim(CboInterfaces.Text) <> "All" Then
+        If Trim(CboInterfaces.Text) <> "" And Trim(CboInterfaces.Text) <> "All" AndAlso _DrUserInfo.Table.Columns.Contains("frm" & LCase(Trim(CboInterfaces.Text)) & "_open") Then
 
             ' Only the in-memory row changes here. The database is written only by Save.
             _DrUserInfo.Item("frm" & LCase(Trim(CboInterfaces.Text)) & "_save") = TxtSaveDirectory.Text
@@ -176,7 +176,7 @@ Public Class FrmMain
         tfolderDlg.ShowDialog(Me)
         TxtOpenDirectory.Text = tfolderDlg.SelectedPath & "\"
 
-        If Trim(CboInterfaces.Text) <> "" And Trim(CboInterfaces.Text) <> "All" Then
+        If Trim(CboInterfaces.Text) <> "" And Trim(CboInterfaces.Text) <> "All" AndAlso _DrUserInfo.Table.Columns.Contains("frm" & LCase(Trim(CboInterfaces.Text)) & "_open") Then
             _DrUserInfo.Item("frm" & LCase(Trim(CboInterfaces.Text)) & "_open") = TxtOpenDirectory.Text
         ElseIf Trim(CboInterfaces.Text) = "All" Then
             For counter = 1 To (CboInterfaces.Items.Count - 1)
@@ -203,8 +203,8 @@ Public Class FrmMain
         ' load.
         Dim StrInVersion = _DtPrgDet.Select("type = 'VERSION'")(0).Item("disptext").ToString
 
-        ' Only the devadmin account publishes. It writes its own version into prgdet, then copies
-        ' the executables to the share. After that, clients running another version are prompted
+        ' Only the devadmin account publishes. It copies the executables to the share, then writes
+        ' its own version into prgdet. After that, clients running another version are prompted
         ' to update.
         If StrInVersion <> Application.ProductVersion.ToString And _DrUserInfo.Item("usrname").ToString = "devadmin" Then
 
@@ -215,11 +215,11 @@ Public Class FrmMain
                 Thread.Sleep(15000)
             End If
 
-            QueryDatabaseData("UPDATE prgdet SET disptext = '" & Application.ProductVersion.ToString & "' WHERE type = 'VERSION'", _StrDADSQLCon)
-
             FileSystem.FileCopy(Application.StartupPath & "\ZenbeTor Interface.exe", "\\files.example@SSL@2078\DavWWWRoot\public_html\daapi\ZenbeTor Interface.exe")
             FileSystem.FileCopy("D:\Projects\GARDEZOUpdater\bin\Debug\GARDEZOUpdater.exe", "\\files.example@SSL@2078\DavWWWRoot\public_html\daapi\GARDEZOUpdater.exe")
             FileSystem.FileCopy("D:\Projects\NetworkMapping\bin\Debug\NetworkMapping.exe", "\\files.example@SSL@2078\DavWWWRoot\public_html\daapi\NetworkMapping.exe")
+
+            QueryDatabaseData("UPDATE prgdet SET disptext = '" & Application.ProductVersion.ToString & "' WHERE type = 'VERSION'", _StrDADSQLCon)
 
         ElseIf StrInVersion <> Application.ProductVersion.ToString Then
             Me.Text = "ZenbeTor Interface Version(Update Available!!!)"

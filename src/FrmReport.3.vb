@@ -31,7 +31,7 @@ Partial Public Class FrmReport
         If DgvSchedule.RowCount <> 0 Then
             ' The path is joined with no separator, so _StrProgShareDirectory must end in one. The
             ' delete branch builds the same name.
-            ModSubs.SaveDataGridRows(DgvSchedule, ModSubMain._StrProgShareDirectory & "Report_Scheduler.txt", False, False)
+            ModSubs.SaveDataGridRows(DgvSchedule, ModSubMain._StrProgShareDirectory & "Report_Scheduler.txt", False, True)
         Else
             If File.Exists(ModSubMain._StrProgShareDirectory & "Report_Scheduler.txt") Then File.Delete(ModSubMain._StrProgShareDirectory & "Report_Scheduler.txt")
         End If

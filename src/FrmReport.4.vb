@@ -15,7 +15,7 @@ Partial Public Class FrmReport
         If CboRepName.Text = "" Then Exit Sub
 
         ' Needs a matching rptdet row; with none, DrwSlct(0) throws.
-        DrwSlct = DtRptDet.Select("rptname = '" & CboRepName.Text & "'")
+        DrwSlct = DtRptDet.Select("rptname = '" & Replace(CboRepName.Text, "'", "''") & "'")
         StrSlctCrtria = Split(DrwSlct(0)("hdrindx").ToString, ",")
         TxtExportFilename.Text = DrwSlct(0)("filename").ToString
         CboFileType.Text = DrwSlct(0)("filetype").ToString
@@ -111,7 +111,7 @@ Partial Public Class FrmReport
 
                         StrDBQry = "SELECT DISTINCT " & DrwSlctRptpar("joinparam").ToString & " FROM " & DrwSlctRptpar("qrytbl").ToString & " AS " & DrwSlctRptpar("tblalis").ToString
                         DtPrjQry = ModFunc.QueryDatabaseData(StrDBQry, ModSubMain._StrCORESQLCon, "SELECT", Nothing).Rows
-                        StrItmTxt = Split(StrSlctRptHdr(0)("opt2").ToString, ";")
+                        StrItmTxt = Split(StrSlctRptHdr(0)("opt" & Trim(Indy - 1)).ToString, ";")
                         For QryRows As Integer = 0 To DtPrjQry.Count - 1
                             ChkBox.Items.Add(DtPrjQry(QryRows)(0).ToString)
                             ' Saved values are matched in sequence. Each query row is compared
@@ -120,7 +120,7 @@ Partial Public Class FrmReport
                             ' after it.
                             If StrItmTxt.Length > StrItmCnt Then
                                 If StrItmTxt(StrItmCnt) = DtPrjQry(QryRows)(0).ToString Then
-                                    ChkBox.SetItemCheckState(ChkBox.Items.Count - 1, CheckState.Checked)
+                                    ChkBox.SetItemCheckState(ChkBox.Items.IndexOf(DtPrjQry(QryRows)(0).ToString), CheckState.Checked)
                                     StrItmCnt = StrItmCnt + 1
                                 End If
                             End If
@@ -289,7 +289,7 @@ Partial Public Class FrmReport
                 '5Save query fields selected here
                 StrHdrList = StrHdrList.Substring(0, Len(StrHdrList) - 1)
                 'Save report details after header has been saved
-                DrwsRptDet = DtRptDet.Select("rptname = '" & CboRepName.Text & "'")
+                DrwsRptDet = DtRptDet.Select("rptname = '" & Replace(CboRepName.Text, "'", "''") & "'")
                 ' An existing report keeps its rptdet row unchanged and only its tblid is reused.
                 ' A new report is inserted with the header list just built.
                 If DrwsRptDet.Count <> 0 Then

@@ -16,6 +16,8 @@ Partial Public Class FrmReport
         ' The timer stays off while rows are processed, so a long query or the DoEvents call below
         ' cannot start a second tick on top of this one.
         TmrAutoProcess.Enabled = False
+        ' Whatever a row throws, the timer is started again for the rows still to come.
+        Try
         Dim StrDateNow As String = Format(Now(), "yyyy-MM-dd")
         Dim DblTimeNow As Double = Val(Format(Now(), "HHmm"))
         Dim StrTodayName As String = Now.DayOfWeek.ToString
@@ -91,7 +93,9 @@ Partial Public Class FrmReport
             IntTmrInval = 0
         End If
 
-        TmrAutoProcess.Enabled = True
+        Finally
+            TmrAutoProcess.Enabled = True
+        End Try
     End Sub
     Private Sub TsbAdd_Click(sender As Object, e As EventArgs) Handles TsbAdd.Click
         If StrParamOrder <> "" Then

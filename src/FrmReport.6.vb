@@ -16,19 +16,19 @@ Partial Public Class FrmReport
             If ANode.Nodes.Count <> 0 Then
                 For ICnt = 0 To ANode.Nodes.Count - 1
                     ' Each child is toggled on its own state: an Unchecked child has its Tag plus
-                    ' a comma appended, any other state removes that text. Ticking A then B gives
+                    ' a comma appended, any other state removes that whole entry. Ticking A then B gives
                     ' "A,B,".
                     If ANode.Nodes(ICnt).CheckState = Nevron.UI.WinForm.Controls.ItemCheckState.Unchecked Then
                         StrParamOrder &= ANode.Nodes(ICnt).Tag & ","
                     Else
-                        StrParamOrder = Replace(StrParamOrder, ANode.Nodes(ICnt).Tag & ",", "")
+                        StrParamOrder = Mid(Replace("," & StrParamOrder, "," & ANode.Nodes(ICnt).Tag & ",", ","), 2)
                     End If
                 Next
             Else
                 If ANode.CheckState = Nevron.UI.WinForm.Controls.ItemCheckState.Unchecked Then
                     StrParamOrder &= ANode.Tag & ","
                 Else
-                    StrParamOrder = Replace(StrParamOrder, ANode.Tag & ",", "")
+                    StrParamOrder = Mid(Replace("," & StrParamOrder, "," & ANode.Tag & ",", ","), 2)
                 End If
             End If
 
@@ -246,6 +246,7 @@ Partial Public Class FrmReport
         End If
 
         ' The whole file is rewritten from AStrFilters, and the combo box is rebuilt from it.
+        If IsNothing(AStrFilters) Then AStrFilters = New String() {}
         FileOpen(IFile, StrFile, OpenMode.Output)
         TsCboFilter.Items.Clear()
         For ICnt = 0 To AStrFilters.Length - 1

@@ -99,7 +99,7 @@ Partial Public Class FrmReport
             End If
         Next
         Dim RowsProp As System.Data.DataRowCollection = DtParams.Rows
-        If s = -1 And SpotRateFlag = True Then
+        If s = -1 Then
             MsgBox("No base date is selected", MsgBoxStyle.Information, "GARDEZO Information Message")
             Exit Sub
         End If
@@ -132,7 +132,7 @@ Partial Public Class FrmReport
                 Case "PROJ"
                     ReDim Preserve AStrSelTbls(StrCalcParams)
                     AStrSelTbls(StrCalcParams) = "proj"
-                    SResult &= "'{PROJ" & Trim(StrCalcParams) & "}',"
+                    SResult &= "'{PROJ" & Trim(StrCalcParams) & "}'"
                     StrCalcParams += 1
                 Case "DEF"
                     SResult &= "'{" & RowsProp(x).Item("tblparam").ToString & "}'"
@@ -153,7 +153,7 @@ Partial Public Class FrmReport
                         If StrJoin(0) <> "" Then
                             'Find the row that connects back to the parent table
                             Dim ObjJoinIndx As Object = RowsProp(x).Item("paramindx")
-                            If IsNumeric(StrJoin(0)) Then ObjJoinIndx = IsNumeric(StrJoin(0))
+                            If IsNumeric(StrJoin(0)) Then ObjJoinIndx = StrJoin(0)
                             Dim DrJoinRow As DataRow = DtSpotRates.Select("tblid = " & ObjJoinIndx.ToString)(0)
                             Dim DrJoinBack As String() = Split(DrJoinRow(3).ToString, ",")
 

@@ -342,7 +342,7 @@ Partial Public Class FrmReport
                                     If RespAmt < 2 Then
                                         RespAmt = 2
                                     End If
-                                    StrLine &= Format(RespAmt, StrRqtrd)
+                                    If dtcurrent(rc).Item("nbuyrate") <> 0 Then StrLine &= Format(RespAmt, StrRqtrd)
                                 Case "Nielsen Impressions"
                                     If ds.Tables(intFreeFile).Rows.Count <> 0 Then
                                         Dim dtBase As DataRow() = ds.Tables(intFreeFile).Select("bcdate = '" & Format(CDate(dtcurrent(rc).Item(StrDateParam).ToString), "yyyy-MM-dd") & "' AND starttime <= " & Trim(Val(Replace(dtcurrent(rc).Item("milltime").ToString, ":", ""))) & " AND endtime >= " & Trim(Val(Replace(dtcurrent(rc).Item("milltime").ToString, ":", ""))) & " AND cmedia = '" & Trim(dtcurrent(rc).Item("cmedia").ToString) & "' AND cstation = '" & Trim(dtcurrent(rc).Item("cstation").ToString) & "'")

@@ -21,6 +21,7 @@ Partial Public Class FrmReport
         TsCboParameters.Text = ""
         TsTxtValue.Text = ""
         DgvQryFltrs.Rows.Clear()
+        StrLastFilter = ""
     End Sub
 
     Private Sub SetProcType()
@@ -29,7 +30,7 @@ Partial Public Class FrmReport
 
         ' Only the first matching row is used. With no match, ARowProc(0) throws, so the map name
         ' must exist in DtRptProc.
-        Dim ARowProc() As DataRow = DtRptProc.Select("mapname = '" & CboMapName.Text & "'")
+        Dim ARowProc() As DataRow = DtRptProc.Select("mapname = '" & Replace(CboMapName.Text, "'", "''") & "'")
         ' hdrindx is a comma list of header tblid values, and one expander is built for each, in
         ' that order. For example, "3,7" gives two panels.
         Dim AIntHdrIndx() As String = Split(ARowProc(0).Item("hdrindx").ToString, ",")
@@ -124,18 +125,18 @@ Partial Public Class FrmReport
                                                                 " FROM " & ARowParam(0).Item("qrytbl").ToString & _
                                                                 " AS " & ARowParam(0).Item("tblalis").ToString
                             Dim ADtCoreParam As DataTable = QueryDatabaseData(StrSql, _StrCORESQLCon, "SELECT", Nothing)
-                            ' Saved checks come from opt2 whatever the prompt position. CountPos
+                            ' Saved checks come from the prompt's own opt column. CountPos
                             ' moves on only after a match, so saved values are matched in the
                             ' order the query returns rows. For rows A,B,C, "A;C" matches both,
                             ' but "C;A" matches only C.
-                            Dim AItemCount() As String = Split(ARowHdr(0).Item("opt2").ToString, ";")
+                            Dim AItemCount() As String = Split(ARowHdr(0).Item("opt" & Trim(Idy - 1)).ToString, ";")
                             Dim CountPos As Integer = 0
                             With ADtCoreParam.Rows
                                 For idz = 0 To .Count - 1
                                     CtrlList.Items.Add(ADtCoreParam.Rows(idz).Item(0).ToString)
                                     If AItemCount.Length > CountPos Then
                                         If AItemCount(CountPos) = ADtCoreParam.Rows(idz).Item(0).ToString Then
-                                            CtrlList.SetItemCheckState(CtrlList.Items.Count - 1, CheckState.Checked)
+                                            CtrlList.SetItemCheckState(CtrlList.Items.IndexOf(ADtCoreParam.Rows(idz).Item(0).ToString), CheckState.Checked)
                                             CountPos += 1
                                         End If
                                     End If

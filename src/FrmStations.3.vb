@@ -184,9 +184,9 @@ Partial Public Class FrmStations
         If IsNothing(AStrFilters) = False Then
             J = 0
             For I = 0 To AStrFilters.Length - 1
-                ' An entry is dropped when the trimmed filter name followed by a comma appears
-                ' anywhere in it. The kept entries grow the array one slot at a time.
-                If InStr(AStrFilters(I), VB.Trim(TsCboFilter.Text) & ",") = 0 Then
+                ' An entry is dropped when its name (the text before its first comma) is the
+                ' trimmed filter name. The kept entries grow the array one slot at a time.
+                If Split(AStrFilters(I), ",")(0) <> VB.Trim(TsCboFilter.Text) Then
                     ReDim Preserve AStrFilter(J)
                     AStrFilter(J) = AStrFilters(I)
                     J = J + 1
@@ -301,10 +301,9 @@ Partial Public Class FrmStations
                             If InStr(DgvQryFltrs.Rows(IntNextRecord).Cells(1).Value, "Contains") <> 0 Then
                                 StrWhereSQL = StrWhereSQL & " OR CHARINDEX('" & VB.Trim(DgvQryFltrs.Rows(IntNextRecord).Cells(2).Value.ToString).Replace("'", "''") & "'," & StrCurrentField & ") <> 0"
                             Else
-                                ' The folded next row is always compared with "=". Its own
-                                ' operator cell is not read; only a "Contains" in it changes the
-                                ' clause.
-                                StrWhereSQL = StrWhereSQL & " OR " & StrCurrentField & " = "
+                                ' The folded next row is compared with its own operator, taken
+                                ' from its expression text as above.
+                                StrWhereSQL = StrWhereSQL & " OR " & StrCurrentField & " " & DgvQryFltrs.Rows(IntNextRecord).Cells(1).Value.ToString.Substring(1, InStr(DgvQryFltrs.Rows(IntNextRecord).Cells(1).Value.ToString, ")") - 2) & " "
                                 If IsNumeric(DgvQryFltrs.Rows(IntNextRecord).Cells(2).Value) = True Then
                                     StrWhereSQL = StrWhereSQL & DgvQryFltrs.Rows(IntNextRecord).Cells(2).Value.ToString
                                 Else

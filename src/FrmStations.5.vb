@@ -8,7 +8,8 @@ Partial Public Class FrmStations
 
         StrImageFile = Replace(StrImageFile, "\\logoserver.example\STNLOGO\", StrLogoDir)
         imgFleStream = New System.IO.FileStream(StrImageFile, IO.FileMode.Open, IO.FileAccess.Read)
-        ImgNewImage = Image.FromStream(imgFleStream)
+        ' A copy, so the image no longer needs the stream closed below.
+        ImgNewImage = New Bitmap(Image.FromStream(imgFleStream))
 
         imgFleStream.Close()
         imgFleStream.Dispose()
@@ -73,7 +74,7 @@ Partial Public Class FrmStations
 
             If Not IsNothing(AStrFilters) Then
                 For IntX = 0 To AStrFilters.Length - 1
-                    If InStr(AStrFilters(IntX), StrFilterName & ",") Then
+                    If Split(AStrFilters(IntX), ",")(0) = StrFilterName Then
                         IntPos = IntX
                         Exit For
                     End If
@@ -93,7 +94,7 @@ Partial Public Class FrmStations
 
             For IntX = 0 To DgvQryFltrs.RowCount - 1
                 For IntY = 0 To DgvQryFltrs.ColumnCount - 1
-                    StrFilterName = StrFilterName & "," & Trim(DgvQryFltrs.Rows(IntX).Cells(IntY).Value.ToString)
+                    StrFilterName = StrFilterName & ",""" & Replace(Trim(DgvQryFltrs.Rows(IntX).Cells(IntY).Value.ToString), """", "") & """"
                 Next
             Next
 
@@ -307,7 +308,8 @@ Partial Public Class FrmStations
             For IntX = 0 To AStrFilters.GetUpperBound(0)
                 StrFilterList = AStrFilters(IntX)
                 Dim IntY As Integer
-                Dim StrFilterValues As String() = Split(StrFilterList, ",")
+                ' Values are quoted, so a comma inside one does not split it.
+                Dim StrFilterValues As String() = Array.ConvertAll(System.Text.RegularExpressions.Regex.Split(If(StrFilterList, ""), ",(?=(?:[^""]*""[^""]*"")*[^""]*$)"), Function(StrValue) StrValue.Trim(""""c))
 
 
                 If StrFilterValues(0) = Trim(TsCboFilter.Text) Then

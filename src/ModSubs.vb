@@ -4,7 +4,11 @@ Module ModSubs
         Dim Excel = Process.GetProcessesByName(strProcName)
 
         For Each P As Process In Excel
-            If (P.StartTime >= datestart And P.StartTime <= dateEnd) Or bolCloseAll = True Then
+            ' Read on its own line: a process whose start time may not be read is left out, and
+            ' the walk goes on with the next one.
+            Dim BolInRange As Boolean = False
+            BolInRange = P.StartTime >= datestart And P.StartTime <= dateEnd
+            If BolInRange Or bolCloseAll = True Then
                 P.Kill()
 
                 If bolCloseAll = False Then Exit For
@@ -19,8 +23,9 @@ Module ModSubs
 
 L0:
         ' Errors are never rethrown. Errors containing "Access is denied", such as reading another
-        ' user's process, are ignored, and others are mailed.
+        ' user's process, skip that process, and others are mailed.
         If InStr(Err.Description, "Access is denied") = 0 Then MailAdministator("Error in GARDEZO Module Subroutines (SUB_EndExcelApp) procedure. " & vbCrLf & Err.Description, "")
+        If InStr(Err.Description, "Access is denied") <> 0 Then Resume Next
     End Sub
 
     Public Sub AddDgvComboItemsFromClst(ByRef DgCboFillItems As DataGridViewComboBoxCell, ClstCheckItems As CheckedListBox.CheckedItemCollection)
@@ -52,8 +57,8 @@ L0:
         FileOpen(IntInFileNumber, StrFileName, OpenMode.Input)
 
         Do Until EOF(IntInFileNumber)
-            ' Lines are split on every comma with no quote handling.
-            StrLineArray = Split(LineInput(IntInFileNumber), ",")
+            ' Lines are split on the commas outside double quotes, and each field loses its quotes.
+            StrLineArray = Array.ConvertAll(Text.RegularExpressions.Regex.Split(LineInput(IntInFileNumber), ",(?=(?:[^""]*""[^""]*"")*[^""]*$)"), Function(StrField) StrField.Trim(""""c))
             DgvOutputRecs.Rows.Add()
 
             For intX As Integer = 0 To StrLineArray.GetUpperBound(0)
@@ -283,7 +288,7 @@ L0:
                         End If
                     ElseIf DgvOutputRecs.Columns(intY).Name = "ColSendType" Then
                         ' ColSendType combos store their selected value instead of the item list.
-                        StrRecData = StrRecData & DgCboOutput.Value.ToString & ","
+                        StrRecData = StrRecData & Convert.ToString(DgCboOutput.Value) & ","
                     Else
                         If BolIncludeQuotes Then
                             ' A combo with no items is written as an empty field.
@@ -295,9 +300,9 @@ L0:
                 Else
                     If BolIncludeQuotes Then
                         ' Values are trimmed and have double quotes removed before writing.
-                        StrRecData = StrRecData & """" & Replace(Trim(DgvOutputRecs.Rows(intX).Cells(intY).Value.ToString), """", "") & ""","
+                        StrRecData = StrRecData & """" & Replace(Trim(Convert.ToString(DgvOutputRecs.Rows(intX).Cells(intY).Value)), """", "") & ""","
                     Else
-                        StrRecData = StrRecData & Replace(Trim(DgvOutputRecs.Rows(intX).Cells(intY).Value.ToString), """", "") & ","
+                        StrRecData = StrRecData & Replace(Trim(Convert.ToString(DgvOutputRecs.Rows(intX).Cells(intY).Value)), """", "") & ","
                     End If
                 End If
             Next
@@ -330,8 +335,8 @@ L0:
     End Sub
 
     Public Sub SaveDataTabletoExcel(DtData As DataTable, StrFileName As String)
+        Dim IntXLSFileNumber = FreeFile()
         Try
-            Dim IntXLSFileNumber = FreeFile()
             Dim StrDataLine As String = ""
 
             FileOpen(IntXLSFileNumber, StrFileName, OpenMode.Output)
@@ -354,7 +359,9 @@ L0:
 
             FileClose(IntXLSFileNumber)
         Catch ex As Exception
-
+            ' The file is let go and the user told that it was not written.
+            FileClose(IntXLSFileNumber)
+            MsgBox("The file " & StrFileName & " could not be saved: " & ex.Message, MsgBoxStyle.Critical, "GARDEZO Error Message")
         End Try
 
 
@@ -374,18 +381,19 @@ L0:
         Dim ScrScreens() As Screen = Screen.AllScreens
 
         ' With exactly two screens the widths are added; any other screen count checks the first
-        ' screen only. A saved position outside that area resets to 0,0.
+        ' screen only. A saved position outside that area, or left of or above it (a minimized
+        ' window's), resets to 0,0.
         If ScrScreens.Count = 2 Then
             Dim IntMonitorWidth As Integer = ScrScreens(0).Bounds.Width
 
             IntMonitorWidth += ScrScreens(1).Bounds.Width
 
-            If IntMonitorWidth < StrLocData(0) Or ScrScreens(0).Bounds.Height < StrLocData(1) Then
+            If IntMonitorWidth < StrLocData(0) Or ScrScreens(0).Bounds.Height < StrLocData(1) Or StrLocData(0) < 0 Or StrLocData(1) < 0 Then
                 StrLocData(0) = 0
                 StrLocData(1) = 0
             End If
         Else
-            If ScrScreens(0).Bounds.Width < StrLocData(0) Or ScrScreens(0).Bounds.Height < StrLocData(1) Then
+            If ScrScreens(0).Bounds.Width < StrLocData(0) Or ScrScreens(0).Bounds.Height < StrLocData(1) Or StrLocData(0) < 0 Or StrLocData(1) < 0 Then
                 StrLocData(0) = 0
                 StrLocData(1) = 0
             End If
@@ -402,6 +410,7 @@ L0:
             Dim strFilePath As String = "C:\Users\" & Environment.UserName & "\.aws\config"
             Dim strTextLine As String
 
+            IO.Directory.CreateDirectory("C:\Users\" & Environment.UserName & "\.aws")
             FileOpen(objFileNumber, strFilePath, OpenMode.Output)
 
             ' Output mode replaces the whole file, so any other profiles in config and credentials
@@ -444,7 +453,7 @@ L0:
 
     Public Sub UploadFTPFiles(StrULFile As String, StrSaveFile As String, StrPort As String, StrServer As String, StrDirPath As String, StrUsername As String, StrPassword As String)
         ' Ports of 22 or below go over plain FTP, including an empty or non-numeric StrPort that
-        ' Val reads as 0. Higher ports use SFTP.
+        ' Val reads as 0. Higher ports use SFTP, on that port.
         If Val(StrPort) <= 22 Then
             Dim RequestClient As New Net.WebClient
 
@@ -455,9 +464,13 @@ L0:
                 .UploadFile("ftp://" & StrServer & StrDirPath & StrSaveFile, StrULFile)
             End With
         Else
-            Dim ConnInfo As New Renci.SshNet.PasswordConnectionInfo(StrServer, StrUsername, StrPassword)
+            Dim ConnInfo As New Renci.SshNet.PasswordConnectionInfo(StrServer, CInt(StrPort), StrUsername, StrPassword)
+            Dim StrKnownHosts As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), ".ssh", "known_hosts")
 
             With New Renci.SshNet.SftpClient(ConnInfo)
+                ' The server is trusted only with a key that this user's known_hosts file lists for
+                ' it ("server", or "[server]:port" off port 22), as OpenSSH keeps them.
+                AddHandler .HostKeyReceived, Sub(ObjSender, e) e.CanTrust = IO.File.Exists(StrKnownHosts) AndAlso IO.File.ReadAllLines(StrKnownHosts).Any(Function(StrLine) Split(StrLine, " ").Length >= 3 AndAlso Split(Split(StrLine, " ")(0), ",").Contains(If(Val(StrPort) = 22, StrServer, "[" & StrServer & "]:" & StrPort)) AndAlso Split(StrLine, " ")(2) = Convert.ToBase64String(e.HostKey))
                 .Connect()
                 .ChangeDirectory(Trim(StrDirPath))
 

@@ -140,8 +140,11 @@ Partial Public Class FrmFile
             Next
             UpdateStatus("", 0, 0)
             FileClose(fnum)
-            FileIO.FileSystem.CopyFile(TslSaveDir.Text & Format(Now, "yyMMdd") & "_DATagData_.csv", TslSaveDir.Text & Format(Now, "yyMMdd") & "_DATagData_" & Format(MinDate, "yyMMdd") & "_" & Format(MaxDate, "yyMMdd") & ".csv")
-            FileIO.FileSystem.DeleteFile(TslSaveDir.Text & Format(Now, "yyMMdd") & "_DATagData_.csv")
+            ' A file of bots alone has no output file to rename.
+            If srr.Length <> 0 Then
+                FileIO.FileSystem.CopyFile(TslSaveDir.Text & Format(Now, "yyMMdd") & "_DATagData_.csv", TslSaveDir.Text & Format(Now, "yyMMdd") & "_DATagData_" & Format(MinDate, "yyMMdd") & "_" & Format(MaxDate, "yyMMdd") & ".csv")
+                FileIO.FileSystem.DeleteFile(TslSaveDir.Text & Format(Now, "yyMMdd") & "_DATagData_.csv")
+            End If
 
         Next
     End Sub
@@ -202,7 +205,8 @@ Partial Public Class FrmFile
         If e.ColumnIndex = 4 Then
             Dim TypeData() As DataRow
             Dim ParamField As String
-            TypeData = DtFileParam.Select("paramtype = '" & DgvParamMap.Rows(e.RowIndex).Cells(4).Value.ToString & "'")
+            TypeData = DtFileParam.Select("paramtype = '" & Replace(Convert.ToString(DgvParamMap.Rows(e.RowIndex).Cells(4).Value), "'", "''") & "'")
+            If TypeData.Length = 0 Then Exit Sub
             ParamField = TypeData(0)("opt1").ToString
             If ParamField = "EXP" Then
 

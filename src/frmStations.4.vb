@@ -114,7 +114,7 @@ Partial Public Class FrmStations
             .FileName = "StationExport_" & Format(Now, "yyyyMMddHHmm")}
 
         With diaSaveFile
-            .ShowDialog()
+            If .ShowDialog() <> DialogResult.OK Then Exit Sub
             Dim StrExportFile As String = .FileName
             If StrExportFile = "" Then Exit Sub
             If MsgBox("Include Last Used Date? This will take up to 20 minites to run.", vbYesNo, "ZenbeTor Promt") = vbNo Then
@@ -145,7 +145,7 @@ Partial Public Class FrmStations
 
     Private Sub TsmCopy_Click(sender As Object, e As EventArgs) Handles TsmCopy.Click
 
-        My.Computer.Clipboard.SetImage(PicStnLogo.Image)
+        If IsNothing(PicStnLogo.Image) = False Then My.Computer.Clipboard.SetImage(PicStnLogo.Image)
 
     End Sub
 
@@ -215,7 +215,7 @@ Partial Public Class FrmStations
 
     Private Sub TxtCmntNote_LostFocus(sender As Object, e As EventArgs) Handles TxtCmntNote.LostFocus
 
-        If DgvStations.SelectedRows(0).Cells("stationdesc").Value <> TxtCmntNote.Text Then UpdateStationDGVCells(sender.Tag, Trim(sender.Text))
+        If DgvStations.SelectedRows.Count <> 0 AndAlso DgvStations.SelectedRows(0).Cells("stationdesc").Value <> TxtCmntNote.Text Then UpdateStationDGVCells(sender.Tag, Trim(sender.Text))
 
     End Sub
 

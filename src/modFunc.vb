@@ -105,7 +105,7 @@ Module ModFunc
         Dim dWeekOf As Date = dDate
         ' Without a day name, the system's weekday name is used. The cases below match only
         ' English names, so Monday or any other name returns dDate unchanged.
-        If strDayOfWeek = "" Then strDayOfWeek = WeekdayName(Weekday(dDate, vbSunday), False, vbUseSystemDayOfWeek)
+        If strDayOfWeek = "" Then strDayOfWeek = WeekdayName(Weekday(dDate, vbSunday), False, vbSunday)
         Select Case UCase(strDayOfWeek)
             Case "TUESDAY"
                 dWeekOf = DateAdd(DateInterval.Day, -1, dDate)
@@ -240,13 +240,14 @@ Module ModFunc
     ''' into the table named by strQuery and returns an empty table. On error an alert is mailed and
     ''' an empty or partial table is returned.
     ''' </summary>
-    Function QueryDatabaseData(strQuery As String, ByVal strConnection As String, Optional ByVal strSQLCmdType As String = "SELECT", Optional ByVal dsCopyTable As DataTable = Nothing) As DataTable
+    Function QueryDatabaseData(strQuery As String, ByVal strConnection As String, Optional ByVal strSQLCmdType As String = "SELECT", Optional ByVal dsCopyTable As DataTable = Nothing, Optional ByVal sqlParams As SqlClient.SqlParameter() = Nothing) As DataTable
 
         ' OVERVIEW: Query data from the database.
         ' PARAMETERS: ByVal strQuery As String
         '             ByVal strConnection As String
         '             ByVal strSQLCmdType As String
         '             ByVal dsCopyTable As DataTable
+        '             ByVal sqlParams As SqlClient.SqlParameter(), the values of the query's @ names
         ' RETURNS: DataTable
         ' VERSION HISTORY:
         '   1.0 - 04/17/2013: Initial version.
@@ -262,6 +263,7 @@ Module ModFunc
                     sdaRunData.SelectCommand = New SqlClient.SqlCommand(strQuery, objConnection)
                     ' 1200 seconds, which is 20 minutes.
                     sdaRunData.SelectCommand.CommandTimeout = 1200
+                    If sqlParams IsNot Nothing Then sdaRunData.SelectCommand.Parameters.AddRange(sqlParams)
                     sdaRunData.Fill(dtQueryData)
                 Else
                     ' Bulk copy opens its own connection from the string, so objConnection is not
@@ -302,7 +304,7 @@ Module ModFunc
         objCommand.Connection = objConnection
         objCommand.CommandText = strQueryData
         sdaRunData.SelectCommand = objCommand
-        Dim objDataReader As MySqlDataReader = objCommand.ExecuteReader
+        Dim objDataReader As MySqlDataReader = objCommand.ExecuteReader(CommandBehavior.CloseConnection)
 
         Return objDataReader
 
@@ -434,8 +436,10 @@ Module ModFunc
         Dim StrErrorString As String
 
         'Get process error or output string
+        ' Standard error is read alongside, so a child that fills it is never left waiting.
+        Dim TskErrorString = ObjProcess.StandardError.ReadToEndAsync()
         StrOutputString = ObjProcess.StandardOutput.ReadToEnd()
-        StrErrorString = ObjProcess.StandardError.ReadToEnd()
+        StrErrorString = TskErrorString.Result
 
         If ObjProcess.HasExited = True Then
             ' Any error text takes priority over the output.

@@ -100,18 +100,22 @@ Public Module DatabaseTests
 
     ''' <summary>D4: a filter is saved under its name, loaded back, and deleted.</summary>
     Public Sub FiltersAreSavedLoadedAndDeleted()
+        Started()
         Dim Saved = _StrProgShareDirectory & "Database_Filters.txt"
+        File.WriteAllText(Saved, "Coast,Station,(=) Equal To,WABC" & vbCrLf) ' an earlier Coast, the only filter
         Dim Frm = OpenScreen()
-        Frm.DgvQryFltrs.Rows.Add("Station", "(=) Equal To", "KTLA")
         Frm.TsCboFilter.Text = "Coast"
-        Frm.TsbSave.PerformClick()
-        Check(File.ReadAllText(Saved).Contains("Coast,Station,(=) Equal To,KTLA"), "the saved line")
         Frm.DgvQryFltrs.Rows.Clear()
+        Frm.DgvQryFltrs.Rows.Add("Station", "(=) Equal To", "KTLA")
+        Frm.TsbSave.PerformClick()
+        Same("Coast,Station,(=) Equal To,KTLA", File.ReadAllText(Saved).Trim(), "the saved filter, in place of the earlier")
+        Frm.Close()
+        Frm = OpenScreen()
         Frm.TsCboFilter.SelectedIndex = Frm.TsCboFilter.Items.IndexOf("Coast")
         Same(1, Frm.DgvQryFltrs.RowCount, "rows loaded")
         Same("KTLA", Frm.DgvQryFltrs.Rows(0).Cells(2).Value, "value loaded")
         Frm.TsCboFilter.Text = "Coast"
-        Frm.TsbDelete.PerformClick()
+        Frm.TsbDelete.PerformClick() ' the only filter
         Check(Not File.ReadAllText(Saved).Contains("Coast"), "the line deleted")
         Frm.Close()
     End Sub

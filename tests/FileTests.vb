@@ -31,6 +31,9 @@ Public Module FileTests
         File.WriteAllText(Path.Combine(Frm.TslOpenDir.Text, "late.csv"), "x" & vbCrLf)
         Pump(1500)
         Same("calls.csv,late.csv,notes.txt", Listed(Frm), "the list after a file arrives")
+        ' A name that no process has, an apostrophe in it, leaves the process as it was.
+        Frm.CboProcType.Text = "Bob's process"
+        Leave(Frm.CboProcType)
         Frm.Close()
     End Sub
 
@@ -49,6 +52,8 @@ Public Module FileTests
         Frm.DgvRawData.Rows(0).Cells(0).Value = "Header"
         Same(3, Frm.DgvParamMap.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow), "parameters of the header")
         Same("Station|WABC", Frm.DgvParamMap.Rows(0).Cells(1).Value & "|" & Frm.DgvParamMap.Rows(0).Cells(2).Value, "first parameter and its sample")
+        ' Clicking the type cell before a type is picked changes nothing.
+        GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Frm.DgvParamMap, {New DataGridViewCellEventArgs(4, 0)})
         Frm.DgvParamMap.Rows(0).Cells(4).Value = "Station"
         Frm.TsCboFileTypes.Text = "CSV"
         Frm.TsbRefresh.PerformClick()
@@ -116,6 +121,15 @@ Public Module FileTests
         Same("station,date,time", Lines(0), "the header")
         Same(3, Lines.Length, "header and one line of each file")
         Check(Lines.Any(Function(l) l.StartsWith("KTLA")) AndAlso Lines.Any(Function(l) l.StartsWith("WABC")), "both files' lines: " & String.Join("|", Lines))
+        ' A file that cannot be written is told, not taken for done.
+        Dim Taken = Path.Combine(Frm.TslSaveDir.Text, "taken.csv")
+        Directory.CreateDirectory(Taken)
+        Frm.TxtExportFilename.Text = "taken.csv"
+        Frm.TsmSelectAll.PerformClick()
+        Dim Failed As New MessageAnswer(DialogResult.OK)
+        Frm.CmdProcess.PerformClick()
+        Directory.Delete(Taken)
+        Check(Failed.Seen AndAlso Failed.Text.Contains("could not be saved"), "the message of the failed save")
         Frm.Close()
     End Sub
 
@@ -145,12 +159,14 @@ Public Module FileTests
     Public Sub PassLeadRecords()
         Dim Frm = OpenScreen()
         Dim Stamp = Format(Now.AddDays(-10), "yyyy-MM-dd HH:mm:ss")
+        ' The default range ends with the day before this week; a lead of that afternoon is in it.
+        Dim LastDay = Format(GetWeekOf(Now).AddDays(-1), "yyyy-MM-dd") & " 15:00:00"
         Put(Frm, "AdExport_leads.csv", "cid,client stamp,CallCenterTime,Lead_Description,ZipCode",
-            "C100," & Stamp & "," & Stamp & ",Pass,9001", "C200," & Stamp & "," & Stamp & ",Lead,10001")
-        Put(Frm, "phones.csv", "cid,phone", "C100,8005550101")
+            "C100," & Stamp & "," & Stamp & ",Pass,9001", "C200," & Stamp & "," & Stamp & ",Lead,10001", "C300," & LastDay & "," & LastDay & ",Pass,9001")
+        Put(Frm, "phones.csv", "cid,phone", "C100,8005550101", "C300,8005550303")
         RunProcess(Frm, "ActiveStyle Pass Lead", "AdExport_leads.csv", "phones.csv")
         Dim Lines = File.ReadAllLines(Path.Combine(Frm.TslSaveDir.Text, Frm.TxtExportFilename.Text))
-        Same("TELE8005550101" & Format(CDate(Stamp), "yyyyMMddHHmm") & "PASS000001000000090010000000000C100", String.Join("|", Lines), "the records")
+        Same("TELE8005550101" & Format(CDate(Stamp), "yyyyMMddHHmm") & "PASS000001000000090010000000000C100|TELE8005550303" & Format(CDate(LastDay), "yyyyMMddHHmm") & "PASS000001000000090010000000000C300", String.Join("|", Lines), "the records")
         Frm.Close()
     End Sub
 
@@ -158,15 +174,18 @@ Public Module FileTests
     Public Sub UpdateLogsProgramming()
         Dim Frm = OpenScreen()
         Put(Frm, "programs.csv", "CLIENT,CLIENT NAME,PRODUCT,RELEASE NAME,ISCI/AD-ID,DURATION,CNTRY,RANK,DMA,DMA CODE,STATION,STATION NAME,AFFILIATION,DATE AIRED,DAY OF WEEK,DAYPART,AIR START TIME,AIR END TIME,PROGRAM NAME,ENCODE DATE,ENCODE TIME,REL TYPE,IDENTIFIER 1,IDENTIFIER 2,IDENTIFIER 3,SID,DISCID,AUD SOURCE,HH IMP,HH RATING,P2+ IMP,P2+ RATING,WORKING WOM IMP,WORKING WOM RATING,C 2-11 IMP,C 2-11 RATING,C 6-11 IMP,C 6-11 RATING,TEEN IMP,TEEN RATING,M TEEN IMP,M TEEN RATING,F TEEN IMP,F TEEN RATING,W 18+ IMP,W 18+ RATING,W 18-34 IMP,W 18-34 RATING,W 18-49 IMP,W 18-49 RATING,W 25-54 IMP,W 25-54 RATING,W 35+ IMP,W 35+ RATING,W 55+ IMP,W 55+ RATING,M 18+ IMP,M 18+ RATING,M 18-34 IMP,M 18-34 RATING,M 18-49 IMP,M 18-49 RATING,M 25-54 IMP,M 25-54 RATING,M 35+ IMP,M 35+ RATING,M 55+ IMP,M 55+ RATING,A 18+ IMP,A 18+ RATING,A 18-34 IMP,A 18-34 RATING,A 18-49 IMP,A 18-49 RATING,A 25-54 IMP,A 25-54 RATING,A 35+ IMP,A 35+ RATING,A 55+ IMP,A 55+ RATING,$$$,AIR EVENT ID,W18-54 IMP,W18-54 RATING,M 18-54 IMP,M 18-54 RATING,A 18-54 IMP,A 18-54 RATING,W 25-49 IMP,W 25-49 RATING,M 25-49 IMP,M 25-49 RATING,A 25-49 IMP,A 25-49 RATING,W 50+ IMP,W 50+ RATING,M 50+ IMP,M 50+ RATING,A 50+ IMP,A 50+ RATING,W 35-64 IMP,W 35-64 RATING,M 35-64 IMP,M 35-64 RATING,A 35-64 IMP,A 35-64 RATING,W 35-54 IMP,W 35-54 RATING,M 35-54 IMP,M 35-54 RATING,A 35-54 IMP,A 35-54 RATING,W 25+ IMP,W 25+ RATING,M 25+ IMP,M 25+ RATING,A 25+ IMP,A 25+ RATING",
-            "BETA,Beta Inc,GAD,Launch,T200,60,US,2,LA,803,KTLA,KTLA Los Angeles,IND,2026-12-11,FRI,DAY,13:55,14:30,Afternoon Movie")
+            "BETA,Beta Inc,GAD,Launch,T200,60,US,2,LA,803,KTLA,KTLA Los Angeles,IND,2026-12-11,FRI,DAY,13:55,14:30,Afternoon Movie",
+            "BETA,Beta Inc,GAD,Launch,T200,60,US,2,LA,803,KTLA,KTLA Los Angeles,IND,2026-12-11,FRI,DAY,9:02,9:40,Morning Show")
         AddWeekOfDecember7(Frm)
-        QueryDatabaseData("INSERT INTO posttime (cclient, cstation, cprgname, date, milltime) VALUES ('BETA', 'KTLA', '', '2026-12-11', 1400)", _StrCORESQLCon)
+        QueryDatabaseData("INSERT INTO posttime (cclient, cstation, cprgname, date, milltime) VALUES ('BETA', 'KTLA', '', '2026-12-11', 1400), ('BETA', 'KTLA', '', '2026-12-11', 858)", _StrCORESQLCon)
         Try
             RunProcess(Frm, "Update Logs Programming", "programs.csv")
             Same("Afternoon Movie", Core("SELECT cprgname FROM posttime WHERE milltime = 1400"), "the log's program")
-            Same("Total Records Updated #1", Frm.TslStatus.Text, "the status")
+            ' A one-digit hour, and five minutes before 9:02 across the hour.
+            Same("Morning Show", Core("SELECT cprgname FROM posttime WHERE milltime = 858"), "the log four minutes before a program")
+            Same("Total Records Updated #2", Frm.TslStatus.Text, "the status")
         Finally
-            QueryDatabaseData("DELETE FROM posttime WHERE milltime = 1400", _StrCORESQLCon)
+            QueryDatabaseData("DELETE FROM posttime WHERE milltime IN (1400, 858)", _StrCORESQLCon)
         End Try
         Frm.Close()
     End Sub
@@ -174,10 +193,20 @@ Public Module FileTests
     ''' <summary>F8, URI: a ratings file's lines become rtgimp rows, with a column added for each new demographic.</summary>
     Public Sub ImportRatings()
         Dim Frm = OpenScreen()
-        Put(Frm, "ratings.csv", "Date,Day,Time,Station,HH Rtg,HH Imp,Demo Rtg,Demo Imp", "Ratings report,,,,,,,", "Market: Los Angeles,,,,,,,",
-            ",,,,HH,HH,W18-49,W18-49", ",,,,Rtg,Imp,Rtg,Imp", ",,,,,,,", "12/10/2026,Thu,01:00 PM-01:30 PM,KTLA-TV,2.5,12500,1.2,6000")
-        RunProcess(Frm, "Update Ratings and Impressions", "ratings.csv")
-        Same("TV|LA|KTLA|1300.00|1330.00|2.50|12500.00|1.20|6000", String.Join("|", QueryDatabaseData("SELECT cmedia, cmarket, cstation, starttime, endtime, hh_rat, hh_imp, w1849_rat, w1849_imp FROM rtgimp WHERE bcdate = '2026-12-10'", _StrDADSQLCon).Rows(0).ItemArray), "the ratings row")
+        Put(Frm, "ratings.csv", "Date,Day,Time,Station,HH Rtg,HH Imp,Demo Rtg,Demo Imp,Demo2 Rtg,Demo2 Imp", "Ratings report,,,,,,,,,", "Market: Los Angeles,,,,,,,,,",
+            ",,,,HH,HH,W18-49,W18-49,Adults 25-54,Adults 25-54", ",,,,Rtg,Imp,Rtg,Imp,Rtg,Imp", ",,,,,,,,,", "12/10/2026,Thu,01:00 PM-01:30 PM,KTLA-TV,2.5,12500,1.2,6000,0.8,4000",
+            "12/10/2026,Thu,12:00 AM-12:30 AM,KCAL's 9,0.5,2500,0.2,1000,0.1,500", "12/10/2026,Thu,02:00 PM-02:30 PM,KXYZ-TV,1.5,7500,0.6,3000,0.4,2000")
+        ' KCAL's 9 has no mapping, and KXYZ-TV's station is not in CORE.
+        QueryDatabaseData("INSERT INTO progdemo_stations (compstn, cstation) VALUES ('KXYZ-TV', 'KXYZ')", _CONSTR_PROD)
+        Try
+            RunProcess(Frm, "Update Ratings and Impressions", "ratings.csv")
+        Finally
+            QueryDatabaseData("DELETE FROM progdemo_stations WHERE compstn = 'KXYZ-TV'", _CONSTR_PROD)
+        End Try
+        Dim Rows = QueryDatabaseData("SELECT cmedia, cmarket, cstation, starttime, endtime, hh_rat, hh_imp, w1849_rat, w1849_imp, [adults 2554_rat], stnname FROM rtgimp WHERE bcdate = '2026-12-10' ORDER BY starttime", _StrDADSQLCon).Rows
+        Same("TV|LA|KTLA|1300.00|1330.00|2.50|12500.00|1.20|6000|0.80|KTLA-TV", String.Join("|", Rows(1).ItemArray), "the ratings row")
+        Same("TV|N\A|N\A|0.00|30.00|KCAL's 9", String.Join("|", {0, 1, 2, 3, 4, 10}.Select(Function(c) Rows(0)(c))), "the unmapped station's row, from midnight")
+        Same("TV|N\A|N\A|1400.00", String.Join("|", {0, 1, 2, 3}.Select(Function(c) Rows(2)(c))), "the row of a station CORE does not hold")
         Frm.Close()
     End Sub
 
@@ -188,15 +217,20 @@ Public Module FileTests
         Lines.Add("Network,Creative,Type,C3,C4,C5,C6,C7,C8,Length,C10,C11,Air Date,C13,C14,C15,Air Time,C17,C18,C19,Orders,Calls,C22,C23")
         Lines.Add("WABC,SODA FIZZ,TV,,,,,,,30,,,11/16/2026,,,,11/16/2026 12:10,,,,1234567,12,,")
         Lines.Add("KXYZ,SODA FIZZ 2,TV,,,,,,,30,,,11/17/2026,,,,11/17/2026 15:00,,,,1234567,3,,")
+        ' WNBC has two logs of other access codes and no length; a station name with an apostrophe; orders shorter than six digits.
+        Lines.Add("WNBC,OTHER SPOT,TV,,,,,,,30,,,11/16/2026,,,,11/16/2026 13:00,,,,0,1,,")
+        Lines.Add("KID'S TV,NO SUCH SPOT,TV,,,,,,,30,,,11/16/2026,,,,11/16/2026 14:00,,,,0,1,,")
+        Lines.Add("WABC,SODA FIZZ,TV,,,,,,,30,,,11/16/2026,,,,11/16/2026 12:20,,,,1234,5,,")
         Put(Frm, "tvs.csv", Lines.ToArray())
         QueryDatabaseData("INSERT INTO tapedetl (cmedia, cclient, cproduct, tapecd, name, clength) VALUES ('TV', 'BBDY', 'SOD', 'T300-H', 'Soda Fizz', '30')", _StrCORESQLCon)
-        QueryDatabaseData("INSERT INTO posttime (cmedia, cmarket, cclient, cproduct, cestimate, caccess, cstation, tape, clength, date, source) VALUES ('TV', 'NY', 'BBDY', 'SOD', '03', 'C1', 'WABC', 'T300', '30', '2026-11-16', 'CORE')", _StrCORESQLCon)
+        QueryDatabaseData("INSERT INTO posttime (cmedia, cmarket, cclient, cproduct, cestimate, caccess, cstation, tape, clength, date, source) VALUES ('TV', 'NY', 'BBDY', 'SOD', '03', 'C1', 'WABC', 'T300', '30', '2026-11-16', 'CORE'), ('TV', 'NY', 'BBDY', 'SOD', '03', 'C7', 'WNBC', 'T900', '', '2026-11-16', 'CORE'), ('TV', 'NY', 'BBDY', 'SOD', '03', 'C8', 'WNBC', 'T900', '', '2026-11-16', 'CORE')", _StrCORESQLCon)
         Try
             RunProcess(Frm, "TVS CORE Import", "tvs.csv")
             Dim Output = Path.Combine(Frm.TslSaveDir.Text, "TVS_OrgTeleEst_20261116_20261117")
-            Dim Prefix = "INHSOBBDYSOD DAVETVBBDYSOD 03  C1  WABC        202611161210"
-            Same(Prefix & "TVSR123456" & Space(40) & "|" & Prefix & "TVSS000012" & Space(40), String.Join("|", File.ReadAllLines(Output & ".new")), "the records")
-            Check(File.ReadAllLines(Output & "_Error.csv")(1).EndsWith(",Unknown"), "the unknown station's line")
+            Dim Prefix = "INHSOBBDYSOD DAVETVBBDYSOD 03  C1  WABC        20261116"
+            Same(Prefix & "1210TVSR123456" & Space(40) & "|" & Prefix & "1210TVSS000012" & Space(40) & "|" & Prefix & "1220TVSR001234" & Space(40) & "|" & Prefix & "1220TVSS000005" & Space(40), String.Join("|", File.ReadAllLines(Output & ".new")), "the records")
+            Dim Errors = File.ReadAllLines(Output & "_Error.csv")
+            Check(Errors(1).EndsWith(",Unknown") AndAlso Errors(2).StartsWith("WNBC,") AndAlso Errors(2).EndsWith(",Exists") AndAlso Errors(3).StartsWith("KID'S TV,") AndAlso Errors(3).EndsWith(",Unknown"), "the lines of the spots without a log: " & String.Join("|", Errors))
         Finally
             QueryDatabaseData("DELETE FROM posttime WHERE cclient = 'BBDY'", _StrCORESQLCon)
             QueryDatabaseData("DELETE FROM tapedetl WHERE cclient = 'BBDY'", _StrCORESQLCon)
@@ -286,8 +320,10 @@ Public Module FileTests
         Dim Header = "event,timestamp,advertiserid,clientuuid,sessionid,ip,useragent,referrerurl,hostname,pagepath,visittype,utm_campaign,utm_term,utm_medium,utm_source,productsku,transactionid,transactionrevenue,transactions,ordercouponcode,conversionid,conversionname,isbot"
         Dim Row = "pageview,2026-12-08T14:30:00Z,ADV1,u1,s1,{0},Mozilla,https://ref.example,shop.example,/,new,winter,,cpc,search,,,,,,,,FALSE"
         Put(Frm, "tags.csv", Header, String.Format(Row, "203.0.113.7"), String.Format(Row, "198.51.100.20"), String.Format(Row, "99.1.2.3"), String.Format(Row, "198.51.100.21"), String.Format(Row, "203.0.113.8"), String.Format(Row, "8.8.8.8"))
+        ' A file of bots alone, processed first, leaves no file and stops nothing.
+        Put(Frm, "bots.csv", Header, String.Format(Row, "203.0.113.9").Replace(",FALSE", ",TRUE"))
         Empty(Frm.TslSaveDir.Text)
-        RunProcess(Frm, "DA Tag Geo Mapping", "tags.csv")
+        RunProcess(Frm, "DA Tag Geo Mapping", "bots.csv", "tags.csv")
         Dim Lines = OnlyFile(Frm.TslSaveDir.Text, Format(Now, "yyMMdd") & "_DATagData_261208_261208.csv")
         Same(7, Lines.Length, "the header and the six rows")
         Check(Lines.All(Function(l) l.Split(","c).Length = 27), "27 fields on every line: " & String.Join("|", Lines))
@@ -318,13 +354,19 @@ Public Module FileTests
         Dim Frm = OpenScreen()
         Put(Frm, "clients_map.csv", "Core,QB", "BETA,Beta Incorporated")
         Put(Frm, "stations_map.csv", "CoreStationCode,QuickBooksVendorName", "KTLA,KTLA Television")
-        Put(Frm, "orders.csv", "Invoice,Client,Station,Month,Net$,Memo", "INV1,BETA,KTLA,MAR/26,1500.00,Spring flight")
+        Put(Frm, "orders.csv", "Invoice,Client,Station,Month,Net$,Memo", "INV1,BETA,KTLA,MAR/26,1500.00,Spring flight", "INV2,""Acme, Inc"",KTLA,MAR/26,200.00,Promo")
         Pump(1500) ' the folder's watcher rebuilds the list (and its checks) for the new files before Process
+        ' A map file's dialog cancelled: nothing is made.
+        Dim Cancelled As New FileAnswer(Nothing, Nothing)
+        RunProcess(Frm, "QuickBooks Import File", "orders.csv")
+        Cancelled.Cancel()
+        Check(Directory.GetFiles(Frm.TslOpenDir.Text, "orders_*_Import.csv").Length = 0, "no import file after a cancelled map")
         Dim Maps As New FileAnswer("clients_map.csv", "stations_map.csv")
+        Dim Mapping As New InputAnswer("Acme Incorporated") ' the client that the map lacks, asked for once
         RunProcess(Frm, "QuickBooks Import File", "orders.csv")
         Dim Output = Directory.GetFiles(Frm.TslOpenDir.Text, "orders_*_Import.csv").Single()
         Check(Text.RegularExpressions.Regex.IsMatch(Path.GetFileName(Output), "^orders_\d{12}_Import\.csv$"), "the stamp: " & Output)
-        Same("Ref No,mVendor,Date,Account,Amount,Customer,Memo|INV1,""KTLA Television"",03/01/2026,Media Purchased For Clients,1500.00,""Beta Incorporated"",Spring flight",
+        Same("Ref No,mVendor,Date,Account,Amount,Customer,Memo|INV1,""KTLA Television"",03/01/2026,Media Purchased For Clients,1500.00,""Beta Incorporated"",Spring flight|INV2,""KTLA Television"",03/01/2026,Media Purchased For Clients,200.00,""Acme Incorporated"",Promo",
              String.Join("|", File.ReadAllLines(Output)), "the import file")
         Frm.Close()
     End Sub

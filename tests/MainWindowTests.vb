@@ -51,6 +51,8 @@ Public Module MainWindowTests
         Main.Show()
         Pump()
         Main.TsmUser.PerformClick()
+        Main.CboInterfaces.Text = "Nothing" ' an interface that is not listed, typed and left, shows nothing
+        Leave(Main.CboInterfaces)
         Main.CboInterfaces.SelectedIndex = Main.CboInterfaces.Items.Cast(Of Object).ToList().FindIndex(Function(i) i.Text = "File")
         Same(_DrUserInfo("frmfile_open").ToString, Main.TxtOpenDirectory.Text, "the open folder shown for File")
         Directory.CreateDirectory("/tmp/brilatia/files/file/in/")
@@ -107,6 +109,12 @@ Public Module MainWindowTests
         Main.TsmData.PerformClick()
         Pump()
         Same(New Point(120, 80), My.MyProject.Forms.FrmData.Location, "position on reopening")
+        My.MyProject.Forms.FrmData.Close()
+        ' A position saved while minimized lies far off the screen: the screen opens at 0,0.
+        UpdateUserInfo("frmdata_loc", "-32000,-32000,0")
+        Main.TsmData.PerformClick()
+        Pump()
+        Check(My.MyProject.Forms.FrmData.Location = New Point(0, 0), "position 0,0 after a minimized close: " & My.MyProject.Forms.FrmData.Location.ToString())
         My.MyProject.Forms.FrmData.Close()
         Main.Close()
     End Sub

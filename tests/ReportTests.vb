@@ -81,6 +81,22 @@ Public Module ReportTests
         Frm.TsbCheck.PerformClick()
         Frm.TsbRemove.PerformClick()
         Same(0, Expanders(Frm).Count, "expanders after checking all and removing")
+        ' Unticking Air Date (1) leaves Product Name (11) ticked.
+        Tick(Frm, "Products", "Product Name")
+        Tick(Frm, "Logs", "Air Date")
+        Tick(Frm, "Logs", "Air Date")
+        Frm.TsbAdd.PerformClick()
+        Same("Products-Product Name", String.Join(",", Expanders(Frm).Select(Function(x) x.Text)), "the expanders after unticking")
+        ' A report with no date parameter is not run.
+        Frm.CboRepName.Text = "Names Only"
+        Frm.TxtExportFilename.Text = "NamesOnly"
+        Frm.CboFileType.Text = "CSV"
+        Frm.CmdSaveProc.PerformClick()
+        Frm.CboRepName.SelectedIndex = Frm.CboRepName.Items.IndexOf("Names Only")
+        Frm.CboOptDateRange.Items.Add(#12/7/2026# & "-" & #12/13/2026#)
+        Dim NoDate As New MessageAnswer(DialogResult.OK)
+        Frm.CmdProcess.PerformClick()
+        Same("No base date is selected", NoDate.Text, "the message")
         Frm.Close()
     End Sub
 
@@ -113,21 +129,43 @@ Public Module ReportTests
         Params(2).Controls(2).Text = "Cost"
         Params(2).Controls(6).Text = "0.00"
         Params(3).Controls(8).Text = "UCLK"
-        Frm.CboRepName.Text = "Log Detail"
+        Frm.CboRepName.Text = "Bob's Log Detail"
         Frm.TxtExportFilename.Text = "LogDetail_"
         Frm.TxtExportFilename.SelectionStart = Frm.TxtExportFilename.Text.Length
         Frm.TsCboDateFrmt.SelectedIndex = Frm.TsCboDateFrmt.Items.IndexOf("yyyyMMdd")
         Frm.CboFileType.Text = "CSV"
         Frm.CboMapName.Text = "Log Detail Weekly"
         Frm.CmdSaveProc.PerformClick()
-        Dim Saved = QueryDatabaseData("SELECT hdrindx, filename FROM rptdet WHERE rptname = 'Log Detail'", _StrDADSQLCon).Rows(0)
+        Dim Saved = QueryDatabaseData("SELECT hdrindx, filename FROM rptdet WHERE rptname = 'Bob''s Log Detail'", _StrDADSQLCon).Rows(0)
         Same("LogDetail_{D|yyyyMMdd}", Saved("filename"), "the saved report, its name stamped from the date menu")
         Same(Saved("hdrindx").ToString, QueryDatabaseData("SELECT hdrindx FROM rptproc WHERE mapname = 'Log Detail Weekly'", _StrDADSQLCon).Rows(0)(0).ToString, "the map keeps the report's headers")
         Same("Air Date|yyyy-MM-dd|True", String.Join("|", QueryDatabaseData("SELECT h.hdrval, h.opt1, h.opt2 FROM rpthdr h WHERE h.tblid = " & Saved("hdrindx").ToString.Split(","c)(0), _StrDADSQLCon).Rows(0).ItemArray), "the first header")
-        Check(Frm.CboRepName.Items.Contains("Log Detail"), "the report is listed after the save")
-        Dim Lines = RunReport(Frm, "Log Detail", "LogDetail_" & Format(Now, "yyyyMMdd") & ".csv")
+        Check(Frm.CboRepName.Items.Contains("Bob's Log Detail"), "the report is listed after the save")
+        Dim Lines = RunReport(Frm, "Bob's Log Detail", "LogDetail_" & Format(Now, "yyyyMMdd") & ".csv")
         Same("Air Date,Station,Cost,Total Responses", Lines(0), "the header")
         Check(Lines.Contains("""2026-12-10"",KTLA,""210.00"",7.00"), "the KTLA log with its clicks counted: " & String.Join("|", Lines))
+        ' Projections: a log of no rate gets the column's default value alone.
+        Frm.TsbCheck.PerformClick()
+        Frm.TsbRemove.PerformClick()
+        For Each Name In {"Air Date", "Station", "Client", "Product", "Access", "Air Time", "Projections"}
+            Tick(Frm, "Logs", Name)
+        Next
+        Frm.TsbAdd.PerformClick()
+        Params = Expanders(Frm)
+        CType(Params(0).Controls(8), CheckBox).Checked = True
+        Params(6).Controls(4).Text = "none"
+        Params(6).Controls(8).Text = "CALL"
+        Frm.CboRepName.Text = "Projections Check"
+        Frm.TxtExportFilename.Text = "Projections"
+        Frm.CboMapName.Text = ""
+        Frm.CmdSaveProc.PerformClick()
+        QueryDatabaseData("INSERT INTO posttime (cmedia, cmarket, cclient, cproduct, caccess, cstation, date, bcdate, milltime, nbuyrate, source) VALUES ('TV', 'LA', 'BETA', 'GAD', 'B1', 'KTLA', '2026-12-09', '2026-12-09', '1000', 0, 'CORE')", _StrCORESQLCon)
+        Try
+            Lines = RunReport(Frm, "Projections Check", "Projections.csv")
+        Finally
+            QueryDatabaseData("DELETE FROM posttime WHERE nbuyrate = 0 AND milltime = '1000'", _StrCORESQLCon)
+        End Try
+        Check(Lines.Any(Function(l) l.EndsWith(",none")), "the log of no rate: " & String.Join("|", Lines))
         Frm.Close()
     End Sub
 
@@ -188,6 +226,7 @@ Public Module ReportTests
         Dim Filters = _StrProgShareDirectory & "Report_Filters.txt"
         If File.Exists(Filters) Then File.Delete(Filters)
         Dim Frm = OpenScreen()
+        Frm.TsbSave.PerformClick() ' no name and no filter yet: nothing to save, and no failure
         Frm.TsCboParameters.SelectedIndex = Frm.TsCboParameters.Items.IndexOf("Station")
         Check(Frm.TsCboSelections.Items.Contains("KTLA"), "the stations of the logs in the value list")
         AddFilter(Frm, "Station", "(=) Equal To", "KTLA")
@@ -208,6 +247,15 @@ Public Module ReportTests
         Frm = OpenScreen()
         Frm.TsCboFilter.SelectedIndex = Frm.TsCboFilter.Items.IndexOf("NorthWest")
         Same("Station|(=) Equal To|KTLA", Frm.DgvQryFltrs.Rows(0).Cells(0).Value & "|" & Frm.DgvQryFltrs.Rows(0).Cells(1).Value & "|" & Frm.DgvQryFltrs.Rows(0).Cells(2).Value, "the loaded filter")
+        ' A map of that filter, picked again after Reset, brings its rows again.
+        QueryDatabaseData("INSERT INTO rptproc (rptid, mapname, fltrname, filetype, filename, hdrindx, prevdays, cntdays, prevweeks, cntweeks, rsltmax, tz) VALUES (1, 'NorthWest Weekly', 'NorthWest', 'CSV', 'NW', '4,5', '0', '0', '0', '0', '100', 'Pacific')", _StrDADSQLCon)
+        Frm.TsbRefReport.PerformClick()
+        For Each Time In {"first", "after Reset"}
+            Frm.TsbReset.PerformClick()
+            Frm.CboMapName.SelectedIndex = -1
+            Frm.CboMapName.SelectedIndex = Frm.CboMapName.Items.IndexOf("NorthWest Weekly")
+            Same(1, Frm.DgvQryFltrs.RowCount, "the map's filter rows, " & Time)
+        Next
         Frm.Close()
         File.Delete(Filters)
     End Sub
@@ -299,6 +347,7 @@ Public Module ReportTests
         Dim ByHand = AddScheduleRow(Frm, "", "")
         ' The row's filter is the one picked last.
         ByHand.Cells(16).Value = "OnlyKTLA"
+        ByHand.Cells(18).Value = "a@client.example,b@client.example"
         Frm.TsCboFilter.SelectedIndex = Frm.TsCboFilter.Items.IndexOf("OnlyKTLA")
         PressRun(Frm, ByHand)
         File.Delete(_StrProgShareDirectory & "Report_Filters.txt")
@@ -320,11 +369,27 @@ Public Module ReportTests
         Frm.NTabControl1.SelectedTab = Frm.NTabPage1
         Pump()
         Frm.CmdProcess.PerformClick() ' a run by hand afterwards sends nothing
+        ' A row that fails (more days back than the spinner takes) leaves the timer running for the others.
+        Dim Failing = AddScheduleRow(Frm, "", "")
+        Failing.Cells(3).Value = "0"
+        Failing.Cells(9).Value = "100000"
+        Frm.TmrAutoProcess.Enabled = True
+        Try
+            GetType(FrmReport).GetMethod("TmrAutoProcess_Tick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Frm, {Nothing, EventArgs.Empty})
+        Catch ex As TargetInvocationException
+        End Try
+        Check(Frm.TmrAutoProcess.Enabled, "the timer after a failing row")
+        Frm.TmrAutoProcess.Enabled = False
+        Frm.DgvSchedule.Rows.Remove(Failing)
         Dim Mail = File.ReadAllText(Directory.GetFiles(Path.Combine(Outlook, "outbox"), "*.txt").Single())
         Check(Mail.Contains("To: traffic@client.example") AndAlso Mail.Contains("Subject: ZenbeTor Report") AndAlso Mail.Contains("Attachment: " & Weekly) AndAlso Mail.Contains("for date range 2026-12-07-2026-12-13"), "the mail: " & Mail)
+        ' Cells never filled in (a send type, a filter) are kept empty.
+        ByHand.Cells(17).Value = Nothing
+        ByHand.Cells(16).Value = Nothing
         Frm.Close()
         Frm = OpenScreen()
         Same(2, Frm.DgvSchedule.RowCount, "the rows kept in the schedule file")
+        Same("a@client.example,b@client.example", Frm.DgvSchedule.Rows(0).Cells(18).Value, "a Send To with a comma, kept whole")
         Frm.DgvSchedule.Rows.Clear()
         Frm.Close()
     End Sub
@@ -342,6 +407,17 @@ Public Module ReportTests
         Next
         Same(File.ReadAllText(Weekly), File.ReadAllText(Sftp), "the file on the SFTP server")
         Same(File.ReadAllText(Weekly), File.ReadAllText(Ftp), "the file on the FTP server")
+        ' A server whose key this user's known_hosts does not list gets nothing.
+        File.Delete(Sftp)
+        Dim Known = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), ".ssh", "known_hosts")
+        File.Move(Known, Known & ".off")
+        Try
+            PressRun(Frm, AddScheduleRow(Frm, "FTP\SFTP", "2222;127.0.0.1;/home/brilatia/;brilatia;brilatia"))
+        Catch ex As TargetInvocationException
+        Finally
+            File.Move(Known & ".off", Known)
+        End Try
+        Check(Not File.Exists(Sftp), "no file on a server of unknown key")
         Frm.DgvSchedule.Rows.Clear()
         Frm.Close()
     End Sub

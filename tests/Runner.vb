@@ -140,6 +140,11 @@ Public Class FileAnswer
         Tick.Start()
     End Sub
 
+    ' Stops answering, when no more dialogs came.
+    Public Sub Cancel()
+        Tick.Stop()
+    End Sub
+
     Private Shared Function All(c As Control) As IEnumerable(Of Control)
         Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(All(x)))
     End Function

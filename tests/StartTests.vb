@@ -38,5 +38,13 @@ Public Module StartTests
         Popup.CmdAddDateRange.PerformClick()
         Same(1, Combo.Items.Count, "ranges in the caller's list")
         Same(Start & "-" & Start.AddDays(6), Combo.Items(0).Text, "the range's text")
+        ' Where the system's week starts on Monday, the week of a Thursday still starts on the Monday before.
+        Dim Culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Try
+            Same(#12/7/2026#, GetWeekOf(#12/10/2026#, ""), "the week of Thursday 12/10/2026")
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Culture
+        End Try
     End Sub
 End Module

@@ -59,6 +59,12 @@ Public Module StationsTests
         Frm.DgvQryFltrs.Rows.Add("Buyer (buyer)", "Contains", "Dan")
         Frm.TsbRunQuery.PerformClick()
         Same("WABC", String.Join(",", Stations(Frm)), "stations with PG 5 and a buyer holding Dan")
+        ' A second row of the same field keeps its own operator.
+        Frm.TsbReset.PerformClick()
+        Frm.DgvQryFltrs.Rows.Add("PG (Fixed) (pgf)", "(=) Equal To", "7")
+        Frm.DgvQryFltrs.Rows.Add("PG (Fixed) (pgf)", "(<) Less Than", "6")
+        Frm.TsbRunQuery.PerformClick()
+        Same("WABC,WNBC,KTLA", String.Join(",", Stations(Frm)), "stations with PG 7 or under 6")
         Frm.TsbReset.PerformClick()
         Same(0, Frm.DgvQryFltrs.RowCount, "filter rows after Reset")
         CloseScreen(Frm)
@@ -66,18 +72,27 @@ Public Module StationsTests
 
     ''' <summary>S10: a station filter is saved in the user's file, loaded back and deleted.</summary>
     Public Sub FiltersAreSavedLoadedAndDeleted()
-        Dim Frm = OpenScreen()
+        Started()
         Dim Saved = _StrProgShareDirectory & "Station_Filters.txt"
+        If File.Exists(Saved) Then File.Delete(Saved)
+        Dim Frm = OpenScreen()
+        Frm.DgvQryFltrs.Rows.Add("DMA (dma)", "(=) Equal To", "Los Angeles, CA")
+        Frm.TsCboFilter.Text = "NorthWest"
+        Frm.TsbSave.PerformClick()
+        Frm.DgvQryFltrs.Rows.Clear()
         Frm.DgvQryFltrs.Rows.Add("State (state)", "(=) Equal To", "CA")
         Frm.TsCboFilter.Text = "West"
         Frm.TsbSave.PerformClick()
-        Check(File.ReadAllText(Saved).Contains("West,State (state),(=) Equal To,CA"), "the saved line")
+        Check(File.ReadAllText(Saved).Contains("West,""State (state)"",""(=) Equal To"",""CA"""), "the saved line: " & File.ReadAllText(Saved))
         Frm.DgvQryFltrs.Rows.Clear()
         Frm.TsCboFilter.SelectedIndex = Frm.TsCboFilter.Items.IndexOf("West")
         Same(1, Frm.DgvQryFltrs.RowCount, "rows loaded")
         Frm.TsCboFilter.Text = "West"
         Frm.TsbDelete.PerformClick()
-        Check(Not File.ReadAllText(Saved).Contains("West"), "the line deleted")
+        Check(Not File.ReadAllLines(Saved).Any(Function(l) l.StartsWith("West,")) AndAlso File.ReadAllLines(Saved).Any(Function(l) l.StartsWith("NorthWest,")), "West deleted, NorthWest kept")
+        Frm.DgvQryFltrs.Rows.Clear()
+        Frm.TsCboFilter.SelectedIndex = Frm.TsCboFilter.Items.IndexOf("NorthWest")
+        Same("DMA (dma)|(=) Equal To|Los Angeles, CA", String.Join("|", Frm.DgvQryFltrs.Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value)), "NorthWest kept whole, its value's comma too")
         CloseScreen(Frm)
     End Sub
 
@@ -107,6 +122,11 @@ Public Module StationsTests
         Dim Frm = OpenScreen()
         Dim Target = Path.Combine(Frm.TslSaveDir.Text, "stations.csv")
         File.Delete(Target)
+        Dim Cancelled As New FileAnswer(CStr(Nothing))
+        Dim Asked As New MessageAnswer(DialogResult.No)
+        Frm.TsmExpImpFrmt.PerformClick()
+        Asked.Cancel()
+        Check(Not Asked.Seen AndAlso Directory.GetFiles(".", "StationExport_*").Length = 0, "no export when the dialog is cancelled")
         Dim Dialog As New FileAnswer(Target)
         Dim Answer As New MessageAnswer(DialogResult.Yes)
         Frm.TsmExpImpFrmt.PerformClick()
@@ -174,6 +194,10 @@ Public Module StationsTests
         Frm.TxtAge.Text = "33"
         Leave(Frm.TxtAge)
         Frm.TsbComments.PerformClick()
+        Dim Picked = Frm.DgvStations.SelectedRows.Cast(Of DataGridViewRow).ToList()
+        Frm.DgvStations.ClearSelection()
+        Leave(Frm.TxtCmntNote) ' with no row picked, leaving the note changes nothing
+        Picked.ForEach(Sub(r) r.Selected = True)
         Frm.TxtCmntNote.Text = "Shared note."
         Leave(Frm.TxtCmntNote)
         Frm.TsmSave.PerformClick()
@@ -209,6 +233,10 @@ Public Module StationsTests
         Same(150, Frm.PicStnLogo.Image.Width, "the logo kept")
         Frm.TsmCopy.PerformClick()
         Check(Clipboard.ContainsImage(), "the logo on the clipboard")
+        Dim Shown = Frm.PicStnLogo.Image
+        Frm.PicStnLogo.Image = Nothing
+        Frm.TsmCopy.PerformClick() ' no logo: nothing to copy
+        Frm.PicStnLogo.Image = Shown
         Frm.TsmSave.PerformClick()
         Same(Directory.GetFiles("/fileserver.example/stnlogo").Length, Frm.CboStnLogo.Items.Count, "logos listed after a Save")
         CloseScreen(Frm)

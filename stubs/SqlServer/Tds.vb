@@ -1,7 +1,8 @@
 ' Stand-in for Microsoft SQL Server: a small TDS 7.4 listener on 127.0.0.1 that the program's own
 ' SqlClient connects to. PRELOGIN is answered without encryption, LOGIN7 names the catalog, and
 ' each SQL batch runs in the MariaDB database of that catalog (through MySqlConnector) after the
-' T-SQL forms the program sends are rewritten (Rewriter.vb). Results come back as typed result
+' T-SQL forms the program sends are rewritten (Rewriter.vb); a command with parameters comes as an
+' sp_executesql request (RPC) whose nvarchar values go to MariaDB as parameters. Results come back as typed result
 ' sets, row counts and errors, so SqlClient reads them as it reads SQL Server's.
 '
 ' Usage: SqlServer.exe <port> "<MariaDB connection string without a database>"
@@ -64,7 +65,7 @@ Module Tds
                             Dim Catalog = LoginCatalog(Msg)
                             Dim W As New TokenWriter
                             Try
-                                Conn = New MySqlConnection(MariaDb & ";Database=" & Catalog.ToLowerInvariant() & ";AllowUserVariables=True;ConvertZeroDateTime=True;TreatTinyAsBoolean=False")
+                                Conn = New MySqlConnection(MariaDb & ";Database=" & Catalog.ToLowerInvariant() & ";AllowUserVariables=True;ConvertZeroDateTime=True;TreatTinyAsBoolean=False;NoBackslashEscapes=True")
                                 Conn.Open()
                                 Rewriter.InstallFunctions(Conn)
                                 W.EnvChange(1, Catalog, "master")
@@ -81,6 +82,23 @@ Module Tds
                             Dim Skip = BitConverter.ToInt32(Msg, 0)
                             Dim Sql = Encoding.Unicode.GetString(Msg, Skip, Msg.Length - Skip)
                             Send(S, &H4, RunBatch(Conn, Sql))
+                        Case &H3 ' RPC: sp_executesql, as SqlClient sends a command with parameters
+                            Dim Params As New List(Of MySqlParameter)
+                            Dim Sql As String = Nothing
+                            Dim Failure = ""
+                            Try
+                                Sql = RpcStatement(Msg, Params)
+                            Catch ex As Exception
+                                Failure = ex.Message
+                            End Try
+                            If Sql IsNot Nothing Then
+                                Send(S, &H4, RunBatch(Conn, Sql, Params))
+                            Else
+                                Dim W As New TokenWriter
+                                W.ErrorToken(50000, Failure)
+                                W.Done(2, 0, 0)
+                                Send(S, &H4, W.ToArray())
+                            End If
                         Case &H6 ' attention
                             Dim W As New TokenWriter
                             W.Done(&H20, 0, 0)
@@ -91,7 +109,7 @@ Module Tds
                             Send(S, &H4, W.ToArray())
                         Case Else
                             Dim W As New TokenWriter
-                            W.ErrorToken(50000, "The SQL Server stand-in takes SQL batches only (message type " & Type & ").")
+                            W.ErrorToken(50000, "The SQL Server stand-in takes SQL batches and sp_executesql only (message type " & Type & ").")
                             W.Done(2, 0, 0)
                             Send(S, &H4, W.ToArray())
                     End Select
@@ -174,12 +192,53 @@ Module Tds
         Return If(Cch = 0, "master", Encoding.Unicode.GetString(msg, Ib, Cch * 2))
     End Function
 
+    ''' <summary>The statement of an sp_executesql request; its parameters (nvarchar, the only type the program sends) are added to params.</summary>
+    Private Function RpcStatement(msg As Byte(), params As List(Of MySqlParameter)) As String
+        Dim Pos = BitConverter.ToInt32(msg, 0) ' past ALL_HEADERS
+        Dim NameLen = BitConverter.ToUInt16(msg, Pos) : Pos += 2
+        If NameLen = &HFFFF Then
+            If BitConverter.ToUInt16(msg, Pos) <> 10 Then Throw New NotSupportedException("The SQL Server stand-in runs sp_executesql only (procedure id " & BitConverter.ToUInt16(msg, Pos) & ").")
+            Pos += 2
+        Else
+            If Encoding.Unicode.GetString(msg, Pos, NameLen * 2).ToLowerInvariant() <> "sp_executesql" Then Throw New NotSupportedException("The SQL Server stand-in runs sp_executesql only.")
+            Pos += NameLen * 2
+        End If
+        Pos += 2 ' option flags
+        Dim Values As New List(Of KeyValuePair(Of String, Object))
+        While Pos < msg.Length
+            Dim Name = Encoding.Unicode.GetString(msg, Pos + 1, msg(Pos) * 2) : Pos += 1 + msg(Pos) * 2
+            Pos += 1 ' status flags
+            If msg(Pos) <> &HE7 AndAlso msg(Pos) <> &HEF Then Throw New NotSupportedException("The SQL Server stand-in takes nvarchar parameters only (type " & msg(Pos) & ").")
+            Dim MaxLen = BitConverter.ToUInt16(msg, Pos + 1) : Pos += 3 + 5 ' type, maximum length, collation
+            Dim Value As New MemoryStream, IsNull = False
+            If MaxLen = &HFFFF Then ' nvarchar(max): PLP chunks after the total length
+                IsNull = BitConverter.ToUInt64(msg, Pos) = ULong.MaxValue : Pos += 8
+                Do Until IsNull
+                    Dim Chunk = BitConverter.ToInt32(msg, Pos) : Pos += 4
+                    If Chunk = 0 Then Exit Do
+                    Value.Write(msg, Pos, Chunk) : Pos += Chunk
+                Loop
+            Else
+                Dim Len = BitConverter.ToUInt16(msg, Pos) : Pos += 2
+                IsNull = Len = &HFFFF
+                If Not IsNull Then Value.Write(msg, Pos, Len) : Pos += Len
+            End If
+            Values.Add(New KeyValuePair(Of String, Object)(Name, If(IsNull, CObj(DBNull.Value), Encoding.Unicode.GetString(Value.ToArray()))))
+        End While
+        ' The statement, the parameters' declarations, then the parameters themselves.
+        For Each V In Values.Skip(2)
+            params.Add(New MySqlParameter(V.Key, V.Value))
+        Next
+        Return CStr(Values(0).Value)
+    End Function
+
     ''' <summary>Runs one batch and gives its tokens: result sets, counts, or the error.</summary>
-    Private Function RunBatch(conn As MySqlConnection, sql As String) As Byte()
+    Private Function RunBatch(conn As MySqlConnection, sql As String, Optional params As List(Of MySqlParameter) = Nothing) As Byte()
         Dim W As New TokenWriter
         Try
             Dim Text = Rewriter.Rewrite(sql, Function(table) BitColumns(conn, table))
             Using Cmd As New MySqlCommand(Text, conn) With {.CommandTimeout = 1200}
+                If params IsNot Nothing Then Cmd.Parameters.AddRange(params.ToArray())
                 Using R = Cmd.ExecuteReader()
                     Do
                         If R.FieldCount > 0 Then
