@@ -146,12 +146,21 @@ Public Module FileTests
     ''' <summary>F5, UPDRD: a post back file's response gets the station detail of its log.</summary>
     Public Sub UpdateResponseDetail()
         Dim Frm = OpenScreen()
+        ' A second log, of a station whose code lies inside the first's (TLA in KTLA), and a response of it that the file does not name.
+        QueryDatabaseData("INSERT INTO posttime (nbuydetid, cmedia, cmarket, cclient, cproduct, cestimate, caccess, cstation, date, bcdate, dtspot, milltime, source, cmedia2, cmarket2, cstation2) VALUES (2, 'TV', 'LA', 'BETA', 'GAD', '02', 'B1', 'TLA', '2026-12-10', '2026-12-10', '2026-12-10 14:00:00', '1400', 'CORE', 'TV', 'LA', 'TLA-DT')", _StrCORESQLCon)
+        QueryDatabaseData("INSERT INTO respdet (ntimeid, nbuydetid, cmedia, cmarket, cclient, cproduct, cestimate, caccess, cstation, date, dtresponse, milltime, respcd, responses) VALUES (0, 2, 'TV', 'LA', 'BETA', 'GAD', '02', 'B1', 'TLA', '2026-12-10', '2026-12-10 14:00:00', 1400, 'LEAD', 1)", _StrCORESQLCon)
         Put(Frm, "postback.csv", "Client,Product,Response Code,Access,Station,Date,Time,Market,Media,Time Id,Responses,Response Time",
-            "BETA,GAD,UCLK,B1,KTLA,12/10/2026,13:10,LA,TV,3,7,2026-12-10 13:10:00")
+            "BETA,GAD,UCLK,B1,KTLA,12/10/2026,13:10,LA,TV,3,7,2026-12-10 13:10:00", "BETA,GAD,NONE,B1,TLA,12/10/2026,14:00,LA,TV," & Core("SELECT MAX(ntimeid) FROM posttime") & ",1,2026-12-10 14:00:00")
         Dim Done As New MessageAnswer(DialogResult.OK)
-        RunProcess(Frm, "Update Response Detail", "postback.csv")
-        Same("Process Complete", Done.Text, "the message")
-        Same("3|TV|LA|KTLA-DT", Core("SELECT ntimeid, cmedia2, cmarket2, cstation2 FROM respdet WHERE respcd = 'UCLK'"), "the response's log detail")
+        Try
+            RunProcess(Frm, "Update Response Detail", "postback.csv")
+            Same("Process Complete", Done.Text, "the message")
+            Same("3|TV|LA|KTLA-DT", Core("SELECT ntimeid, cmedia2, cmarket2, cstation2 FROM respdet WHERE respcd = 'UCLK'"), "the response's log detail")
+            Same("TLA-DT", Core("SELECT cstation2 FROM respdet WHERE cstation = 'TLA'"), "the detail of the second log's response")
+        Finally
+            QueryDatabaseData("DELETE FROM respdet WHERE cstation = 'TLA'", _StrCORESQLCon)
+            QueryDatabaseData("DELETE FROM posttime WHERE cstation = 'TLA'", _StrCORESQLCon)
+        End Try
         Frm.Close()
     End Sub
 
