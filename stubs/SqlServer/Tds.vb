@@ -83,22 +83,7 @@ Module Tds
                             Dim Sql = Encoding.Unicode.GetString(Msg, Skip, Msg.Length - Skip)
                             Send(S, &H4, RunBatch(Conn, Sql))
                         Case &H3 ' RPC: sp_executesql, as SqlClient sends a command with parameters
-                            Dim Params As New List(Of MySqlParameter)
-                            Dim Sql As String = Nothing
-                            Dim Failure = ""
-                            Try
-                                Sql = RpcStatement(Msg, Params)
-                            Catch ex As Exception
-                                Failure = ex.Message
-                            End Try
-                            If Sql IsNot Nothing Then
-                                Send(S, &H4, RunBatch(Conn, Sql, Params))
-                            Else
-                                Dim W As New TokenWriter
-                                W.ErrorToken(50000, Failure)
-                                W.Done(2, 0, 0)
-                                Send(S, &H4, W.ToArray())
-                            End If
+                            Send(S, &H4, RunBatch(Conn, Nothing, Msg))
                         Case &H6 ' attention
                             Dim W As New TokenWriter
                             W.Done(&H20, 0, 0)
@@ -232,13 +217,15 @@ Module Tds
         Return CStr(Values(0).Value)
     End Function
 
-    ''' <summary>Runs one batch and gives its tokens: result sets, counts, or the error.</summary>
-    Private Function RunBatch(conn As MySqlConnection, sql As String, Optional params As List(Of MySqlParameter) = Nothing) As Byte()
+    ''' <summary>Runs one batch, or the statement of an sp_executesql request (rpc), and gives its tokens: result sets, counts, or the error.</summary>
+    Private Function RunBatch(conn As MySqlConnection, sql As String, Optional rpc As Byte() = Nothing) As Byte()
         Dim W As New TokenWriter
         Try
+            Dim Params As New List(Of MySqlParameter)
+            If rpc IsNot Nothing Then sql = RpcStatement(rpc, Params)
             Dim Text = Rewriter.Rewrite(sql, Function(table) BitColumns(conn, table))
             Using Cmd As New MySqlCommand(Text, conn) With {.CommandTimeout = 1200}
-                If params IsNot Nothing Then Cmd.Parameters.AddRange(params.ToArray())
+                Cmd.Parameters.AddRange(Params.ToArray())
                 Using R = Cmd.ExecuteReader()
                     Do
                         If R.FieldCount > 0 Then
