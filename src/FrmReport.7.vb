@@ -3,7 +3,6 @@ Partial Public Class FrmReport
 
 #Region "BuildQuery Function"
     Private Sub BuildQuery()
-        Dim SpotRateFlag As Boolean = False
         Dim SResult As String = ""
         Dim s As Integer = -1, StrCalcParams As Integer = 0
         Dim StrParams As String() = Split("tbln,tbla,tblparam,vartype,hdrindx,tblindx,paramindx,opts,header,opt2", ",")
@@ -83,7 +82,6 @@ Partial Public Class FrmReport
             DtParams.Rows.Add(StrFields)
 
             If StrFields(3) = "DATE" Or StrFields(3) = "DT" Then 'This is the base header
-                SpotRateFlag = True
                 Dim chkBsDate As New CheckBox
                 chkBsDate = EbSelectParams.Controls.Item(y).Controls(8)
                 If chkBsDate.Checked Then

@@ -309,7 +309,7 @@ Partial Public Class FrmStations
                 StrFilterList = AStrFilters(IntX)
                 Dim IntY As Integer
                 ' Values are quoted, so a comma inside one does not split it.
-                Dim StrFilterValues As String() = Array.ConvertAll(System.Text.RegularExpressions.Regex.Split(If(StrFilterList, ""), ",(?=(?:[^""]*""[^""]*"")*[^""]*$)"), Function(StrValue) StrValue.Trim(""""c))
+                Dim StrFilterValues As String() = SplitQuotedLine(If(StrFilterList, ""))
 
 
                 If StrFilterValues(0) = Trim(TsCboFilter.Text) Then

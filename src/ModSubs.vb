@@ -24,8 +24,7 @@ Module ModSubs
 L0:
         ' Errors are never rethrown. Errors containing "Access is denied", such as reading another
         ' user's process, skip that process, and others are mailed.
-        If InStr(Err.Description, "Access is denied") = 0 Then MailAdministator("Error in GARDEZO Module Subroutines (SUB_EndExcelApp) procedure. " & vbCrLf & Err.Description, "")
-        If InStr(Err.Description, "Access is denied") <> 0 Then Resume Next
+        If InStr(Err.Description, "Access is denied") = 0 Then MailAdministator("Error in GARDEZO Module Subroutines (SUB_EndExcelApp) procedure. " & vbCrLf & Err.Description, "") Else Resume Next
     End Sub
 
     Public Sub AddDgvComboItemsFromClst(ByRef DgCboFillItems As DataGridViewComboBoxCell, ClstCheckItems As CheckedListBox.CheckedItemCollection)
@@ -58,7 +57,7 @@ L0:
 
         Do Until EOF(IntInFileNumber)
             ' Lines are split on the commas outside double quotes, and each field loses its quotes.
-            StrLineArray = Array.ConvertAll(Text.RegularExpressions.Regex.Split(LineInput(IntInFileNumber), ",(?=(?:[^""]*""[^""]*"")*[^""]*$)"), Function(StrField) StrField.Trim(""""c))
+            StrLineArray = SplitQuotedLine(LineInput(IntInFileNumber))
             DgvOutputRecs.Rows.Add()
 
             For intX As Integer = 0 To StrLineArray.GetUpperBound(0)
@@ -469,8 +468,8 @@ L0:
 
             With New Renci.SshNet.SftpClient(ConnInfo)
                 ' The server is trusted only with a key that this user's known_hosts file lists for
-                ' it ("server", or "[server]:port" off port 22), as OpenSSH keeps them.
-                AddHandler .HostKeyReceived, Sub(ObjSender, e) e.CanTrust = IO.File.Exists(StrKnownHosts) AndAlso IO.File.ReadAllLines(StrKnownHosts).Any(Function(StrLine) Split(StrLine, " ").Length >= 3 AndAlso Split(Split(StrLine, " ")(0), ",").Contains(If(Val(StrPort) = 22, StrServer, "[" & StrServer & "]:" & StrPort)) AndAlso Split(StrLine, " ")(2) = Convert.ToBase64String(e.HostKey))
+                ' it ("[server]:port", as OpenSSH keeps a server off port 22).
+                AddHandler .HostKeyReceived, Sub(ObjSender, e) e.CanTrust = IO.File.Exists(StrKnownHosts) AndAlso IO.File.ReadAllLines(StrKnownHosts).Any(Function(StrLine) Split(StrLine, " ").Length >= 3 AndAlso Split(Split(StrLine, " ")(0), ",").Contains("[" & StrServer & "]:" & StrPort) AndAlso Split(StrLine, " ")(2) = Convert.ToBase64String(e.HostKey))
                 .Connect()
                 .ChangeDirectory(Trim(StrDirPath))
 

@@ -56,6 +56,13 @@ Module ModFunc
 
     End Function
     ''' <summary>
+    ''' Splits a saved line at the commas outside double quotes; each field loses its quotes, so
+    ''' "a,b","c" gives a,b and c.
+    ''' </summary>
+    Function SplitQuotedLine(StrLine As String) As String()
+        Return Array.ConvertAll(Text.RegularExpressions.Regex.Split(StrLine, ",(?=(?:[^""]*""[^""]*"")*[^""]*$)"), Function(StrField) StrField.Trim(""""c))
+    End Function
+    ''' <summary>
     ''' CboListItems is late bound, so any object with Items.Count and Items.Add works, and a
     ''' mismatch fails only at run time. The function both checks and adds: it returns True for a
     ''' duplicate, and otherwise adds the trimmed value and returns False.
