@@ -111,7 +111,7 @@ Partial Public Class FrmFile
         Next 'FileIdx 
 
         ' Runs even when none of the files exist.
-        SaveDataTabletoExcel(DtFileData, StrOutFile)
+        SaveDataTableToCsv(DtFileData, StrOutFile)
 
         UpdateStatus("")
 

@@ -65,7 +65,7 @@ Public Class FrmMain
                 ' Answering No leaves without writing to the database.
                 For FrmIndex = 0 To FcolOpenForms.Count - 1
                     If LCase(FcolOpenForms(FrmIndex).Name) = StrFrm Then
-                        If MsgBox(CStr(Trim(CboInterfaces.Text)) & " Interface is open Close the interface?", MsgBoxStyle.YesNo, "GARDEZO Information Message") = MsgBoxResult.Yes Then
+                        If MsgBox(Trim(CboInterfaces.Text) & " Interface is open Close the interface?", MsgBoxStyle.YesNo, "GARDEZO Information Message") = MsgBoxResult.Yes Then
                             FcolOpenForms(FrmIndex).Close()
                             Exit For
                         Else
@@ -94,7 +94,7 @@ Public Class FrmMain
 
                     For FrmIndex = 0 To FcolOpenForms.Count - 1
                         If LCase(FcolOpenForms(FrmIndex).Name) = StrFrm Then
-                            If MsgBox(CStr(Trim(CboInterfaces.Text)) & " Interface is open is open Close the interface", MsgBoxStyle.YesNo, "GARDEZO Information Message") = MsgBoxResult.Yes Then
+                            If MsgBox(Trim(CboInterfaces.Text) & " Interface is open is open Close the interface", MsgBoxStyle.YesNo, "GARDEZO Information Message") = MsgBoxResult.Yes Then
                                 FcolOpenForms(FrmIndex).Close()
                                 Exit For
                             Else
@@ -187,16 +187,16 @@ Public Class FrmMain
     End Sub
 
     Private Sub InitControls()
-        Dim ds As Font = New Font("Verdana", 9, FontStyle.Bold)
-        Dim SETFONT As New NFrameAppearance
-        SETFONT.CaptionFont = ds
-        SETFONT.CaptionHeight = 15
-        Me.FrameAppearance = SETFONT
+        Dim FntCaption As Font = New Font("Verdana", 9, FontStyle.Bold)
+        Dim NfaCaption As New NFrameAppearance
+        NfaCaption.CaptionFont = FntCaption
+        NfaCaption.CaptionHeight = 15
+        Me.FrameAppearance = NfaCaption
 
         ' Theme is stored as a list index. Val turns a non-numeric value into 0, the first entry.
         CboTheme.SelectedIndex = CInt(Val(_DrUserInfo.Item("theme").ToString)) 'Theme
 
-        Me.Text = "ZenbeTor Interface Version(" & Application.ProductVersion.ToString & ")"
+        Me.Text = "ZenbeTor Interface Version(" & Application.ProductVersion & ")"
 
         CboInterfaces.Items.AddRange(Split("All,Buyer,Campaign,Data,Database,File,Report,Viewer,Mailer,Stations", ","))
         ' Requires a prgdet row with type VERSION. If there is none, the (0) index throws during
@@ -206,7 +206,7 @@ Public Class FrmMain
         ' Only the devadmin account publishes. It copies the executables to the share, then writes
         ' its own version into prgdet. After that, clients running another version are prompted
         ' to update.
-        If StrInVersion <> Application.ProductVersion.ToString And _DrUserInfo.Item("usrname").ToString = "devadmin" Then
+        If StrInVersion <> Application.ProductVersion And _DrUserInfo.Item("usrname").ToString = "devadmin" Then
 
             If FileIO.FileSystem.DirectoryExists("\\files.example@SSL@2078\DavWWWRoot\public_html\daapi\") = False Then
                 Process.Start("D:\files.example Secure WebDisk.vbs")
@@ -219,9 +219,9 @@ Public Class FrmMain
             FileSystem.FileCopy("D:\Projects\GARDEZOUpdater\bin\Debug\GARDEZOUpdater.exe", "\\files.example@SSL@2078\DavWWWRoot\public_html\daapi\GARDEZOUpdater.exe")
             FileSystem.FileCopy("D:\Projects\NetworkMapping\bin\Debug\NetworkMapping.exe", "\\files.example@SSL@2078\DavWWWRoot\public_html\daapi\NetworkMapping.exe")
 
-            QueryDatabaseData("UPDATE prgdet SET disptext = '" & Application.ProductVersion.ToString & "' WHERE type = 'VERSION'", _StrDADSQLCon)
+            QueryDatabaseData("UPDATE prgdet SET disptext = '" & Application.ProductVersion & "' WHERE type = 'VERSION'", _StrDADSQLCon)
 
-        ElseIf StrInVersion <> Application.ProductVersion.ToString Then
+        ElseIf StrInVersion <> Application.ProductVersion Then
             Me.Text = "ZenbeTor Interface Version(Update Available!!!)"
             If MsgBox("A new version is ready, would you like to update?", MsgBoxStyle.YesNo, "GARDEZO Information Message") = MsgBoxResult.Yes Then
                 Process.Start("C:\Program Files (x86)\ZenbeTor Interface\GARDEZOUpdater.exe")
@@ -234,13 +234,13 @@ Public Class FrmMain
     Private Sub MsItemClicked_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         Dim FrmnForm As New Nevron.UI.WinForm.Controls.NForm
-        Dim TsmTsmItemClicked As New ToolStripMenuItem
+        Dim TsmItemClicked As ToolStripMenuItem
 
-        TsmTsmItemClicked = DirectCast(sender, ToolStripMenuItem)
+        TsmItemClicked = DirectCast(sender, ToolStripMenuItem)
         ' Tag strings are set in the designer ("0" Buyline through "8" Stations). A clicked item
         ' whose Tag matches no case keeps the blank NForm created above, and that blank form is
         ' what gets shown.
-        Select Case TsmTsmItemClicked.Tag
+        Select Case TsmItemClicked.Tag
             Case "0"
                 FrmnForm = FrmBuyline
             Case "1"

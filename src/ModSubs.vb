@@ -1,9 +1,9 @@
 Module ModSubs
     Public Sub SUB_EndExcelApp(datestart As Date, dateEnd As Date, Optional bolCloseAll As Boolean = False, Optional strProcName As String = "Excel")
         On Error GoTo L0
-        Dim Excel = Process.GetProcessesByName(strProcName)
+        Dim AProcesses = Process.GetProcessesByName(strProcName)
 
-        For Each P As Process In Excel
+        For Each P As Process In AProcesses
             ' Read on its own line: a process whose start time may not be read is left out, and
             ' the walk goes on with the next one.
             Dim BolInRange As Boolean = False
@@ -15,7 +15,7 @@ Module ModSubs
             End If
         Next
 
-        Excel = Nothing
+        AProcesses = Nothing
         Threading.Thread.Sleep(200)
 
 
@@ -194,21 +194,21 @@ L0:
                                 ' "shipdatetime". The names are kept in AStrColName for the
                                 ' distinct pass below.
                                 AStrColName(intX) = LCase(Replace(Replace(Replace(StrLine(intX), Space(1), ""), "/", ""), "\", ""))
-                                Dim NewColumnXY As New DataColumn With {.Caption = Trim(AStrColName(intX)), .ColumnName = Trim(AStrColName(intX))}
-                                DtReadLines.Columns.Add(NewColumnXY)
+                                Dim NewColumn As New DataColumn With {.Caption = Trim(AStrColName(intX)), .ColumnName = Trim(AStrColName(intX))}
+                                DtReadLines.Columns.Add(NewColumn)
                             Else
                                 ' With supplied names, the column names are the file headers minus
                                 ' spaces. The supplied names must match them for BolRemoveDups to
                                 ' find the columns.
-                                Dim NewColXY As New DataColumn With {.Caption = Trim(StrLine(intX)), .ColumnName = Replace(StrLine(intX), Space(1), "")}
-                                DtReadLines.Columns.Add(NewColXY)
+                                Dim NewColumn As New DataColumn With {.Caption = Trim(StrLine(intX)), .ColumnName = Replace(StrLine(intX), Space(1), "")}
+                                DtReadLines.Columns.Add(NewColumn)
                             End If
                         Next
                     Else
                         ReDim AStrColName(0)
                         AStrColName(0) = StrLine(0)
-                        Dim NewColumnItemX As New DataColumn With {.Caption = AStrColName(0), .ColumnName = AStrColName(0)}
-                        DtReadLines.Columns.Add(NewColumnItemX)
+                        Dim NewColumn As New DataColumn With {.Caption = AStrColName(0), .ColumnName = AStrColName(0)}
+                        DtReadLines.Columns.Add(NewColumn)
                     End If
                 End If
             End If
@@ -333,12 +333,12 @@ L0:
         UpdateUserInfo(LCase(FrmSetLoc.Name) & "_loc", StrLocData)
     End Sub
 
-    Public Sub SaveDataTabletoExcel(DtData As DataTable, StrFileName As String)
-        Dim IntXLSFileNumber = FreeFile()
+    Public Sub SaveDataTableToCsv(DtData As DataTable, StrFileName As String)
+        Dim IntCsvFileNumber = FreeFile()
         Try
             Dim StrDataLine As String = ""
 
-            FileOpen(IntXLSFileNumber, StrFileName, OpenMode.Output)
+            FileOpen(IntCsvFileNumber, StrFileName, OpenMode.Output)
 
             Dim DtrDataRows As DataRowCollection = DtData.Rows
 
@@ -346,20 +346,20 @@ L0:
                 StrDataLine = StrDataLine & DtData.Columns(intCol).ColumnName & ","
             Next
 
-            Print(IntXLSFileNumber, StrDataLine.Substring(0, Len(StrDataLine) - 1) & vbCrLf)
+            Print(IntCsvFileNumber, StrDataLine.Substring(0, Len(StrDataLine) - 1) & vbCrLf)
 
             For intRow As Integer = 0 To DtrDataRows.Count - 1
                 ' Fields are joined with "|,|", every comma is then removed, and "||" becomes the
                 ' separator, so commas inside values are dropped rather than quoted. Example:
                 ' {"a,b", "c"} gives "a,b|,|c", then "ab||c", then "ab,c". A "||" already inside a
                 ' value also turns into a comma.
-                Print(IntXLSFileNumber, Replace(Replace(String.Join("|,|", DtrDataRows(intRow).ItemArray), ",", ""), "||", ",") & vbCrLf)
+                Print(IntCsvFileNumber, Replace(Replace(String.Join("|,|", DtrDataRows(intRow).ItemArray), ",", ""), "||", ",") & vbCrLf)
             Next
 
-            FileClose(IntXLSFileNumber)
+            FileClose(IntCsvFileNumber)
         Catch ex As Exception
             ' The file is let go and the user told that it was not written.
-            FileClose(IntXLSFileNumber)
+            FileClose(IntCsvFileNumber)
             MsgBox("The file " & StrFileName & " could not be saved: " & ex.Message, MsgBoxStyle.Critical, "GARDEZO Error Message")
         End Try
 
@@ -403,35 +403,33 @@ L0:
     End Sub
 
     Public Sub SetAWSConf(strAccessKey As String, strSecretKey As String, strRegion As String)
-        Dim objFileNumber As Integer = FreeFile()
+        Dim IntFileNumber As Integer = FreeFile()
 
-        With New Process
-            Dim strFilePath As String = "C:\Users\" & Environment.UserName & "\.aws\config"
-            Dim strTextLine As String
+        Dim strFilePath As String = "C:\Users\" & Environment.UserName & "\.aws\config"
+        Dim strTextLine As String
 
-            IO.Directory.CreateDirectory("C:\Users\" & Environment.UserName & "\.aws")
-            FileOpen(objFileNumber, strFilePath, OpenMode.Output)
+        IO.Directory.CreateDirectory("C:\Users\" & Environment.UserName & "\.aws")
+        FileOpen(IntFileNumber, strFilePath, OpenMode.Output)
 
-            ' Output mode replaces the whole file, so any other profiles in config and credentials
-            ' are lost.
-            strTextLine = "[default]" & vbCrLf & "AWS_ACCESS_KEY_ID = {APIKEY}" & vbCrLf & "AWS_SECRET_ACCESS_KEY = {SECRETKEY}" & vbCrLf &
-                            "region = " & strRegion & vbCrLf & "output = json" & vbCrLf & "signature_version = s3v4"
-            strTextLine = Replace(Replace(strTextLine, "{APIKEY}", strAccessKey), "{SECRETKEY}", strSecretKey)
+        ' Output mode replaces the whole file, so any other profiles in config and credentials
+        ' are lost.
+        strTextLine = "[default]" & vbCrLf & "AWS_ACCESS_KEY_ID = {APIKEY}" & vbCrLf & "AWS_SECRET_ACCESS_KEY = {SECRETKEY}" & vbCrLf &
+                        "region = " & strRegion & vbCrLf & "output = json" & vbCrLf & "signature_version = s3v4"
+        strTextLine = Replace(Replace(strTextLine, "{APIKEY}", strAccessKey), "{SECRETKEY}", strSecretKey)
 
-            Print(objFileNumber, strTextLine)
-            FileClose(objFileNumber)
+        Print(IntFileNumber, strTextLine)
+        FileClose(IntFileNumber)
 
-            Dim objCrdFileNumber As Integer = FreeFile()
+        Dim IntCrdFileNumber As Integer = FreeFile()
 
-            strFilePath = "C:\Users\" & Environment.UserName & "\.aws\credentials"
-            FileOpen(objCrdFileNumber, strFilePath, OpenMode.Output)
+        strFilePath = "C:\Users\" & Environment.UserName & "\.aws\credentials"
+        FileOpen(IntCrdFileNumber, strFilePath, OpenMode.Output)
 
-            strTextLine = "[default]" & vbCrLf & "AWS_ACCESS_KEY_ID = {APIKEY}" & vbCrLf & "AWS_SECRET_ACCESS_KEY = {SECRETKEY}"
-            strTextLine = Replace(Replace(strTextLine, "{APIKEY}", strAccessKey), "{SECRETKEY}", strSecretKey)
+        strTextLine = "[default]" & vbCrLf & "AWS_ACCESS_KEY_ID = {APIKEY}" & vbCrLf & "AWS_SECRET_ACCESS_KEY = {SECRETKEY}"
+        strTextLine = Replace(Replace(strTextLine, "{APIKEY}", strAccessKey), "{SECRETKEY}", strSecretKey)
 
-            Print(objCrdFileNumber, strTextLine)
-            FileClose(objCrdFileNumber)
-        End With
+        Print(IntCrdFileNumber, strTextLine)
+        FileClose(IntCrdFileNumber)
     End Sub
 
     Public Sub TextBoxKeyPress(sender As Object, e As KeyPressEventArgs)
@@ -475,7 +473,7 @@ L0:
 
                 Dim OutStreamUpload As New IO.FileStream(StrULFile, IO.FileMode.Open, IO.FileAccess.Read)
 
-                .UploadFile(OutStreamUpload, StrSaveFile, CType(Nothing, Action(Of ULong)))
+                .UploadFile(OutStreamUpload, StrSaveFile)
                 OutStreamUpload.Close()
             End With
         End If

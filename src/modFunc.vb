@@ -103,7 +103,7 @@ Module ModFunc
     ''' Moves a date back to the Monday of its week, with Sunday treated as the last day. For
     ''' example, Thursday 2014-02-06 goes back 3 days to 2014-02-03.
     ''' </summary>
-    Function GetWeekOf(ByVal dDate As Date, Optional ByVal strDayOfWeek As String = "") As Date 'STATUS: COMPLETE
+    Function GetWeekOf(ByVal dDate As Date, Optional ByVal strDayOfWeek As String = "") As Date
 
         ' OVERVIEW: Calculate the week of date provided.
         ' VERSION HISTORY:
@@ -168,13 +168,12 @@ Module ModFunc
     ''' </summary>
     Function GetGoogleOathBroker(ByVal StrClientID As String, ByVal StrClientSecret As String, ByVal StrUserName As String, ByVal LStrScopes As List(Of String)) As BaseClientService.Initializer
 
-        Dim LGAC As UserCredential = GoogleWebAuthorizationBroker.AuthorizeAsync(New ClientSecrets() With {.ClientId = StrClientID, .ClientSecret = StrClientSecret}, LStrScopes, StrUserName, Threading.CancellationToken.None, New FileDataStore("C:\Temp\")).Result()
-        Dim LBSI As New BaseClientService.Initializer With
+        Dim UcCredential As UserCredential = GoogleWebAuthorizationBroker.AuthorizeAsync(New ClientSecrets() With {.ClientId = StrClientID, .ClientSecret = StrClientSecret}, LStrScopes, StrUserName, Threading.CancellationToken.None, New FileDataStore("C:\Temp\")).Result()
+        Return New BaseClientService.Initializer With
            {
              .ApplicationName = "DAAPI_App",
-             .HttpClientInitializer = LGAC
+             .HttpClientInitializer = UcCredential
            }
-        Return LBSI
 
 
     End Function
@@ -303,17 +302,14 @@ Module ModFunc
         '   1.0 - 08/19/2015: Initial version.
 
         Dim objConnection As New MySqlConnection
-        Dim sdaRunData As New MySqlDataAdapter
         Dim objCommand As New MySqlCommand
 
         objConnection.ConnectionString = _StrWEBSQLCon
         objConnection.Open()
         objCommand.Connection = objConnection
         objCommand.CommandText = strQueryData
-        sdaRunData.SelectCommand = objCommand
-        Dim objDataReader As MySqlDataReader = objCommand.ExecuteReader(CommandBehavior.CloseConnection)
 
-        Return objDataReader
+        Return objCommand.ExecuteReader(CommandBehavior.CloseConnection)
 
     End Function
     ''' <summary>
@@ -482,7 +478,7 @@ Module ModFunc
         '   1.1 - 01/13/2016: Added default to address and from address.
         '   1.2 - 02/19/2016: Updated to catch errors and return success boolean.
 
-        Dim strMailResult As Boolean = True
+        Dim BolMailResult As Boolean = True
         Dim objSMTPClient As New System.Net.Mail.SmtpClient()
         Dim objMessage As New System.Net.Mail.MailMessage()
 
@@ -507,10 +503,10 @@ Module ModFunc
             objSMTPClient.Dispose()
             objMessage.Dispose()
         Catch ex As Exception
-            strMailResult = False
+            BolMailResult = False
         End Try
 
-        Return strMailResult
+        Return BolMailResult
 
     End Function
 End Module
