@@ -6,7 +6,7 @@ Public Class FrmDatabase
 
     Dim AStrFilters(0) As String
     Dim BolIncTapeDet As Boolean = False
-    Dim StrUserPrem As String = ""
+    Dim StrUserPerm As String = ""
     Dim StrSelFltr As String = ""
     Dim StrTableName As String = ""
     Dim DtLogs As New Data.DataTable With {.TableName = "Logs_Data"}
@@ -563,7 +563,7 @@ Public Class FrmDatabase
 
     Private Sub InitControls()
 
-        StrUserPrem = _DrUserInfo(Me.Name + "_perm")
+        StrUserPerm = _DrUserInfo(Me.Name + "_perm")
         TslOpenDir.Text = _DrUserInfo(Me.Name + "_open")
         TslSaveDir.Text = _DrUserInfo(Me.Name + "_save")
         TsCboFilter.Items.Clear()
@@ -573,7 +573,7 @@ Public Class FrmDatabase
         ChkDirExist(TslSaveDir.Text, True)
 
         Dim AStrTable() As String = Split("Model Definition,User,Data Process,Program Detail", ",")
-        If StrUserPrem <> "ADMIN" Then AStrTable = Split("Model Definition,Data Process", ",")
+        If StrUserPerm <> "ADMIN" Then AStrTable = Split("Model Definition,Data Process", ",")
 
         TsCboTbls.Items.AddRange(AStrTable)
 

@@ -156,7 +156,7 @@ Partial Public Class FrmFile
         FswFileList.Path = _DrUserInfo.Item(Name & "_open")
         ' The user info columns are keyed by the form's Name plus a suffix, so renaming the form
         ' changes which columns are read.
-        StrUserPrem = _DrUserInfo.Item(Name & "_perm")
+        StrUserPerm = _DrUserInfo.Item(Name & "_perm")
 
         TslOpenDir.Text = _DrUserInfo.Item(Name & "_open")
         TslSaveDir.Text = _DrUserInfo.Item(Name & "_save")

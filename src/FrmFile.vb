@@ -90,7 +90,7 @@ Partial Public Class FrmFile
     ''' String fields start as Nothing; in VB a comparison with "" is True for Nothing, but member
     ''' calls such as Length throw.
     ''' </summary>
-    Dim StrUserPrem As String
+    Dim StrUserPerm As String
     Dim StrSaveDir As String
 
     ''' <summary>

@@ -11,7 +11,7 @@ Imports Nevron.UI.WinForm.Controls
 Public Class FrmMailer
     Inherits NForm
 
-    Dim StrUserPrem As String
+    Dim StrUserPerm As String
     Dim StrFolders As String
     ''' <summary>
     ''' Shared between GetCheckedFolders and its callers; each entry is "code,addr,addr".
@@ -587,7 +587,7 @@ Public Class FrmMailer
 
     Private Sub InitControls()
         'gets the user permissions for the form
-        StrUserPrem = _DrUserInfo.Item(Me.Name & "_perm")
+        StrUserPerm = _DrUserInfo.Item(Me.Name & "_perm")
         TslOpenDir.Text = _DrUserInfo.Item(Me.Name & "_open") 'used when manually selecting a csv file 
         TslSaveDir.Text = _DrUserInfo.Item(Me.Name & "_save") 'possible used for saving files generated
         TslStatus.Visible = True

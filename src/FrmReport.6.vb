@@ -62,8 +62,8 @@ Partial Public Class FrmReport
 
         IntJoin = 0
 
-        StrUserPrem = _DrUserInfo(Name & "_perm")
-        If StrUserPrem = "USER" Then
+        StrUserPerm = _DrUserInfo(Name & "_perm")
+        If StrUserPerm = "USER" Then
             CmdSaveProc.Enabled = False
         End If
 

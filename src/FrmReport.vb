@@ -89,6 +89,6 @@ Partial Public Class FrmReport
     ''' </summary>
     Private AStrFilters() As String        'Array of the filter columns
     Private AStrSelTbls() As String
-    Private StrUserPrem As String       'Track the user permision hased on this forms components
+    Private StrUserPerm As String       'Track the user permision hased on this forms components
 #End Region
 End Class

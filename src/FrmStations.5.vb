@@ -159,7 +159,7 @@ Partial Public Class FrmStations
         Dim DgvMultRows As DataGridViewSelectedRowCollection
         Dim IntX As Integer
 
-        If StrUserPrem = "USER" Then Exit Sub
+        If StrUserPerm = "USER" Then Exit Sub
         DgvMultRows = DgvStations.SelectedRows
         If DgvMultRows.Count < 1 Then Exit Sub
 

@@ -81,7 +81,7 @@ Partial Public Class FrmStations
     ''' These strings start as Nothing rather than empty. Calling a String method on one before it
     ''' is assigned throws. The &amp; operator and = comparisons treat Nothing as an empty string.
     ''' </summary>
-    Dim StrUserPrem As String
+    Dim StrUserPerm As String
     Dim StrComments As String
     Dim StrNotes As String
     Dim strCmntNote As String

@@ -1,7 +1,7 @@
 Imports System.ComponentModel
 
 Public Class FrmViewer
-    Dim StrUserPrem As String
+    Dim StrUserPerm As String
     Private Sub FrmViewer_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         InitControls()
         SetFormLoc(Me)
@@ -17,7 +17,7 @@ Public Class FrmViewer
     End Sub
 
     Private Sub InitControls()
-        StrUserPrem = CStr(_DrUserInfo(Name & "_perm"))
+        StrUserPerm = CStr(_DrUserInfo(Name & "_perm"))
         TslOpenDir.Text = CStr(_DrUserInfo(Name & "_open"))
         TslSaveDir.Text = CStr(_DrUserInfo(Name & "_save"))
         TslStatus.Visible = True

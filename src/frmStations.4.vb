@@ -278,7 +278,7 @@ Partial Public Class FrmStations
 
     Private Sub InitControls(Optional BolUpdateStnGrid As Boolean = True)
 
-        StrUserPrem = _DrUserInfo(Name & "_perm")
+        StrUserPerm = _DrUserInfo(Name & "_perm")
         TslOpenDir.Text = _DrUserInfo(Name & "_open")
         TslSaveDir.Text = _DrUserInfo(Name & "_save")
         'Load Filtering DropDowns----------------------------------------------------------------------------------------------
@@ -296,7 +296,7 @@ Partial Public Class FrmStations
         'Clear the filtering drop downs------------------------------------------------------------------------
         TsCboParameters.Items.Clear()
         TsCboFilter.Items.Clear()
-        If StrUserPrem = "USER" Then
+        If StrUserPerm = "USER" Then
             CmdAddStation.Enabled = False
             CmdOpenImage.Enabled = False
             TsmDelete.Enabled = False
