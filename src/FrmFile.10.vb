@@ -6,7 +6,6 @@ Partial Public Class FrmFile
         Dim intFileOpen As Integer = FreeFile()
         Dim intCol As Integer = 0
         Dim lngRec As Integer = 0
-        Dim lngMaxRec As Integer = 15000000
         Dim blnClearLocation As Boolean = False
         ' 33 placeholders, matching the 33 header names and strFieldsArray indexes 0 to 32.
         Dim strFieldsList As String = "{0},{1},{2},{3},{4},{5},{6},{7},{8},{9},{10},{11},{12},{13},{14},{15},{16},{17},{18},{19},{20},{21},{22},{23},{24},{25},{26},{27},{28},{29},{30},{31},{32}"
@@ -34,11 +33,11 @@ Partial Public Class FrmFile
 
         While Not EOF(intFileOpen2)
             lngRec = lngRec + 1
-            Dim strTest As String = LineInput(intFileOpen2)
+            Dim strLogLine As String = LineInput(intFileOpen2)
 
             ' Only lines containing this marker are exported. lngRec counts every line read,
             ' so the status shows the physical line number.
-            If InStr(strTest, "sydenia") <> 0 Then
+            If InStr(strLogLine, "sydenia") <> 0 Then
                 UpdateStatus("Exporting File Record " & Trim(CStr(lngRec)), 0, 0)
                 ' Reload the all-empty template so values from the previous line cannot carry
                 ' over into this row.
@@ -47,11 +46,11 @@ Partial Public Class FrmFile
                 ' A line needs a query string with an app_id that has a real value. Literal,
                 ' braced or URL-encoded "{app_id}" placeholders mean the macro was never
                 ' filled in, so those lines are skipped.
-                If InStr(strTest, "?") <> 0 And InStr(strTest, "&") <> 0 And InStr(strTest, "app_id") <> 0 And InStr(strTest, "=") <> 0 And InStr(strTest, "app_id=app_id") = 0 And InStr(strTest, "app_id={app_id}") = 0 And InStr(strTest, "app_id=%7Bapp_id%7D") = 0 Then
+                If InStr(strLogLine, "?") <> 0 And InStr(strLogLine, "&") <> 0 And InStr(strLogLine, "app_id") <> 0 And InStr(strLogLine, "=") <> 0 And InStr(strLogLine, "app_id=app_id") = 0 And InStr(strLogLine, "app_id={app_id}") = 0 And InStr(strLogLine, "app_id=%7Bapp_id%7D") = 0 Then
                     ' Timestamp example: "[05/Mar/2021:13:45:10 +0000]" yields day "05", month
                     ' "03", year "2021" and time "13:45:10". Text is cut at the first "-" and
                     ' at "]", and below at "+", so any zone offset is dropped.
-                    strFieldsArray(0) = """" & Replace(strTest.Substring(0, InStr(strTest, "?") - 1), ",", "-") & """"
+                    strFieldsArray(0) = """" & Replace(strLogLine.Substring(0, InStr(strLogLine, "?") - 1), ",", "-") & """"
                     strFieldsArray(0) = strFieldsArray(0).Substring(InStr(strFieldsArray(0), "["), Len(strFieldsArray(0)) - InStr(strFieldsArray(0), "["))
                     If InStr(strFieldsArray(0), "-") <> 0 Then strFieldsArray(0) = strFieldsArray(0).Substring(0, InStr(strFieldsArray(0), "-") - 1)
                     If InStr(strFieldsArray(0), "]") <> 0 Then strFieldsArray(0) = strFieldsArray(0).Substring(0, InStr(strFieldsArray(0), "]") - 1)
@@ -59,7 +58,7 @@ Partial Public Class FrmFile
                     Dim strDAY As String = Trim(strFieldsArray(0).Substring(0, InStr(strFieldsArray(0), "/") - 1)).PadLeft(2, "0"c)
                     strFieldsArray(0) = strFieldsArray(0).Substring(InStr(strFieldsArray(0), "/"), Len(strFieldsArray(0)) - InStr(strFieldsArray(0), "/"))
                     Dim strMonth As String = strFieldsArray(0).Substring(0, InStr(strFieldsArray(0), "/") - 1)
-                    Dim strTestYear As String
+                    Dim strYear As String
                     Dim strTime As String
                     Dim arrKey() As String
 
@@ -93,7 +92,7 @@ Partial Public Class FrmFile
                     End Select
 
                     strFieldsArray(0) = strFieldsArray(0).Substring(InStr(strFieldsArray(0), "/"), Len(strFieldsArray(0)) - InStr(strFieldsArray(0), "/"))
-                    strTestYear = strFieldsArray(0).Substring(0, InStr(strFieldsArray(0), ":") - 1)
+                    strYear = strFieldsArray(0).Substring(0, InStr(strFieldsArray(0), ":") - 1)
                     strFieldsArray(0) = strFieldsArray(0).Substring(InStr(strFieldsArray(0), ":"), Len(strFieldsArray(0)) - InStr(strFieldsArray(0), ":"))
                     strTime = Trim(strFieldsArray(0))
                     If InStr(strFieldsArray(0), "+") <> 0 Then strTime = Trim(strTime.Substring(0, InStr(strFieldsArray(0), "+") - 1))
@@ -101,7 +100,7 @@ Partial Public Class FrmFile
 
                     ' CDate parses with the current culture, so this month/day/year string
                     ' relies on a culture that reads the month first.
-                    strFieldsArray(0) = strMonth & "/" & strDAY & "/" & strTestYear & Space(1) & strTime
+                    strFieldsArray(0) = strMonth & "/" & strDAY & "/" & strYear & Space(1) & strTime
                     ' The parsed time is shifted +2 hours, and the next three columns are
                     ' derived from that shifted value. Example: raw 13:45:10 gives cntdatetime
                     ' 15:45:10, estdatetime 16:45:10, ptdatetime 13:45:10 and utc+5 22:45:10.
@@ -111,8 +110,8 @@ Partial Public Class FrmFile
                     strFieldsArray(32) = CStr(CDate(strFieldsArray(0)).AddHours(7))
 
                     ' Keep only the query string after the first "?".
-                    strTest = strTest.Substring(InStr(strTest, "?"), Len(strTest) - InStr(strTest, "?"))
-                    arrKey = Split(strTest, "&")
+                    strLogLine = strLogLine.Substring(InStr(strLogLine, "?"), Len(strLogLine) - InStr(strLogLine, "?"))
+                    arrKey = Split(strLogLine, "&")
 
                     For lngIx As Integer = 0 To arrKey.GetUpperBound(0) - 1
                         ' Every pair must contain "=". Without it InStr returns 0 and
@@ -139,7 +138,6 @@ Partial Public Class FrmFile
                                 intCol = 8
                             Case "country"
                                 If strKeyValue = "us" Then
-                                    strKeyValue = strKeyValue
                                     intCol = 9
                                 Else
                                     ' A country other than "us" abandons this whole log line,

@@ -31,7 +31,7 @@ Partial Public Class FrmFile
 
     End Sub
 
-    Private Sub CmdShowDir_Click_1(sender As Object, e As EventArgs) Handles CmdShowDir.Click
+    Private Sub CmdShowDir_Click(sender As Object, e As EventArgs) Handles CmdShowDir.Click
 
         SetDirectory(Me, TxtSaveDirectory, "_open")
 
@@ -49,7 +49,7 @@ Partial Public Class FrmFile
 
     End Sub
 
-    Private Sub CmdDeleteAccount_Click(sender As Object, e As EventArgs) Handles CmdDeleteAccount.Click
+    Private Sub CmdClearDates_Click(sender As Object, e As EventArgs) Handles CmdClearDates.Click
 
         CboOptDateRange.Items.Clear()
 
@@ -294,7 +294,7 @@ Partial Public Class FrmFile
         Dim DtPostTime As DataTable
         Dim DrRespdetId As DataRowCollection
         Dim DrPostTime As DataRowCollection
-        Dim StrEarlDate, StrLastDate As Date
+        Dim DteEarlDate, DteLastDate As Date
         Dim StrClients As String = ""
         Dim StrProducts As String = ""
         Dim StrAccess As String = ""
@@ -316,9 +316,9 @@ Partial Public Class FrmFile
             ' An empty post back file ends the process with no queries and no completion message.
             If DrRespdetId.Count = 0 Then Return
 
-            ' Starts far in the future so the first posttime date replaces it. StrLastDate starts
+            ' Starts far in the future so the first posttime date replaces it. DteLastDate starts
             ' at the Date default, so the first date replaces that too.
-            StrEarlDate = CDate("2999-01-01")
+            DteEarlDate = CDate("2999-01-01")
 
             For IntRowIdx As Integer = 0 To DrRespdetId.Count - 1
                 UpdateStatus("Updating Response Ids", IntRowIdx, DrRespdetId.Count - 1)
@@ -332,9 +332,9 @@ Partial Public Class FrmFile
                     'Check this row's date. Use this date to guide the process as it is the station based response date.
                     'Reduce the processing range by keeping the latest and earliest date.
 
-                    If StrEarlDate >= DrPostTime(0)("date") Then StrEarlDate = DrPostTime(0)("date")
+                    If DteEarlDate >= DrPostTime(0)("date") Then DteEarlDate = DrPostTime(0)("date")
 
-                    If StrLastDate <= DrPostTime(0)("date") Then StrLastDate = DrPostTime(0)("date")
+                    If DteLastDate <= DrPostTime(0)("date") Then DteLastDate = DrPostTime(0)("date")
 
                     ' A value is added only when the list does not already hold it, quoted. Each
                     ' entry is quoted and ends in a comma, e.g. 'A','B',
@@ -399,8 +399,8 @@ Partial Public Class FrmFile
             ' product, access and station lists built above.
             DrRespdet = QueryDatabaseData(
                 "SELECT * FROM respdet WHERE " &
-                "date >= '" & StrEarlDate & "' AND " &
-                "date <= '" & StrLastDate & "' AND " &
+                "date >= '" & DteEarlDate & "' AND " &
+                "date <= '" & DteLastDate & "' AND " &
                 "cstation2 = '' AND " &
                 "cclient IN (" & StrClients & ") AND " &
                 "cproduct IN (" & StrProducts & ") AND " &

@@ -6,10 +6,10 @@ Partial Public Class FrmFile
     Private Sub UpdateLogsProgramming()
         Dim Delimiter() = New String() {","}
         Dim strEventDate(1, 0) As String
-        Dim strNetwestcheap = 0
-        Dim strNetwestcheapEnd = 0
-        Dim intNetwestagility = 0
-        Dim intNetwestagilityEnd = 0
+        Dim intDateEnd = 0
+        Dim intDateAired = 0
+        Dim intStartTime = 0
+        Dim intEndTime = 0
         Dim intProgram = 0
         Dim intStation1 = 0
         Dim intStation2 = -1
@@ -22,15 +22,9 @@ Partial Public Class FrmFile
         Dim LogsData As DataTable
         Dim ProgrammingData As DataTable
         Dim stationdata As DataTable
-        Dim CName As String = ""
-        Dim strResponse As String
-        Dim outfile = FreeFile()
-        Dim CurrentDateTime As String
-        CurrentDateTime = Format(Now, "yyyyMMddHHmm")
+        Dim strHeader As String
         Dim IntFound = 0
         Dim FileNameNoExceptions As String = ""
-        Dim FileName As String
-        FileName = "D:\Processing\UpdateLogs_" & CurrentDateTime & ".csv"
 
         strEventDate = ModFunc.GetDateRange(CboOptDateRange)
         If IsNothing(strEventDate) OrElse IsNothing(strEventDate(1, 0)) Then
@@ -55,86 +49,86 @@ Partial Public Class FrmFile
 
             For intCount As Integer = 0 To ClstSelectedFiles.Length - 1
                 UpdateStatus("Updating Programming", intCount, ClstSelectedFiles.Length)
-                Dim ProgressBar As String
-                ProgressBar = ClstSelectedFiles(intCount).ToString
+                Dim StrLogFile As String
+                StrLogFile = ClstSelectedFiles(intCount).ToString
 
                 Dim outfileNoExceptions = FreeFile()
 
-                FileNameNoExceptions = ProgressBar.Substring(0, Len(ProgressBar) - 4) & "_NoExceptions_" & Format(Now, "yyyyMMddHHmm") & ".csv"
+                FileNameNoExceptions = StrLogFile.Substring(0, Len(StrLogFile) - 4) & "_NoExceptions_" & Format(Now, "yyyyMMddHHmm") & ".csv"
                 If FileIO.FileSystem.FileExists(ClstSelectedFiles(intCount).ToString) Then
-                    Dim TextParse As New FileIO.TextFieldParser(ProgressBar, System.Text.Encoding.ASCII, True)
+                    Dim TextParse As New FileIO.TextFieldParser(StrLogFile, System.Text.Encoding.ASCII, True)
                     TextParse.SetDelimiters(Delimiter)
                     TextParse.HasFieldsEnclosedInQuotes = True
-                    strResponse = Trim(Replace(TextParse.ReadLine(), """", ""))
+                    strHeader = Trim(Replace(TextParse.ReadLine(), """", ""))
 
-                    Select Case strResponse
+                    Select Case strHeader
                         Case "RecordId,SourceId,callLetters,Station,Title,AirTime,EndTime,HD,Category,SubCategory,EpisodeTitle,Duration,AirType,Rating,Sports,RecordUpdate"
-                            intNetwestagility = 5
-                            intNetwestagilityEnd = 6
-                            strNetwestcheapEnd = 5
-                            strNetwestcheap = 6
+                            intStartTime = 5
+                            intEndTime = 6
+                            intDateAired = 5
+                            intDateEnd = 6
                             intProgram = 4
                             intStation1 = 2
                             intStation2 = 3
                         Case "Ad ID,Station Code,Station Name,Start Date,Start Time,End Date,End Time,Brand,Creative,ISCI,Length,TFN,URL,Promo,Program,Break Type,rosDay,rosTime,Verified,Access Code,Product Code,Client Code,Campaign Code"
-                            intNetwestagility = 4
-                            intNetwestagilityEnd = 6
-                            strNetwestcheapEnd = 3
-                            strNetwestcheap = 5
+                            intStartTime = 4
+                            intEndTime = 6
+                            intDateAired = 3
+                            intDateEnd = 5
                             intProgram = 14
                             intStation1 = 1
                             intStation2 = 2
                         Case "CLIENT,CLIENT NAME,PRODUCT,RELEASE NAME,ISCI/AD-ID,DURATION,CNTRY,RANK,DMA,DMA CODE,STATION,STATION NAME,AFFILIATION,DATE AIRED,DAY OF WEEK,DAYPART,AIR START TIME,AIR END TIME,PROGRAM NAME,ENCODE DATE,ENCODE TIME,REL TYPE,IDENTIFIER 1,IDENTIFIER 2,IDENTIFIER 3,SID,DISCID,AUD SOURCE,HH IMP,HH RATING,P2+ IMP,P2+ RATING,WORKING WOM IMP,WORKING WOM RATING,C 2-11 IMP,C 2-11 RATING,C 6-11 IMP,C 6-11 RATING,TEEN IMP,TEEN RATING,M TEEN IMP,M TEEN RATING,F TEEN IMP,F TEEN RATING,W 18+ IMP,W 18+ RATING,W 18-34 IMP,W 18-34 RATING,W 18-49 IMP,W 18-49 RATING,W 25-54 IMP,W 25-54 RATING,W 35+ IMP,W 35+ RATING,W 55+ IMP,W 55+ RATING,M 18+ IMP,M 18+ RATING,M 18-34 IMP,M 18-34 RATING,M 18-49 IMP,M 18-49 RATING,M 25-54 IMP,M 25-54 RATING,M 35+ IMP,M 35+ RATING,M 55+ IMP,M 55+ RATING,A 18+ IMP,A 18+ RATING,A 18-34 IMP,A 18-34 RATING,A 18-49 IMP,A 18-49 RATING,A 25-54 IMP,A 25-54 RATING,A 35+ IMP,A 35+ RATING,A 55+ IMP,A 55+ RATING,$$$,AIR EVENT ID,W18-54 IMP,W18-54 RATING,M 18-54 IMP,M 18-54 RATING,A 18-54 IMP,A 18-54 RATING,W 25-49 IMP,W 25-49 RATING,M 25-49 IMP,M 25-49 RATING,A 25-49 IMP,A 25-49 RATING,W 50+ IMP,W 50+ RATING,M 50+ IMP,M 50+ RATING,A 50+ IMP,A 50+ RATING,W 35-64 IMP,W 35-64 RATING,M 35-64 IMP,M 35-64 RATING,A 35-64 IMP,A 35-64 RATING,W 35-54 IMP,W 35-54 RATING,M 35-54 IMP,M 35-54 RATING,A 35-54 IMP,A 35-54 RATING,W 25+ IMP,W 25+ RATING,M 25+ IMP,M 25+ RATING,A 25+ IMP,A 25+ RATING"
-                            intNetwestagility = 16
-                            intNetwestagilityEnd = 17
-                            strNetwestcheapEnd = 13
-                            strNetwestcheap = 13
+                            intStartTime = 16
+                            intEndTime = 17
+                            intDateAired = 13
+                            intDateEnd = 13
                             intProgram = 18
                             intStation1 = 10
                             intStation2 = 11
                         Case "MEDIA,CLIENT,PRODUCT,ESTIMATE,ACCESS,MARKET,SYSTEM CODE,STATION,BAND,BUY HEADER CODE,TAPE CODE,LENGTH,AIR DATE,AIR TIME,GROSSCOST,PROGRAM,TYPE,Category,Original Station,Original Station Code,DOW"
-                            intNetwestagility = 13
-                            intNetwestagilityEnd = 13
-                            strNetwestcheapEnd = 12
-                            strNetwestcheap = 12
+                            intStartTime = 13
+                            intEndTime = 13
+                            intDateAired = 12
+                            intDateEnd = 12
                             intProgram = 15
                             intStation1 = 18
                             intStation2 = 19
                         Case "Media,Client Code,Product Code,Estimate,Access Code,Blank 1,Blank 2,Station Code,Blank 3,Blank 4,ISCI,Length,YYYYMMDD,HHMM,Blank 5,Program,POST"
-                            intNetwestagility = 13
-                            intNetwestagilityEnd = 13
-                            strNetwestcheapEnd = 12
-                            strNetwestcheap = 12
+                            intStartTime = 13
+                            intEndTime = 13
+                            intDateAired = 12
+                            intDateEnd = 12
                             intProgram = 15
                             intStation1 = 7
                             intStation2 = 7
                         Case "brand_display,end,tfn,ad_id,short_code,assignment_id,client_code,text1,master_ad_id,custom_1,rosTime,breaktype,creative,qrcode,verified,station_code,rosDay,video_url,station_name,product_code,length,start,brand,program,custom_2,ocr_image_url,access_code,isci,rate,campaign_code,url,promo,creative,assignment,station_feed"
-                            intNetwestagility = 21
-                            intNetwestagilityEnd = 1
-                            strNetwestcheapEnd = 21
-                            strNetwestcheap = 1
+                            intStartTime = 21
+                            intEndTime = 1
+                            intDateAired = 21
+                            intDateEnd = 1
                             intProgram = 23
                             intStation1 = 15
                             intStation2 = 18
                         Case "breaktype,video_url,rosTime,rate,custom_1,custom_2,qrcode,product_code,brand_display,end,links,assignment,creative,creative_id,station_code,creative,start,program,station_feed,tfn,ad_id,assignment_id,promo,brand,client_code,text1,master_ad_id,verified,station_name,isci,url,rosDay,short_code,length,campaign_code,access_code"
-                            intNetwestagility = 16
-                            intNetwestagilityEnd = 9
-                            strNetwestcheapEnd = 16
-                            strNetwestcheap = 9
+                            intStartTime = 16
+                            intEndTime = 9
+                            intDateAired = 16
+                            intDateEnd = 9
                             intProgram = 17
                             intStation1 = 14
                             intStation2 = 28
                         Case Else
-                            If InStr(strResponse, "Copyright") = 0 Then
-                                MsgBox("Unknown File Type skipping file." & ProgressBar, MsgBoxStyle.Information, "GARDEZO Information Message")
+                            If InStr(strHeader, "Copyright") = 0 Then
+                                MsgBox("Unknown File Type skipping file." & StrLogFile, MsgBoxStyle.Information, "GARDEZO Information Message")
 
-                                GoTo ProcessMigrator
+                                GoTo CloseLogFile
                             Else
-                                strResponse = Trim(Replace(TextParse.ReadLine(), """", ""))
-                                intNetwestagility = 16
-                                intNetwestagilityEnd = 17
-                                strNetwestcheapEnd = 13
-                                strNetwestcheap = 13
+                                strHeader = Trim(Replace(TextParse.ReadLine(), """", ""))
+                                intStartTime = 16
+                                intEndTime = 17
+                                intDateAired = 13
+                                intDateEnd = 13
                                 intProgram = 18
                                 intStation1 = 10
                                 intStation2 = 11
@@ -148,21 +142,21 @@ Partial Public Class FrmFile
                         System.Windows.Forms.Application.DoEvents()
                         If Trim(CurrentLogs(intProgram)) = "" Then
                         Else
-                            If intNetwestagility = strNetwestcheapEnd Then
-                                Dim StartDateField = Split(CurrentLogs(intNetwestagility), Space(1))
-                                Dim endDateField = Split(CurrentLogs(intNetwestagilityEnd), Space(1))
+                            If intStartTime = intDateAired Then
+                                Dim StartDateField = Split(CurrentLogs(intStartTime), Space(1))
+                                Dim endDateField = Split(CurrentLogs(intEndTime), Space(1))
                                 DateAired = StartDateField(0)
                                 PostStart = Trim(Replace(StartDateField(1), ":", ""))
                                 DateEnd = endDateField(0)
                                 PostEnd = Trim(Replace(endDateField(1), ":", ""))
                             Else
-                                DateAired = CurrentLogs(strNetwestcheapEnd)
-                                If Len(CurrentLogs(intNetwestagility)) < 4 Then
-                                    CurrentLogs(intNetwestagility) = CurrentLogs(intNetwestagility).PadLeft(4, "0"c)
+                                DateAired = CurrentLogs(intDateAired)
+                                If Len(CurrentLogs(intStartTime)) < 4 Then
+                                    CurrentLogs(intStartTime) = CurrentLogs(intStartTime).PadLeft(4, "0"c)
                                 End If
-                                PostStart = If(InStr(CurrentLogs(intNetwestagility), ":") <> 0, Format(CDate(CurrentLogs(intNetwestagility)), "HHmm"), Trim(CurrentLogs(intNetwestagility)).Substring(0, 4))
-                                DateEnd = CurrentLogs(strNetwestcheap)
-                                PostEnd = If(InStr(CurrentLogs(intNetwestagilityEnd), ":") <> 0, Format(CDate(CurrentLogs(intNetwestagilityEnd)), "HHmm"), Trim(CurrentLogs(intNetwestagilityEnd)).PadLeft(4, "0"c).Substring(0, 4))
+                                PostStart = If(InStr(CurrentLogs(intStartTime), ":") <> 0, Format(CDate(CurrentLogs(intStartTime)), "HHmm"), Trim(CurrentLogs(intStartTime)).Substring(0, 4))
+                                DateEnd = CurrentLogs(intDateEnd)
+                                PostEnd = If(InStr(CurrentLogs(intEndTime), ":") <> 0, Format(CDate(CurrentLogs(intEndTime)), "HHmm"), Trim(CurrentLogs(intEndTime)).PadLeft(4, "0"c).Substring(0, 4))
 
                                 If InStr(DateAired, "-") = 0 And InStr(DateAired, "/") = 0 Then
                                     DateAired = DateAired.Insert(4, "-").Insert(7, "-")
@@ -228,8 +222,8 @@ Partial Public Class FrmFile
                                             CurrentLogs(intProgram) = Trim(CurrentLogs(intProgram)).Substring(0, 30)
                                         End If
 
-                                        Dim strResponse1 = Replace(StrUpdateSQL, "{NAME}", Trim(CurrentLogs(intProgram))) & Trim(SearchreplaceProgramming(count3).Item("ntimeid").ToString)
-                                        ModFunc.QueryDatabaseData(strResponse1, ModSubMain._StrCORESQLCon, "SELECT", Nothing)
+                                        Dim StrUpdate = Replace(StrUpdateSQL, "{NAME}", Trim(CurrentLogs(intProgram))) & Trim(SearchreplaceProgramming(count3).Item("ntimeid").ToString)
+                                        ModFunc.QueryDatabaseData(StrUpdate, ModSubMain._StrCORESQLCon, "SELECT", Nothing)
                                     Next
 
                                 ElseIf SearchReplace.Count = 0 Then
@@ -257,7 +251,7 @@ Partial Public Class FrmFile
 
                         End If
                     End While
-ProcessMigrator:
+CloseLogFile:
 
                     If File.Exists(FileNameNoExceptions) Then
                         FileClose(outfileNoExceptions)

@@ -34,37 +34,37 @@ Partial Public Class FrmFile
         Dim strErrorFile As String = TslSaveDir.Text & "TVS_OrgTeleEst_"
         Dim b_out As Integer = FreeFile()
         Dim strHeader As String
-        ' maxDate ends holding the earliest date in column 12 and minDate the latest. They become
-        ' the start and end of both the query range and the error filename. If no rows are read,
-        ' they stay at 2200 and 1900, and the BETWEEN range matches nothing.
-        Dim maxDate As Date = "2200-01-01" : Dim minDate As Date = "1900-01-01"
+        ' earliestDate ends holding the earliest date in column 12 and latestDate the latest. They
+        ' become the start and end of both the query range and the error filename. If no rows are
+        ' read, they stay at 2200 and 1900, and the BETWEEN range matches nothing.
+        Dim earliestDate As Date = "2200-01-01" : Dim latestDate As Date = "1900-01-01"
         For i As Integer = 0 To drCore.Count - 1
             ' Column 12 is compared as a date, so text that cannot convert throws here.
-            If maxDate > Trim(drCore(i)(12).ToString()) Then 'set max date so we can add it to the filename
-                maxDate = Trim(drCore(i)(12).ToString())
+            If earliestDate > Trim(drCore(i)(12).ToString()) Then 'set the earliest date so we can add it to the filename
+                earliestDate = Trim(drCore(i)(12).ToString())
             End If
-            If minDate < Trim(drCore(i)(12).ToString()) Then 'set min date so we can add it to the filename
-                minDate = Trim(drCore(i)(12).ToString())
+            If latestDate < Trim(drCore(i)(12).ToString()) Then 'set the latest date so we can add it to the filename
+                latestDate = Trim(drCore(i)(12).ToString())
             End If
         Next
         'add begin and end dates to the error filename
-        strErrorFile &= Format(maxDate, "yyyyMMdd") & "_" & Format(minDate, "yyyyMMdd")
+        strErrorFile &= Format(earliestDate, "yyyyMMdd") & "_" & Format(latestDate, "yyyyMMdd")
 
         FileOpen(b_out, strErrorFile & ".new", OpenMode.Output)
         ' FreeFile returns the lowest unused number, so it is called only after b_out is opened.
         ' Called any earlier, both handles would get the same number.
         Dim b_error As Integer = FreeFile()
         'create the header for the error file
-        strHeader = Trim(dtCore.Columns(0).ColumnName.ToString()) & "," & Trim(dtCore.Columns(1).ColumnName.ToString()) & "," & Trim(dtCore.Columns(2).ColumnName.ToString()) & "," & Trim(dtCore.Columns(3).ColumnName.ToString()) & "," & Trim(dtCore.Columns(4).ColumnName.ToString()) & "," & Trim(dtCore.Columns(5).ColumnName.ToString()) & "," & Trim(dtCore.Columns(6).ColumnName.ToString()) & "," & Trim(dtCore.Columns(7).ColumnName.ToString()) & "," & Trim(dtCore.Columns(8).ColumnName.ToString()) & "," & Trim(dtCore.Columns(9).ColumnName.ToString()) & "," & Trim(dtCore.Columns(10).ColumnName.ToString()) & "," & Trim(dtCore.Columns(11).ColumnName.ToString()) & "," & Trim(dtCore.Columns(12).ColumnName.ToString()) & "," & Trim(dtCore.Columns(13).ColumnName.ToString()) & "," & Trim(dtCore.Columns(14).ColumnName.ToString()) & "," & Trim(dtCore.Columns(15).ColumnName.ToString()) & "," & Trim(dtCore.Columns(16).ColumnName.ToString()) & "," & Trim(dtCore.Columns(17).ColumnName.ToString()) & "," & Trim(dtCore.Columns(18).ColumnName.ToString()) & "," & Trim(dtCore.Columns(19).ColumnName.ToString()) & "," & Trim(dtCore.Columns(20).ColumnName.ToString()) & "," & Trim(dtCore.Columns(21).ColumnName.ToString()) & "," & Trim(dtCore.Columns(22).ColumnName.ToString()) & "," & Trim(dtCore.Columns(23).ColumnName.ToString()) & ",Status"
+        strHeader = Trim(dtCore.Columns(0).ColumnName) & "," & Trim(dtCore.Columns(1).ColumnName) & "," & Trim(dtCore.Columns(2).ColumnName) & "," & Trim(dtCore.Columns(3).ColumnName) & "," & Trim(dtCore.Columns(4).ColumnName) & "," & Trim(dtCore.Columns(5).ColumnName) & "," & Trim(dtCore.Columns(6).ColumnName) & "," & Trim(dtCore.Columns(7).ColumnName) & "," & Trim(dtCore.Columns(8).ColumnName) & "," & Trim(dtCore.Columns(9).ColumnName) & "," & Trim(dtCore.Columns(10).ColumnName) & "," & Trim(dtCore.Columns(11).ColumnName) & "," & Trim(dtCore.Columns(12).ColumnName) & "," & Trim(dtCore.Columns(13).ColumnName) & "," & Trim(dtCore.Columns(14).ColumnName) & "," & Trim(dtCore.Columns(15).ColumnName) & "," & Trim(dtCore.Columns(16).ColumnName) & "," & Trim(dtCore.Columns(17).ColumnName) & "," & Trim(dtCore.Columns(18).ColumnName) & "," & Trim(dtCore.Columns(19).ColumnName) & "," & Trim(dtCore.Columns(20).ColumnName) & "," & Trim(dtCore.Columns(21).ColumnName) & "," & Trim(dtCore.Columns(22).ColumnName) & "," & Trim(dtCore.Columns(23).ColumnName) & ",Status"
         FileOpen(b_error, strErrorFile & "_Error.csv", OpenMode.Output)
         Print(b_error, strHeader & vbCrLf)
 
-        strSQL = Replace(Replace(strSQL, "{SDATE}", Format(maxDate, "yyyy-MM-dd")), "{EDATE}", Format(minDate, "yyyy-MM-dd"))
+        strSQL = Replace(Replace(strSQL, "{SDATE}", Format(earliestDate, "yyyy-MM-dd")), "{EDATE}", Format(latestDate, "yyyy-MM-dd"))
         Dim dtPostime As DataTable = QueryDatabaseData(strSQL, ModSubMain._StrCORESQLCon, "SELECT", Nothing)
         Dim dtCoreStation As DataTable = QueryDatabaseData("SELECT cstation,cname FROM station", ModSubMain._StrCORESQLCon, "SELECT", Nothing)
         Dim dr() As DataRow
         Dim drcorestation() As DataRow
-        Dim i_fileNum As Integer
+        Dim i_match As Integer
 
         For i As Integer = 0 To drCore.Count - 1
             UpdateStatus("Processing File ", i, drCore.Count)
@@ -75,7 +75,7 @@ Partial Public Class FrmFile
             End If
 
             strHeader = ""
-            i_fileNum = -1 'reset the file number to -1
+            i_match = -1 'reset the matched row to -1
             ' These station names from the file are mapped to the codes used for the lookup.
             Select Case Trim(drCore(i)(0).ToString())
                 Case "E!" 'need to alter this to use ENT in the core, cusip not to exist in cleint and only exists in station
@@ -88,12 +88,12 @@ Partial Public Class FrmFile
             dr = dtPostime.Select("cstation = '" & Replace(Trim(drCore(i)(0).ToString()), "'", "''") & "' OR stnname = '" & Replace(Trim(drCore(i)(0).ToString()), "'", "''") & "' AND  tapename = '" & Replace(Trim(drCore(i)(1).ToString()), "'", "''") & "'")
             drcorestation = dtCoreStation.Select("cstation = '" & Replace(Trim(drCore(i)(0).ToString()), "'", "''") & "' OR cname = '" & Replace(Trim(drCore(i)(0).ToString()), "'", "''") & "'")
             If dr.Count = 1 Then 'this is a good record
-                i_fileNum = 0
+                i_match = 0
             ElseIf dr.Count = 2 Then
                 ' Column 5 of the query is caccess. Two rows with the same caccess are accepted
                 ' and the first is used.
                 If Trim(dr(0)(5)) = Trim(dr(1)(5)) Then 'and the products match
-                    i_fileNum = 0
+                    i_match = 0
                 Else
                     For j As Integer = 0 To dr.Count - 1
                         If dr(j)("clength").ToString() <> "" Then 'in case they left the clength in the comments of the core. Helps to determine a unique record
@@ -101,11 +101,11 @@ Partial Public Class FrmFile
                             ' counts as a match. An empty column 9 returns 1 and so matches the
                             ' first row that has a clength.
                             If InStr(dr(j)("clength").ToString(), Trim(drCore(i)(9).ToString())) Then
-                                i_fileNum = j
+                                i_match = j
                                 Exit For
                             End If
                         ElseIf InStr(dr(j)("caccess").ToString(), Trim(drCore(i)(9).ToString())) <> 0 AndAlso Not IsDBNull(dr(j)("dstartdate")) AndAlso CDate(drCore(i)(16)) >= dr(j)("dstartdate") AndAlso CDate(drCore(i)(16)) <= dr(j)("denddate") Then '* $J: Lines the product up init to the SRC and no need to check for a station.
-                            i_fileNum = j
+                            i_match = j
                             Exit For
                         End If
                     Next
@@ -122,16 +122,16 @@ Partial Public Class FrmFile
                     End If
                 Next
                 If isProductOK Then
-                    i_fileNum = 0
+                    i_match = 0
                 End If
             End If
             ' Used when the station lookup gave no single row: match on tape name alone.
-            If i_fileNum = -1 Then
+            If i_match = -1 Then
                 'Didn't find the station or client doesn't match the client
                 'could be an error in the core. Ignore the cstation just look for the tapename to match
                 dr = dtPostime.Select("tapename = '" & Replace(Trim(drCore(i)(1).ToString()), "'", "''") & "'")
                 If dr.Count = 1 Then
-                    i_fileNum = 0
+                    i_match = 0
                 ElseIf dr.Count > 1 Then
                     Dim isProductOK As Boolean = True
                     'Check if the first product is repeated more than once. If it is, it is possible that we could assign multiple products in the same station on in the same date time
@@ -142,16 +142,16 @@ Partial Public Class FrmFile
                         End If
                     Next
                     If isProductOK Then
-                        i_fileNum = 0
+                        i_match = 0
                     Else
                         For j As Integer = 0 To dr.Count - 1
                             If dr(j)("clength").ToString() <> "" Then 'in case they left the clength in the comments of the core. Helps to determine a unique record
                                 If InStr(dr(j)("clength").ToString(), Trim(drCore(i)(9).ToString())) Then
-                                    i_fileNum = j
+                                    i_match = j
                                     Exit For
                                 End If
                             ElseIf InStr(dr(j)("caccess").ToString(), Trim(drCore(i)(9).ToString())) <> 0 AndAlso Not IsDBNull(dr(j)("dstartdate")) AndAlso CDate(drCore(i)(16)) >= dr(j)("dstartdate") AndAlso CDate(drCore(i)(16)) <= dr(j)("denddate") Then '* $J: Lines the product up init to the SRC and no need to check for a station.
-                                i_fileNum = j
+                                i_match = j
                                 Exit For
                             End If
                         Next
@@ -159,12 +159,12 @@ Partial Public Class FrmFile
                 End If
             End If
 
-            If i_fileNum <> -1 Then
+            If i_match <> -1 Then
 
                 ' Prefix fields in order: column 0 padded to 4, O, client and product, DAVE, media
                 ' 2, client 4, product 4, estimate 4, caccess 4, station 12, then the spot date
                 ' and time as 12 digits, yyyyMMddHHmm.
-                Dim strPrefix As String = (Trim(dr(i_fileNum)(0))).PadRight(4, Space(1)) & "O" & Trim(dr(i_fileNum)(2) & Trim(dr(i_fileNum)(3))).PadRight(8, Space(1)) & "DAVE" & Trim(dr(i_fileNum)(1)).PadRight(2, Space(1)) & (Trim(dr(i_fileNum)(2))).PadRight(4, Space(1)) & (Trim(dr(i_fileNum)(3))).PadRight(4, Space(1)) & (Trim(dr(i_fileNum)(4))).PadRight(4, Space(1)) & (Trim(dr(i_fileNum)(5))).PadRight(4, Space(1)) & (Trim(dr(i_fileNum)(6))).PadRight(12, Space(1)) & Format(CDate(drCore(i)(16)), "yyyyMMdd") & Format(CDate(drCore(i)(16)), "HHmm")
+                Dim strPrefix As String = (Trim(dr(i_match)(0))).PadRight(4, Space(1)) & "O" & Trim(dr(i_match)(2) & Trim(dr(i_match)(3))).PadRight(8, Space(1)) & "DAVE" & Trim(dr(i_match)(1)).PadRight(2, Space(1)) & (Trim(dr(i_match)(2))).PadRight(4, Space(1)) & (Trim(dr(i_match)(3))).PadRight(4, Space(1)) & (Trim(dr(i_match)(4))).PadRight(4, Space(1)) & (Trim(dr(i_match)(5))).PadRight(4, Space(1)) & (Trim(dr(i_match)(6))).PadRight(12, Space(1)) & Format(CDate(drCore(i)(16)), "yyyyMMdd") & Format(CDate(drCore(i)(16)), "HHmm")
                 ' TVSR is written only when column 20 is not zero, and column 20 must be numeric
                 ' for this test.
                 If Not Trim(drCore(i)(20).ToString()) = 0 Then

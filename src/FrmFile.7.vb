@@ -56,12 +56,12 @@ Partial Public Class FrmFile
 
                     ' Single quotes are doubled so that a name containing an apostrophe does not
                     ' break the Select filter expression.
-                    Dim crowC As DataRow() = oClientMap.Select("Core = '" & Replace(oOrdersfile.Rows(o)("client").ToString(), "'", "''") & "'")
-                    Dim crows As DataRow() = oStationMap.Select("CoreStationCode = '" & Replace(oOrdersfile.Rows(o)("Station").ToString(), "'", "''") & "'")
+                    Dim clientRows As DataRow() = oClientMap.Select("Core = '" & Replace(oOrdersfile.Rows(o)("client").ToString(), "'", "''") & "'")
+                    Dim stationRows As DataRow() = oStationMap.Select("CoreStationCode = '" & Replace(oOrdersfile.Rows(o)("Station").ToString(), "'", "''") & "'")
                     Dim cmonthsplit As String()
                     Dim cMapData As String
                     Dim StationMapData As String
-                    If crowC.Length = 0 Then
+                    If clientRows.Length = 0 Then
                         cMapData = InputBox("Enter QB Client Name for client named " & oOrdersfile.Rows(o)("client").ToString(), "Enter Client Mapping", "Unknown")
                         ' An empty answer skips the row and adds no mapping, so the next row with
                         ' this client asks again.
@@ -71,13 +71,13 @@ Partial Public Class FrmFile
                         oClientMap.Rows.Add(oOrdersfile.Rows(o)("client").ToString(), cMapData)
                         ' Selecting again picks up the new mapping for this row. Later rows with
                         ' the same client then reuse it without another prompt.
-                        crowC = oClientMap.Select("Core = '" & Replace(oOrdersfile.Rows(o)("client").ToString(), "'", "''") & "'")
+                        clientRows = oClientMap.Select("Core = '" & Replace(oOrdersfile.Rows(o)("client").ToString(), "'", "''") & "'")
                     End If
-                    If crows.Length = 0 Then
+                    If stationRows.Length = 0 Then
                         StationMapData = InputBox("Enter QB Vendor Name for station named " & oOrdersfile.Rows(o)("station").ToString(), "Enter Station Mapping", "Unknown")
                         If StationMapData = "" Then GoTo skiprow
                         oStationMap.Rows.Add(oOrdersfile.Rows(o)("station").ToString(), StationMapData)
-                        crows = oStationMap.Select("CoreStationCode = '" & Replace(oOrdersfile.Rows(o)("Station").ToString(), "'", "''") & "'")
+                        stationRows = oStationMap.Select("CoreStationCode = '" & Replace(oOrdersfile.Rows(o)("Station").ToString(), "'", "''") & "'")
                     End If
 
 
@@ -91,12 +91,12 @@ Partial Public Class FrmFile
                         End If
                     Next
 
-                    If crowC.Count <> 0 Then
+                    If clientRows.Count <> 0 Then
                         ' The vendor and customer names are quoted so that commas inside them do
                         ' not shift the CSV columns.
-                        header = Trim(oOrdersfile.Rows(o)("invoice").ToString()) & ",""" & Trim(crows(0)("quickbooksvendorname").ToString()) & """," & cMonth & "," & "Media Purchased For Clients" & "," & Trim(oOrdersfile.Rows(o)("net$").ToString()) & ",""" & Trim(crowC(0)("qb").ToString()) & """," & Trim(oOrdersfile.Rows(o)("Memo").ToString())
+                        header = Trim(oOrdersfile.Rows(o)("invoice").ToString()) & ",""" & Trim(stationRows(0)("quickbooksvendorname").ToString()) & """," & cMonth & "," & "Media Purchased For Clients" & "," & Trim(oOrdersfile.Rows(o)("net$").ToString()) & ",""" & Trim(clientRows(0)("qb").ToString()) & """," & Trim(oOrdersfile.Rows(o)("Memo").ToString())
                     Else
-                        header = Trim(oOrdersfile.Rows(o)("invoice").ToString()) & ",""" & Trim(crows(0)("quickbooksvendorname").ToString()) & """," & cMonth & "," & "Media Purchased For Clients" & "," & Trim(oOrdersfile.Rows(o)("net$").ToString()) & "," & """Unknown""," & Trim(oOrdersfile.Rows(o)("Memo").ToString())
+                        header = Trim(oOrdersfile.Rows(o)("invoice").ToString()) & ",""" & Trim(stationRows(0)("quickbooksvendorname").ToString()) & """," & cMonth & "," & "Media Purchased For Clients" & "," & Trim(oOrdersfile.Rows(o)("net$").ToString()) & "," & """Unknown""," & Trim(oOrdersfile.Rows(o)("Memo").ToString())
                     End If
 
 

@@ -7,7 +7,7 @@ Partial Public Class FrmFile
     Private Sub CorebuyExport(Optional BolShowCMDWin As Boolean = True)
         Dim StrFileName As String = _StrProgShareDirectory & "RunScript.bat"
         Dim StrCMDText As String
-        Dim StrTempFileNo As Integer = FreeFile()
+        Dim IntTempFileNo As Integer = FreeFile()
         Dim IntMaxPythonVersion As Integer
         Dim IntTempPythonVersion As Integer
         Dim PrsScript As System.Diagnostics.Process = New Process()
@@ -75,9 +75,9 @@ Partial Public Class FrmFile
 
                 ' OpenMode.Output truncates the file, so every run replaces the shared
                 ' RunScript.bat.
-                FileOpen(StrTempFileNo, StrFileName, OpenMode.Output)
-                Print(StrTempFileNo, StrCMDText)
-                FileClose(StrTempFileNo)
+                FileOpen(IntTempFileNo, StrFileName, OpenMode.Output)
+                Print(IntTempFileNo, StrCMDText)
+                FileClose(IntTempFileNo)
 
                 PrsScript.StartInfo.WorkingDirectory = PYTHONFOLDER
                 PrsScript.StartInfo.FileName = StrFileName
@@ -100,8 +100,8 @@ Partial Public Class FrmFile
                 End If
             End If
         Catch ex As Exception
-            MsgBox("Error Detail: " & vbCrLf & ex.Message & vbCrLf & ex.Data.ToString & vbCrLf & ex.Source.ToString, MsgBoxStyle.Information, "GARDEZO Error Message")
-            MailAdministator(ex.Message.ToString & vbCrLf & ex.Source.ToString & vbCrLf & vbCrLf & ex.Data.ToString & PYTHONFOLDER, "")
+            MsgBox("Error Detail: " & vbCrLf & ex.Message & vbCrLf & ex.Data.ToString & vbCrLf & ex.Source, MsgBoxStyle.Information, "GARDEZO Error Message")
+            MailAdministator(ex.Message & vbCrLf & ex.Source & vbCrLf & vbCrLf & ex.Data.ToString & PYTHONFOLDER, "")
 
         End Try
     End Sub
@@ -206,7 +206,7 @@ Partial Public Class FrmFile
     Private Sub CompareFiles()
         If ClstSelectedFiles.Length <> 0 Then
             Dim StrHeader As String = "First Name,Last Name,Email,Account Name,Title,Industry"
-            Dim StrUnMatchedContacts As String = ""
+            Dim StrFileLabel As String = ""
             ' The name carries only the date, so a second run on the same day overwrites the file.
             Dim fileSaveOutput As String = TslSaveDir.Text & "SF_Compare_MC_" & Format(Now, "yyyyMMdd") & ".csv"
 
@@ -218,17 +218,17 @@ Partial Public Class FrmFile
             ' These are ordinal positions of the source columns written for each unmatched row.
             Dim StrOutputLeadsIndex As String() = "0,1,2,3,4,5".Split(",")
 
-            Dim ReturnDataBuffer As String = "SF"
+            Dim StrCheckTable As String = "SF"
 
             Dim DsLogFile As New DataSet
             Dim DrLogfile As DataRowCollection
 
-            Dim DrSFAccount As DataTable = New DataTable
-            Dim DrSFContact As DataTable = New DataTable
+            Dim DtSFAccount As DataTable = New DataTable
+            Dim DtSFContact As DataTable = New DataTable
             Dim bolmultiCompare As Boolean
             Dim dtCompareFile As DataTable
-            ReadFileToTable(_StrNetworkShareDirectory & "sfaccounts.csv", DrSFAccount, 1, ",", False, 0, Nothing)
-            ReadFileToTable(_StrNetworkShareDirectory & "sfcontacts.csv", DrSFContact, 1, ",", False, 0, Nothing)
+            ReadFileToTable(_StrNetworkShareDirectory & "sfaccounts.csv", DtSFAccount, 1, ",", False, 0, Nothing)
+            ReadFileToTable(_StrNetworkShareDirectory & "sfcontacts.csv", DtSFContact, 1, ",", False, 0, Nothing)
 
             For i As Integer = 0 To ClstSelectedFiles.Length - 1
                 dtCompareFile = New DataTable
@@ -240,30 +240,30 @@ Partial Public Class FrmFile
                     Case 129
                         ' A 129-column file is refused once an MC or SF file has been classified,
                         ' so the two compare modes never mix.
-                        If StrUnMatchedContacts <> "MC" And StrUnMatchedContacts <> "SF" Then
+                        If StrFileLabel <> "MC" And StrFileLabel <> "SF" Then
                             StrHeader = "First Name,Last Name,Title,Company,Website,Primary E-Mail,Phone,Account ID, Contact ID"
                             fileSaveOutput = TslSaveDir.Text & "SAI_Compare_MC_" & Format(Now, "yyyyMMdd") & ".csv"
 
-                            StrUnMatchedContacts = "SAIMC"
+                            StrFileLabel = "SAIMC"
 
                             strCompareLeadArray = "firstname,lastname,emailaddress".Split(",")
                             strCompareLeadCondition = "firstname,lastname,primaryemail|email1|email2|email3|email4".Split(",")
-                            ReturnDataBuffer = StrUnMatchedContacts
+                            StrCheckTable = StrFileLabel
                             StrOutputLeadsIndex = "3,5,6,9,11,13,55".Split(",")
                         Else
                             MsgBox("Unknown File Type", MsgBoxStyle.Information, "GARDEZO Information Message")
                             Exit Sub
                         End If
                     Case Is >= 25
-                        If StrUnMatchedContacts <> "MC" And StrUnMatchedContacts <> "SF" Then
+                        If StrFileLabel <> "MC" And StrFileLabel <> "SF" Then
                             ' "UNSUBS" must be tested before "SUBS" because every UNSUBS name also
                             ' contains SUBS.
                             If InStr(UCase(ClstSelectedFiles(i).ToString), "CLEANED") <> 0 Then
-                                StrUnMatchedContacts = "SFMC1"
+                                StrFileLabel = "SFMC1"
                             ElseIf InStr(UCase(ClstSelectedFiles(i).ToString), "UNSUBS") <> 0 Then
-                                StrUnMatchedContacts = "SFMC3"
+                                StrFileLabel = "SFMC3"
                             ElseIf InStr(UCase(ClstSelectedFiles(i).ToString), "SUBS") <> 0 Then
-                                StrUnMatchedContacts = "SFMC2"
+                                StrFileLabel = "SFMC2"
                             Else
                                 MsgBox("Unknown File Type", MsgBoxStyle.Information, "GARDEZO Information Message")
                                 Exit Sub
@@ -273,12 +273,12 @@ Partial Public Class FrmFile
                             Exit Sub
                         End If
                     Case Is >= 6
-                        If StrUnMatchedContacts <> "SAIMC" And StrUnMatchedContacts <> "SFMC1" And StrUnMatchedContacts <> "SFMC2" And StrUnMatchedContacts <> "SFMC3" Then
+                        If StrFileLabel <> "SAIMC" And StrFileLabel <> "SFMC1" And StrFileLabel <> "SFMC2" And StrFileLabel <> "SFMC3" Then
 
                             If InStr(UCase(ClstSelectedFiles(i).ToString), "MC") <> 0 Then
-                                StrUnMatchedContacts = "MC"
+                                StrFileLabel = "MC"
                             ElseIf InStr(UCase(ClstSelectedFiles(i).ToString), "SF") <> 0 Then
-                                StrUnMatchedContacts = "SF"
+                                StrFileLabel = "SF"
                             End If
                         Else
                             MsgBox("Unknown File Type", MsgBoxStyle.Information, "GARDEZO Information Message")
@@ -290,15 +290,15 @@ Partial Public Class FrmFile
                 End Select
                 ' The label becomes the table name. DataSet rejects a second table with the same
                 ' name, so each label can appear only once per run.
-                dtCompareFile.TableName = StrUnMatchedContacts
+                dtCompareFile.TableName = StrFileLabel
                 DsLogFile.Tables.Add(dtCompareFile)
             Next
             ' This stays "SF" unless a 129-column file switched it to "SAIMC". Those rows are the
             ' ones checked for matches.
-            DrLogfile = DsLogFile.Tables(ReturnDataBuffer).Rows
-            Dim StrFN As Integer = FreeFile()
-            FileOpen(StrFN, fileSaveOutput, OpenMode.Output)
-            Print(StrFN, StrHeader & vbCrLf)
+            DrLogfile = DsLogFile.Tables(StrCheckTable).Rows
+            Dim IntFN As Integer = FreeFile()
+            FileOpen(IntFN, fileSaveOutput, OpenMode.Output)
+            Print(IntFN, StrHeader & vbCrLf)
             Dim StrCompareCondition As String
             Dim StrMatchingResult As String
 
@@ -363,24 +363,24 @@ Partial Public Class FrmFile
                 If StrMatchingResult <> "" And DsLogFile.Tables.Count > 2 Then
                     ' These lookups drop apostrophes instead of doubling them, so O'Neil is
                     ' searched as ONeil.
-                    Dim DrAccountdetails As DataRow() = DrSFAccount.Select("name = '" & Replace(Trim(DrLogfile(i)("CompanyName").ToString), "'", "") & "' OR name = '" & Replace(Trim(DrLogfile(i)("CompanyName-Cleaned").ToString), "'", "") & "'")
+                    Dim DrAccountdetails As DataRow() = DtSFAccount.Select("name = '" & Replace(Trim(DrLogfile(i)("CompanyName").ToString), "'", "") & "' OR name = '" & Replace(Trim(DrLogfile(i)("CompanyName-Cleaned").ToString), "'", "") & "'")
                     If DrAccountdetails.Length <> 0 Then
                         StrMatchingResult &= DrAccountdetails(0)("id").ToString & ","
                     Else
                         StrMatchingResult &= "None" & ","
                     End If
-                    Dim DrContactDetails As DataRow() = DrSFContact.Select("email = '" & Replace(Trim(DrLogfile(i)("PrimaryEmail").ToString), "'", "") & "' OR email = '" & Replace(Trim(DrLogfile(i)("email1").ToString), "'", "") & "' OR email = '" & Replace(Trim(DrLogfile(i)("email2").ToString), "'", "") & "' OR email = '" & Replace(Trim(DrLogfile(i)("email3").ToString), "'", "") & "' OR email = '" & Replace(Trim(DrLogfile(i)("email4").ToString), "'", "") & "'")
+                    Dim DrContactDetails As DataRow() = DtSFContact.Select("email = '" & Replace(Trim(DrLogfile(i)("PrimaryEmail").ToString), "'", "") & "' OR email = '" & Replace(Trim(DrLogfile(i)("email1").ToString), "'", "") & "' OR email = '" & Replace(Trim(DrLogfile(i)("email2").ToString), "'", "") & "' OR email = '" & Replace(Trim(DrLogfile(i)("email3").ToString), "'", "") & "' OR email = '" & Replace(Trim(DrLogfile(i)("email4").ToString), "'", "") & "'")
                     If DrContactDetails.Length <> 0 Then
                         StrMatchingResult &= DrContactDetails(0)("id").ToString
                     Else
                         StrMatchingResult &= "None"
                     End If
-                    Print(StrFN, (StrMatchingResult & vbCrLf))
+                    Print(IntFN, (StrMatchingResult & vbCrLf))
                 ElseIf StrMatchingResult <> "" Then
-                    Print(StrFN, StrMatchingResult & vbCrLf)
+                    Print(IntFN, StrMatchingResult & vbCrLf)
                 End If
             Next
-            FileClose(StrFN)
+            FileClose(IntFN)
         End If
 
 

@@ -16,7 +16,7 @@ Partial Class FrmFile
         Me.NTabControl1 = New Nevron.UI.WinForm.Controls.NTabControl()
         Me.NTabPage1 = New Nevron.UI.WinForm.Controls.NTabPage()
         Me.NuiPanel7 = New Nevron.UI.WinForm.Controls.NUIPanel()
-        Me.CmdDeleteAccount = New Nevron.UI.WinForm.Controls.NButton()
+        Me.CmdClearDates = New Nevron.UI.WinForm.Controls.NButton()
         Me.Label8 = New System.Windows.Forms.Label()
         Me.NudHeadIndx = New Nevron.UI.WinForm.Controls.NNumericUpDown()
         Me.CmdSaveProc = New Nevron.UI.WinForm.Controls.NButton()
@@ -214,7 +214,7 @@ Partial Class FrmFile
         '
         'NuiPanel7
         '
-        Me.NuiPanel7.Controls.Add(Me.CmdDeleteAccount)
+        Me.NuiPanel7.Controls.Add(Me.CmdClearDates)
         Me.NuiPanel7.Controls.Add(Me.Label8)
         Me.NuiPanel7.Controls.Add(Me.NudHeadIndx)
         Me.NuiPanel7.Controls.Add(Me.CmdSaveProc)
@@ -240,14 +240,14 @@ Partial Class FrmFile
         Me.NuiPanel7.Text = "NuiPanel7"
         Me.NuiPanel7.UseCustomScrollBars = True
         '
-        'CmdDeleteAccount
+        'CmdClearDates
         '
-        Me.CmdDeleteAccount.Image = My.Resources.Resources.calendar__minus
-        Me.CmdDeleteAccount.Location = New System.Drawing.Point(385, 15)
-        Me.CmdDeleteAccount.Name = "CmdDeleteAccount"
-        Me.CmdDeleteAccount.Size = New System.Drawing.Size(29, 22)
-        Me.CmdDeleteAccount.TabIndex = 48
-        Me.CmdDeleteAccount.UseVisualStyleBackColor = False
+        Me.CmdClearDates.Image = My.Resources.Resources.calendar__minus
+        Me.CmdClearDates.Location = New System.Drawing.Point(385, 15)
+        Me.CmdClearDates.Name = "CmdClearDates"
+        Me.CmdClearDates.Size = New System.Drawing.Size(29, 22)
+        Me.CmdClearDates.TabIndex = 48
+        Me.CmdClearDates.UseVisualStyleBackColor = False
         '
         'Label8
         '

@@ -34,7 +34,7 @@ Partial Public Class FrmFile
     Friend WithEvents CboMapName As ComboBox
     Friend WithEvents NTooltip1 As Nevron.UI.WinForm.Controls.NTooltip
     Friend WithEvents ToolTip1 As ToolTip
-    Friend WithEvents CmdDeleteAccount As Nevron.UI.WinForm.Controls.NButton
+    Friend WithEvents CmdClearDates As Nevron.UI.WinForm.Controls.NButton
     Friend WithEvents ClstFiles As Nevron.UI.WinForm.Controls.NListBox
     Friend WithEvents FswFileList As System.IO.FileSystemWatcher
     Friend WithEvents Label8 As Label

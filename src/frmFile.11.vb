@@ -15,12 +15,12 @@ Partial Public Class FrmFile
     Inherits Nevron.UI.WinForm.Controls.NForm
 
     Private Sub DATagGeoMapping()
-        Dim BdDATTable As DataTable
+        Dim DtTagData As DataTable
         Dim Intcnt, f, i, x As Integer
         Dim StrPrevIP, StrQuery, StrUpdString, StrField, StrHeader As String
         Dim IspLocation As String()
         Dim BolClearToRun As Boolean
-        Dim srr() As DataRow, ispset() As DataRow
+        Dim DrTagRows() As DataRow, ispset() As DataRow
         Dim IspLoc() As String
         Dim MaxDate, MinDate As Date
         Dim ipstr As String()
@@ -31,27 +31,27 @@ Partial Public Class FrmFile
             StrPrevIP = "-"
             StrHeader = "event,timestamp,advertiserid,clientuuid,sessionid,ip,useragent,referrerurl,hostname,pagepath,visittype,utm_campaign,utm_term,utm_medium,utm_source,productsku,transactionid,transactionrevenue,transactions,ordercouponcode,conversionid,conversionname,continant,country,state,city,postalcode"
             StrUpdString = ""
-            BdDATTable = New DataTable With {.TableName = "ImportData"}
+            DtTagData = New DataTable With {.TableName = "ImportData"}
             BolClearToRun = True
             ipstr = Split("ip:,continent_name:,country_name:,state_prov:,city:,zipcode:", ",")
             IspLoc = {"", "", "", "", "", ""}
             MaxDate = CDate("1900-01-01")
             MinDate = CDate("2900-01-01")
 
-            ModSubs.ReadFileToTable(ClstSelectedFiles(f), BdDATTable, 1, ",", False, 0, Nothing)
+            ModSubs.ReadFileToTable(ClstSelectedFiles(f), DtTagData, 1, ",", False, 0, Nothing)
 
-            srr = BdDATTable.Select("isbot <> 'TRUE'", "ip")
+            DrTagRows = DtTagData.Select("isbot <> 'TRUE'", "ip")
 
-            If srr.Length <> 0 Then
+            If DrTagRows.Length <> 0 Then
                 FileOpen(fnum, TslSaveDir.Text & Format(Now, "yyMMdd") & "_DATagData_.csv", OpenMode.Output)
                 Print(fnum, StrHeader & vbCrLf)
             End If
-            For Intcnt = 0 To srr.Length - 1 Step 1
+            For Intcnt = 0 To DrTagRows.Length - 1 Step 1
 
-                If Trim(srr(Intcnt)("advertiserid").ToString) <> "DirAve11" And Trim(srr(Intcnt)("isbot").ToString) <> "TRUE" Then
-                    UpdateStatus("Processing Tag data Rows", Intcnt, srr.Length - 1)
-                    If StrPrevIP <> Trim(srr(Intcnt)("ip").ToString) And BolClearToRun = True And Trim(srr(Intcnt)("ip").ToString) <> "" And Trim(srr(Intcnt)("ip").ToString) <> "127.0.0.1" And Len(Trim(srr(Intcnt)("ip").ToString)) > 7 And InStr(Trim(srr(Intcnt)("ip").ToString), "]") = 0 Then
-                        StrPrevIP = Trim(srr(Intcnt)("ip").ToString)
+                If Trim(DrTagRows(Intcnt)("advertiserid").ToString) <> "DirAve11" And Trim(DrTagRows(Intcnt)("isbot").ToString) <> "TRUE" Then
+                    UpdateStatus("Processing Tag data Rows", Intcnt, DrTagRows.Length - 1)
+                    If StrPrevIP <> Trim(DrTagRows(Intcnt)("ip").ToString) And BolClearToRun = True And Trim(DrTagRows(Intcnt)("ip").ToString) <> "" And Trim(DrTagRows(Intcnt)("ip").ToString) <> "127.0.0.1" And Len(Trim(DrTagRows(Intcnt)("ip").ToString)) > 7 And InStr(Trim(DrTagRows(Intcnt)("ip").ToString), "]") = 0 Then
+                        StrPrevIP = Trim(DrTagRows(Intcnt)("ip").ToString)
                         ispset = QueryDatabaseData("SELECT * FROM isplocmap WHERE ispip = '" & Replace(StrPrevIP, "'", "''") & "'", _StrDADSQLCon, "SELECT", Nothing).Select()
                         StrUpdString = ""
                         If ispset.Length = 0 Then
@@ -108,9 +108,9 @@ Partial Public Class FrmFile
                             StrUpdString = StrUpdString.Substring(0, Len(StrUpdString) - 1)
                         End If
 
-                    ElseIf StrPrevIP <> Trim(srr(Intcnt)("ip").ToString) And BolClearToRun = False And Trim(srr(Intcnt)("ip").ToString) <> "" And Trim(srr(Intcnt)("ip").ToString) <> "127.0.0.1" And Len(Trim(srr(Intcnt)("ip").ToString)) > 7 And InStr(Trim(srr(Intcnt)("ip").ToString), "]") = 0 Then
+                    ElseIf StrPrevIP <> Trim(DrTagRows(Intcnt)("ip").ToString) And BolClearToRun = False And Trim(DrTagRows(Intcnt)("ip").ToString) <> "" And Trim(DrTagRows(Intcnt)("ip").ToString) <> "127.0.0.1" And Len(Trim(DrTagRows(Intcnt)("ip").ToString)) > 7 And InStr(Trim(DrTagRows(Intcnt)("ip").ToString), "]") = 0 Then
                         StrUpdString = ""
-                        StrPrevIP = Trim(srr(Intcnt)("ip").ToString)
+                        StrPrevIP = Trim(DrTagRows(Intcnt)("ip").ToString)
                         ispset = QueryDatabaseData("SELECT continant,country,state,city,postalcode FROM isplocmap WHERE ispip = '" & Replace(StrPrevIP, "'", "''") & "'", _StrDADSQLCon, "SELECT", Nothing).Select()
                         If ispset.Length <> 0 Then
                             For i = 0 To ispset(0).ItemArray.GetUpperBound(0)
@@ -118,22 +118,22 @@ Partial Public Class FrmFile
                             Next
                             StrUpdString = StrUpdString.Substring(0, Len(StrUpdString) - 1)
                         End If
-                    ElseIf StrPrevIP <> Trim(srr(Intcnt)("ip").ToString) Then
+                    ElseIf StrPrevIP <> Trim(DrTagRows(Intcnt)("ip").ToString) Then
                         StrUpdString = ""
                     End If
                     If StrUpdString = "" Then StrUpdString = ",,,,"
                     StrField = ""
-                    For i = 0 To srr(Intcnt).ItemArray.GetUpperBound(0) - 1 Step 1
+                    For i = 0 To DrTagRows(Intcnt).ItemArray.GetUpperBound(0) - 1 Step 1
                         If i = 1 Then
-                            srr(Intcnt)(i) = CDate(Replace(srr(Intcnt)(i).ToString.Substring(0, 16), "T", Space(1))).AddHours(-5)
-                            If MaxDate < CDate(Format(CDate(srr(Intcnt)(i)), "yyyy-MM-dd")) Then
-                                MaxDate = CDate(Format(CDate(srr(Intcnt)(i)), "yyyy-MM-dd"))
+                            DrTagRows(Intcnt)(i) = CDate(Replace(DrTagRows(Intcnt)(i).ToString.Substring(0, 16), "T", Space(1))).AddHours(-5)
+                            If MaxDate < CDate(Format(CDate(DrTagRows(Intcnt)(i)), "yyyy-MM-dd")) Then
+                                MaxDate = CDate(Format(CDate(DrTagRows(Intcnt)(i)), "yyyy-MM-dd"))
                             End If
-                            If MinDate > CDate(Format(CDate(srr(Intcnt)(i)), "yyyy-MM-dd")) Then
-                                MinDate = CDate(Format(CDate(srr(Intcnt)(i)), "yyyy-MM-dd"))
+                            If MinDate > CDate(Format(CDate(DrTagRows(Intcnt)(i)), "yyyy-MM-dd")) Then
+                                MinDate = CDate(Format(CDate(DrTagRows(Intcnt)(i)), "yyyy-MM-dd"))
                             End If
                         End If
-                        StrField = StrField & """" & srr(Intcnt)(i).ToString & ""","
+                        StrField = StrField & """" & DrTagRows(Intcnt)(i).ToString & ""","
                     Next
                     Print(fnum, StrField & StrUpdString & vbCrLf)
                 End If
@@ -141,7 +141,7 @@ Partial Public Class FrmFile
             UpdateStatus("", 0, 0)
             FileClose(fnum)
             ' A file of bots alone has no output file to rename.
-            If srr.Length <> 0 Then
+            If DrTagRows.Length <> 0 Then
                 FileIO.FileSystem.CopyFile(TslSaveDir.Text & Format(Now, "yyMMdd") & "_DATagData_.csv", TslSaveDir.Text & Format(Now, "yyMMdd") & "_DATagData_" & Format(MinDate, "yyMMdd") & "_" & Format(MaxDate, "yyMMdd") & ".csv")
                 FileIO.FileSystem.DeleteFile(TslSaveDir.Text & Format(Now, "yyMMdd") & "_DATagData_.csv")
             End If
@@ -275,7 +275,7 @@ Partial Public Class FrmFile
                     End If
                     DgvParamMap.Rows(f).Cells(2).Value = SplitData(f)
                     DgvParamMap.Rows(f).Cells(3).Value = varTest
-                    Dim ParamData As New DataGridViewComboBoxCell
+                    Dim ParamData As DataGridViewComboBoxCell
                     ParamData = DgvParamMap.Rows(f).Cells(4)
                     ParamData.DataSource = Nothing
                     ParamData.DataSource = DtFileParam

@@ -73,7 +73,7 @@ Public Module FileTests
         Dim Range = GetDateRange(Frm.CboOptDateRange)
         Same(Format(Week, "yyyy-MM-dd"), Range(0, 0), "the range's start as the processes read it")
         Popup.Close()
-        Frm.CmdDeleteAccount.PerformClick()
+        Frm.CmdClearDates.PerformClick()
         Same(0, Frm.CboOptDateRange.Items.Count, "ranges after clearing")
         Frm.Close()
     End Sub
