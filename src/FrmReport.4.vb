@@ -23,25 +23,25 @@ Partial Public Class FrmReport
         For Indx As Integer = 0 To StrSlctCrtria.Length - 1
             intCtrlhgt = 35
             IntBoxLnth = 28
-            Dim StrSlctRptHdr() As DataRow
+            Dim DrwSlctRptHdr() As DataRow
             Dim DrwSlctRptpar As DataRow
-            Dim StrSlctJnTbl() As DataRow
+            Dim DrwSlctJnTbl() As DataRow
 
             ' Chain of lookups: the hdrindx id finds the rpthdr row, its paramid finds
             ' rptparams.tblid, and that row's mapid finds the join table's tblid.
-            StrSlctRptHdr = DtRptHdr.Select("tblid = " & StrSlctCrtria(Indx))
-            DrwSlctRptpar = DtRptParams.Select("tblid = '" & StrSlctRptHdr(0)("paramid").ToString & "'")(0)
-            StrSlctJnTbl = DtRptTblJoin.Select("tblid = '" & DrwSlctRptpar("mapid").ToString & "'")
+            DrwSlctRptHdr = DtRptHdr.Select("tblid = " & StrSlctCrtria(Indx))
+            DrwSlctRptpar = DtRptParams.Select("tblid = '" & DrwSlctRptHdr(0)("paramid").ToString & "'")(0)
+            DrwSlctJnTbl = DtRptTblJoin.Select("tblid = '" & DrwSlctRptpar("mapid").ToString & "'")
 
-            '6Header Checkbox Function
-            Dim ChkBox1A = New CheckBox With {.Text = "", .Top = 5, .Left = 335, .AutoSize = True}
-            AddHandler ChkBox1A.CheckStateChanged, AddressOf CheckBox_CheckedChanged
+            'Header Checkbox Function
+            Dim ChkHeader = New CheckBox With {.Text = "", .Top = 5, .Left = 335, .AutoSize = True}
+            AddHandler ChkHeader.CheckStateChanged, AddressOf CheckBox_CheckedChanged
 
-            '6Expander Properties
-            Dim Z As NExpander = New NExpander With {.Text = StrSlctJnTbl(0)("disptext").ToString & "-" & DrwSlctRptpar("disptext").ToString, .Animate = False, .Tag = DrwSlctRptpar("tblid").ToString}
-            With Z
+            'Expander Properties
+            Dim ExpParam As NExpander = New NExpander With {.Text = DrwSlctJnTbl(0)("disptext").ToString & "-" & DrwSlctRptpar("disptext").ToString, .Animate = False, .Tag = DrwSlctRptpar("tblid").ToString}
+            With ExpParam
                 AddHandler .StateChanged, AddressOf Expander_StateChanged
-                .Controls.Add(ChkBox1A)
+                .Controls.Add(ChkHeader)
             End With
 
             Dim StrSlctOptns() As String = Split(DrwSlctRptpar("ctrlname").ToString, ";")
@@ -51,20 +51,20 @@ Partial Public Class FrmReport
             intCtrlhgt = intCtrlhgt + 33
             Dim IntLblWdth As Integer = Lbl1.Width + 15
             ' Both text boxes use the Header label's width so they line up.
-            Dim Txt1 As New TextBox With {.Name = "TxtHeader", .Text = StrSlctRptHdr(0)("hdrval").ToString, .Top = intCtrlhgt - 33, .Left = IntLblWdth, .Width = 200}
+            Dim Txt1 As New TextBox With {.Name = "TxtHeader", .Text = DrwSlctRptHdr(0)("hdrval").ToString, .Top = intCtrlhgt - 33, .Left = IntLblWdth, .Width = 200}
             IntBoxLnth = IntBoxLnth + 28
 
             Dim Lbl2 As New Label With {.Name = "LblDefVal", .Text = "Default Value", .Top = intCtrlhgt, .Left = 15, .AutoSize = True}
-            Dim Txt2 As New TextBox With {.Name = "TxtDefVal", .Text = StrSlctRptHdr(0)("defval").ToString, .Top = intCtrlhgt, .Left = IntLblWdth, .Width = 200}
+            Dim Txt2 As New TextBox With {.Name = "TxtDefVal", .Text = DrwSlctRptHdr(0)("defval").ToString, .Top = intCtrlhgt, .Left = IntLblWdth, .Width = 200}
 
             AddHandler Txt1.MouseHover, AddressOf TextBoxMouseHover
             AddHandler Txt2.MouseHover, AddressOf TextBoxMouseHover
 
             'Add Controls
-            Z.Controls.Add(Lbl1)
-            Z.Controls.Add(Txt1)
-            Z.Controls.Add(Lbl2)
-            Z.Controls.Add(Txt2)
+            ExpParam.Controls.Add(Lbl1)
+            ExpParam.Controls.Add(Txt1)
+            ExpParam.Controls.Add(Lbl2)
+            ExpParam.Controls.Add(Txt2)
 
             ' Options start at entry 2 of ctrlname and ctrltype, and Indy 2 reads "opt1". Entries
             ' 0 and 1 are not rendered here, since Header and Default Value are built above.
@@ -74,19 +74,19 @@ Partial Public Class FrmReport
 
                 Dim Lbly = New Label With {.Text = StrSlctOptns(Indy), .Top = intCtrlhgt, .Left = 15, .AutoSize = True}
                 Dim IntLblWdth2 As Integer = Lbly.Width + 15
-                Z.Controls.Add(Lbly)
+                ExpParam.Controls.Add(Lbly)
 
-                Dim StrVarCntrl As Control
+                Dim CtlOption As Control
 
                 Select Case StrSlctVarTyp(Indy)
                     Case "TB"
-                        StrVarCntrl = New TextBox With {.Text = StrSlctRptHdr(0)("opt" & Trim(Indy - 1)).ToString, .Top = intCtrlhgt, .Left = IntLblWdth2, .Width = 200}
+                        CtlOption = New TextBox With {.Text = DrwSlctRptHdr(0)("opt" & Trim(Indy - 1)).ToString, .Top = intCtrlhgt, .Left = IntLblWdth2, .Width = 200}
                     Case "CB"
                         ' CBool needs the stored value to be Boolean text or a number. An empty or
                         ' null opt throws.
-                        Dim ChkBox = New CheckBox With {.Top = intCtrlhgt, .Left = IntLblWdth2, .Width = 200, .Checked = CBool(StrSlctRptHdr(0)("opt" & Trim(Indy - 1)))}
+                        Dim ChkBox = New CheckBox With {.Top = intCtrlhgt, .Left = IntLblWdth2, .Width = 200, .Checked = CBool(DrwSlctRptHdr(0)("opt" & Trim(Indy - 1)))}
                         AddHandler ChkBox.CheckStateChanged, AddressOf CheckBox_CheckedChanged
-                        StrVarCntrl = ChkBox
+                        CtlOption = ChkBox
                     Case "QRY"
                         Dim CboBox As New ComboBox With {.Text = "", .Top = intCtrlhgt, .Left = IntLblWdth2, .Width = 200, .Sorted = True}
                         Dim DtPrjQry As DataRowCollection
@@ -99,11 +99,11 @@ Partial Public Class FrmReport
                         For QryRows As Integer = 0 To DtPrjQry.Count - 1
                             CboBox.Items.Add(DtPrjQry(QryRows)(0).ToString)
                         Next
-                        CboBox.Text = StrSlctRptHdr(0)("opt" & Trim(Indy - 1)).ToString
+                        CboBox.Text = DrwSlctRptHdr(0)("opt" & Trim(Indy - 1)).ToString
                         AddHandler CboBox.SelectedValueChanged, AddressOf CboBox_SelectedIndexChanged
-                        StrVarCntrl = CboBox
+                        CtlOption = CboBox
                     Case "CKB"
-                        Dim StrItmCnt As Integer = 0
+                        Dim IntItmCnt As Integer = 0
                         Dim ChkBox = New CheckedListBox With {.Text = "", .Top = intCtrlhgt, .Left = IntLblWdth2, .Width = 200, .Sorted = True}
                         Dim DtPrjQry As DataRowCollection
                         Dim StrDBQry As String
@@ -111,21 +111,21 @@ Partial Public Class FrmReport
 
                         StrDBQry = "SELECT DISTINCT " & DrwSlctRptpar("joinparam").ToString & " FROM " & DrwSlctRptpar("qrytbl").ToString & " AS " & DrwSlctRptpar("tblalis").ToString
                         DtPrjQry = ModFunc.QueryDatabaseData(StrDBQry, ModSubMain._StrCORESQLCon, "SELECT", Nothing).Rows
-                        StrItmTxt = Split(StrSlctRptHdr(0)("opt" & Trim(Indy - 1)).ToString, ";")
+                        StrItmTxt = Split(DrwSlctRptHdr(0)("opt" & Trim(Indy - 1)).ToString, ";")
                         For QryRows As Integer = 0 To DtPrjQry.Count - 1
                             ChkBox.Items.Add(DtPrjQry(QryRows)(0).ToString)
                             ' Saved values are matched in sequence. Each query row is compared
                             ' only with the next unmatched saved value, so a saved entry that does
                             ' not come up in that order stays unchecked, and so do all entries
                             ' after it.
-                            If StrItmTxt.Length > StrItmCnt Then
-                                If StrItmTxt(StrItmCnt) = DtPrjQry(QryRows)(0).ToString Then
+                            If StrItmTxt.Length > IntItmCnt Then
+                                If StrItmTxt(IntItmCnt) = DtPrjQry(QryRows)(0).ToString Then
                                     ChkBox.SetItemCheckState(ChkBox.Items.IndexOf(DtPrjQry(QryRows)(0).ToString), CheckState.Checked)
-                                    StrItmCnt = StrItmCnt + 1
+                                    IntItmCnt = IntItmCnt + 1
                                 End If
                             End If
                         Next
-                        StrVarCntrl = ChkBox
+                        CtlOption = ChkBox
                         ' The extra 100 pixels leave room for the list before the next row.
                         intCtrlhgt = intCtrlhgt + 100
 
@@ -154,18 +154,18 @@ Partial Public Class FrmReport
                             CboBox.Items.AddRange(Split(DrwSlctRptpar("opts").ToString, ";"))
                             CboBox.SelectedIndex = 0
                         End If
-                        CboBox.Text = StrSlctRptHdr(0)("opt" & Trim(Indy - 1)).ToString
+                        CboBox.Text = DrwSlctRptHdr(0)("opt" & Trim(Indy - 1)).ToString
                         AddHandler CboBox.SelectedValueChanged, AddressOf CboBox_SelectedIndexChanged
-                        StrVarCntrl = CboBox
+                        CtlOption = CboBox
                 End Select
-                Z.Controls.Add(StrVarCntrl)
+                ExpParam.Controls.Add(CtlOption)
             Next
 
             ' Height adds 35 to the last row's top. E.g. with two plain options: 35 + 33 + 33 + 33
             ' = 134, so the height is 169.
-            Z.Height = intCtrlhgt + 35
-            Z.State = ExpanderState.Collapsed
-            EbSelectParams.Controls.Add(Z)
+            ExpParam.Height = intCtrlhgt + 35
+            ExpParam.State = ExpanderState.Collapsed
+            EbSelectParams.Controls.Add(ExpParam)
         Next
 
     End Sub
@@ -222,7 +222,7 @@ Partial Public Class FrmReport
                         DrwParames = DtRptParams.Select("tblid = " & ExParam.Tag)(0)
                         StrHdrParam(0) = DrwParames("tblid")
 
-                        Dim Sdtbl As DataTable
+                        Dim DtHdrMatch As DataTable
 
                         ' Steps of 2 land only on the value controls. Index 0 is the title
                         ' checkbox, 1 and 3 are the Header and Default Value labels, and 2 and 4
@@ -232,7 +232,7 @@ Partial Public Class FrmReport
                             ' "Checked" must be tested before "Check", because the CheckedListBox
                             ' type name also contains "Check".
                             If InStr(ExParam.Controls(ILX).GetType.ToString, "Checked") Then
-                                Dim ChkLst As New CheckedListBox
+                                Dim ChkLst As CheckedListBox
                                 Dim IteTxts As CheckedListBox.CheckedItemCollection
                                 ChkLst = ExParam.Controls(ILX)
                                 IteTxts = ChkLst.CheckedItems
@@ -245,7 +245,7 @@ Partial Public Class FrmReport
                                     StrHdrParam(IntParRow) = StrHdrParam(IntParRow).Substring(0, Len(StrHdrParam(IntParRow)) - 1)
                                 End If
                             ElseIf InStr(ExParam.Controls(ILX).GetType.ToString, "Check") Then
-                                Dim ChkBox As New CheckBox
+                                Dim ChkBox As CheckBox
                                 ChkBox = ExParam.Controls(ILX)
                                 ' Saved as "True" or "False", which CBool reads back on load.
                                 StrHdrParam(IntParRow) = ChkBox.Checked.ToString
@@ -266,9 +266,9 @@ Partial Public Class FrmReport
                         ' Drops the trailing "AND " and leaves "' " closing the last value.
                         StrSQLCmd = StrSQLCmd.Substring(0, Len(StrSQLCmd) - 4)
 
-                        Sdtbl = QueryDatabaseData(StrSQLCmd, _StrDADSQLCon, "SELECT", Nothing)
+                        DtHdrMatch = QueryDatabaseData(StrSQLCmd, _StrDADSQLCon, "SELECT", Nothing)
 
-                        If Sdtbl.Rows.Count = 0 Then
+                        If DtHdrMatch.Rows.Count = 0 Then
                             StrSQLCmd = String.Format("INSERT INTO rpthdr (paramid,hdrval,defval,opt1,opt2,opt3,opt4,opt5,opt6,opt7,opt8,opt9,opt10) " &
                                                       "VALUES({0},'{1}','{2}','{3}','{4}','{5}','{6}','{7}','{8}','{9}','{10}','{11}','{12}')", Array.ConvertAll(StrHdrParam, New Converter(Of String, String)(AddressOf SqlEsc)))
 
@@ -281,12 +281,12 @@ Partial Public Class FrmReport
                             ' CboRepName_SelectedIndexChanged splits back out of hdrindx.
                             StrHdrList = StrHdrList & QueryDatabaseData(StrSQLCmd, _StrDADSQLCon, "SELECT", Nothing)(0)(0).ToString & ","
                         Else
-                            StrHdrList = StrHdrList & Sdtbl(0)("tblid").ToString & ","
+                            StrHdrList = StrHdrList & DtHdrMatch(0)("tblid").ToString & ","
                         End If
                     End If
                 Next
 
-                '5Save query fields selected here
+                'Save query fields selected here
                 StrHdrList = StrHdrList.Substring(0, Len(StrHdrList) - 1)
                 'Save report details after header has been saved
                 DrwsRptDet = DtRptDet.Select("rptname = '" & Replace(CboRepName.Text, "'", "''") & "'")
@@ -295,13 +295,13 @@ Partial Public Class FrmReport
                 If DrwsRptDet.Count <> 0 Then
                     IntRptId = CInt(DrwsRptDet(0)("tblid"))
                 Else
-                    Dim StrInstall(0 To 3) As String
+                    Dim StrRptDet(0 To 3) As String
 
-                    StrInstall(0) = CboRepName.Text
-                    StrInstall(1) = CboFileType.Text
-                    StrInstall(2) = TxtExportFilename.Text
-                    StrInstall(3) = StrHdrList
-                    StrSQLCmd = String.Format("INSERT INTO rptdet (rptname,filetype,filename,hdrindx) VALUES('{0}','{1}','{2}','{3}')", Array.ConvertAll(StrInstall, New Converter(Of String, String)(AddressOf SqlEsc)))
+                    StrRptDet(0) = CboRepName.Text
+                    StrRptDet(1) = CboFileType.Text
+                    StrRptDet(2) = TxtExportFilename.Text
+                    StrRptDet(3) = StrHdrList
+                    StrSQLCmd = String.Format("INSERT INTO rptdet (rptname,filetype,filename,hdrindx) VALUES('{0}','{1}','{2}','{3}')", Array.ConvertAll(StrRptDet, New Converter(Of String, String)(AddressOf SqlEsc)))
                     QueryDatabaseData(StrSQLCmd, _StrDADSQLCon, "SELECT", Nothing)
 
                     StrSQLCmd = "SELECT MAX(tblid) FROM rptdet"
@@ -349,7 +349,7 @@ Partial Public Class FrmReport
         End If
     End Sub
     Private Sub CmdShowDateDlg_Click(sender As Object, e As EventArgs) Handles CmdShowDateDlg.Click
-        '6Show the calendar selection screen as a custom dialog
+        'Show the calendar selection screen as a custom dialog
         My.Forms.CFrmDateRange.ShowAsDialog(Me, NuiPanel7, CboOptDateRange)
 
     End Sub
@@ -371,7 +371,7 @@ Partial Public Class FrmReport
         With DgvSchedule.Rows(RowNew)
             Dim ButtonCell As DataGridViewButtonCell = DirectCast(.Cells(0), DataGridViewButtonCell)
             ButtonCell.Value = "Run"
-            '5Change checkbox True/false
+            'Change checkbox True/false
             Dim ChkBoxCell As DataGridViewCheckBoxCell = DirectCast(.Cells(1), DataGridViewCheckBoxCell)
             ChkBoxCell.Value = True
             .Cells(2).Value = Trim(NudOptMaxRecs.Value)

@@ -114,8 +114,8 @@ Partial Public Class FrmReport
                 Dim DrParam As DataRow = DtRptTblJoin.Select("tblid = '" & DrParamCals("mapid").ToString & "'")(0)
                 ' This checkbox is the first control added to the expander. The remove, move,
                 ' check and uncheck buttons all read Controls.Item(0) as this checkbox.
-                Dim NmmChkBox As New CheckBox ' Create the check box to be added to the header
-                With NmmChkBox
+                Dim ChkHeader As New CheckBox ' Create the check box to be added to the header
+                With ChkHeader
                     ' Standard Checkbox
                     .Text = ""
                     .Top = 5
@@ -123,42 +123,42 @@ Partial Public Class FrmReport
                     .AutoSize = True
                     AddHandler .CheckStateChanged, AddressOf CheckBox_CheckedChanged
                 End With
-                Dim NmmExpander As New NExpander
-                With NmmExpander
+                Dim ExpParam As New NExpander
+                With ExpParam
                     .Text = DrParam("disptext").ToString & "-" & DrParamCals("disptext").ToString
                     .Animate = False
                     .Tag = DrParamCals("tblid").ToString
                     AddHandler .StateChanged, AddressOf Expander_StateChanged
-                    .Controls.Add(NmmChkBox)
+                    .Controls.Add(ChkHeader)
                     ' The names and types lists are split in parallel and paired by index. The
                     ' types list needs at least as many entries as the names list.
                     Dim ArrCntrlNames() As String = Split(DrParamCals("ctrlname").ToString, ";")
                     Dim ArrCntrlTypes() As String = Split(DrParamCals("ctrltype").ToString, ";")
-                    Dim NmmHdrLbl As New Label With {
+                    Dim LblHeader As New Label With {
                         .Name = "LblHeader",
                         .Text = "Header",
                         .Top = IntVertLoc,
                         .Left = 15,
                         .AutoSize = True
                     }
-                    Dim NmmHdrTxt As New TextBox With {
+                    Dim TxtHeader As New TextBox With {
                         .Name = "TxtHeader",
                         .Text = DrParamCals("disptext").ToString,
                         .Top = IntVertLoc,
-                        .Left = NmmHdrLbl.Width + 15,
+                        .Left = LblHeader.Width + 15,
                         .Width = 200
                     }
-                    AddHandler NmmHdrTxt.MouseHover, AddressOf TextBoxMouseHover
-                    .Controls.Add(NmmHdrLbl)
-                    .Controls.Add(NmmHdrTxt)
+                    AddHandler TxtHeader.MouseHover, AddressOf TextBoxMouseHover
+                    .Controls.Add(LblHeader)
+                    .Controls.Add(TxtHeader)
                     ' Entry 0 of the name list is skipped, because the header label and textbox
                     ' fill that first row. Each further control sits 33 px below the previous one.
                     For x = 1 To ArrCntrlNames.Length - 1
                         IntVertLoc = (IntVertLoc + 33)
                         IntSize = (IntSize + 28)
-                        Dim NmmLable As New Label With {.Text = ArrCntrlNames(x), .Top = IntVertLoc, .Left = 15, .AutoSize = True}
-                        Dim IntLableX As Integer = NmmLable.Width + 15
-                        .Controls.Add(NmmLable)
+                        Dim LblOption As New Label With {.Text = ArrCntrlNames(x), .Top = IntVertLoc, .Left = 15, .AutoSize = True}
+                        Dim IntLableX As Integer = LblOption.Width + 15
+                        .Controls.Add(LblOption)
                         Dim Ctrl As Control
                         Select Case ArrCntrlTypes(x)
                             Case "TB"
@@ -169,15 +169,15 @@ Partial Public Class FrmReport
                                     .Width = 200
                                     }
                             Case "CB"
-                                Dim NCkCtrl As CheckBox = New CheckBox() With {
+                                Dim OptCtrl As CheckBox = New CheckBox() With {
                                     .Top = IntVertLoc,
                                     .Left = IntLableX,
                                     .Width = 200
                                     }
-                                AddHandler NCkCtrl.CheckStateChanged, AddressOf CheckBox_CheckedChanged
-                                Ctrl = NCkCtrl
+                                AddHandler OptCtrl.CheckStateChanged, AddressOf CheckBox_CheckedChanged
+                                Ctrl = OptCtrl
                             Case "QRY"
-                                Dim NCkCtrl As ComboBox = New ComboBox() With {
+                                Dim OptCtrl As ComboBox = New ComboBox() With {
                                     .Text = "",
                                     .Top = IntVertLoc,
                                     .Left = IntLableX,
@@ -189,12 +189,12 @@ Partial Public Class FrmReport
                                 Dim StrQry As String = "SELECT DISTINCT " & DrParamCals("joinparam").ToString & " FROM " & DrParamCals("qrytbl").ToString & " AS " & DrParamCals("tblalis").ToString
                                 Dim DrcQry As DataRowCollection = QueryDatabaseData(StrQry, _StrCORESQLCon, "SELECT", Nothing).Rows
                                 For y = 0 To DrcQry.Count - 1
-                                    NCkCtrl.Items.Add(DrcQry(y)(0).ToString)
+                                    OptCtrl.Items.Add(DrcQry(y)(0).ToString)
                                 Next
-                                AddHandler NCkCtrl.SelectedValueChanged, AddressOf CboBox_SelectedIndexChanged
-                                Ctrl = NCkCtrl
+                                AddHandler OptCtrl.SelectedValueChanged, AddressOf CboBox_SelectedIndexChanged
+                                Ctrl = OptCtrl
                             Case "CKB"
-                                Dim NCkCtrl As CheckedListBox = New CheckedListBox() With {
+                                Dim OptCtrl As CheckedListBox = New CheckedListBox() With {
                                     .Text = "",
                                     .Top = IntVertLoc,
                                     .Left = IntLableX,
@@ -204,14 +204,14 @@ Partial Public Class FrmReport
                                 Dim StrQry As String = "SELECT DISTINCT " & DrParamCals("joinparam").ToString & " FROM " & DrParamCals("qrytbl").ToString & " AS " & DrParamCals("tblalis").ToString
                                 Dim DrcQry As DataRowCollection = QueryDatabaseData(StrQry, _StrCORESQLCon, "SELECT", Nothing).Rows
                                 For y = 0 To DrcQry.Count - 1
-                                    NCkCtrl.Items.Add(DrcQry(y)(0).ToString)
+                                    OptCtrl.Items.Add(DrcQry(y)(0).ToString)
                                 Next
-                                Ctrl = NCkCtrl
+                                Ctrl = OptCtrl
                                 ' A checked list box is taller than one row, so 100 px is reserved
                                 ' before the next control.
                                 IntVertLoc = (IntVertLoc + 100)
                             Case Else
-                                Dim NCkCtrl As ComboBox = New ComboBox() With {
+                                Dim OptCtrl As ComboBox = New ComboBox() With {
                                     .Text = "",
                                     .Top = IntVertLoc,
                                     .Left = IntLableX,
@@ -222,29 +222,29 @@ Partial Public Class FrmReport
                                     ' detail row whose type equals the control type code. That
                                     ' row's prgcnst value is kept in Tag.
                                     Dim DrPrgRow As DataRow = _DtPrgDet.Select("type = '" & ArrCntrlTypes(x) & "'")(0)
-                                    NCkCtrl.Items.AddRange(Split(DrPrgRow("disptext").ToString, ";"))
-                                    NCkCtrl.Tag = DrPrgRow("prgcnst").ToString
+                                    OptCtrl.Items.AddRange(Split(DrPrgRow("disptext").ToString, ";"))
+                                    OptCtrl.Tag = DrPrgRow("prgcnst").ToString
                                     ' These default indexes point into the program detail choice
                                     ' list, so DBL and CALC need at least five entries there.
                                     Select Case DrParamCals("vartype").ToString
                                         Case "DATE"
-                                            NCkCtrl.SelectedIndex = 2
+                                            OptCtrl.SelectedIndex = 2
                                         Case "INT"
-                                            NCkCtrl.SelectedIndex = 2
+                                            OptCtrl.SelectedIndex = 2
                                         Case "DBL"
-                                            NCkCtrl.SelectedIndex = 4
+                                            OptCtrl.SelectedIndex = 4
                                         Case "CALC"
-                                            NCkCtrl.SelectedIndex = 4
+                                            OptCtrl.SelectedIndex = 4
                                         Case Else
-                                            NCkCtrl.SelectedIndex = 0
+                                            OptCtrl.SelectedIndex = 0
                                     End Select
                                 Else
-                                    NCkCtrl.Items.AddRange(Split(DrParamCals("opts").ToString, ";"))
-                                    NCkCtrl.SelectedIndex = 0
+                                    OptCtrl.Items.AddRange(Split(DrParamCals("opts").ToString, ";"))
+                                    OptCtrl.SelectedIndex = 0
                                     IntVertLoc = (IntVertLoc + 35)
                                 End If
-                                AddHandler NCkCtrl.SelectedValueChanged, AddressOf CboBox_SelectedIndexChanged
-                                Ctrl = NCkCtrl
+                                AddHandler OptCtrl.SelectedValueChanged, AddressOf CboBox_SelectedIndexChanged
+                                Ctrl = OptCtrl
                         End Select
                         .Controls.Add(Ctrl)
                     Next
@@ -252,7 +252,7 @@ Partial Public Class FrmReport
                     ' collapsed before it is added to the bar.
                     .Height = (IntVertLoc + 35)
                     .State = ExpanderState.Collapsed
-                    EbSelectParams.Controls.Add(NmmExpander)
+                    EbSelectParams.Controls.Add(ExpParam)
                 End With
             Next
         End If
@@ -267,24 +267,24 @@ Partial Public Class FrmReport
         ' The loop walks backwards so that disposing an expander does not shift the indexes still
         ' to be visited. Index 0 is never removed.
         For i = EbSelectParams.Controls.Count - 1 To 1 Step -1
-            Dim NmmChk As New CheckBox
-            NmmChk = EbSelectParams.Controls.Item(i).Controls.Item(0)
-            If NmmChk.Checked = True Then EbSelectParams.Controls.Item(i).Dispose()
+            Dim ChkSelected As CheckBox
+            ChkSelected = EbSelectParams.Controls.Item(i).Controls.Item(0)
+            If ChkSelected.Checked = True Then EbSelectParams.Controls.Item(i).Dispose()
         Next
     End Sub
 
     Private Sub TsbUp_Click(sender As Object, e As EventArgs) Handles TsbUp.Click
         Dim OldEbs(EbSelectParams.Controls.Count) As NExpander
-        Dim LatOne As Control = EbSelectParams.Controls.Item(0)
+        Dim CtlFirst As Control = EbSelectParams.Controls.Item(0)
         ' A checked expander swaps with the one above it. Decrementing i skips the partner so it
         ' is not swapped again. The i <> 1 check keeps expanders below the fixed control at index
         ' 0.
         For i = EbSelectParams.Controls.Count - 1 To 1 Step -1
-            Dim NmmChk As New CheckBox
-            NmmChk = EbSelectParams.Controls.Item(i).Controls.Item(0)
-            If NmmChk.Checked = True And i <> 1 Then
-                Dim EbNew As New NExpander
-                Dim EbOld As New NExpander
+            Dim ChkSelected As CheckBox
+            ChkSelected = EbSelectParams.Controls.Item(i).Controls.Item(0)
+            If ChkSelected.Checked = True And i <> 1 Then
+                Dim EbNew As NExpander
+                Dim EbOld As NExpander
                 EbNew = EbSelectParams.Controls.Item(i)
                 EbOld = EbSelectParams.Controls.Item(i - 1)
                 OldEbs(i) = EbOld
@@ -297,20 +297,20 @@ Partial Public Class FrmReport
         ' The fixed control at index 0 is re-added first so it stays on top of the reordered
         ' expanders.
         EbSelectParams.Controls.Clear()
-        EbSelectParams.Controls.Add(LatOne)
+        EbSelectParams.Controls.Add(CtlFirst)
         EbSelectParams.Controls.AddRange(OldEbs)
     End Sub
     Private Sub TsbDown_Click(sender As Object, e As EventArgs) Handles TsbDown.Click
         Dim OldEbs(EbSelectParams.Controls.Count) As NExpander
-        Dim LatOne As Control = EbSelectParams.Controls.Item(0)
+        Dim CtlFirst As Control = EbSelectParams.Controls.Item(0)
         ' This mirrors the move-up loop. A checked expander swaps with the one below it, and i is
         ' advanced past the partner. The last expander cannot move down.
         For i = 1 To EbSelectParams.Controls.Count - 1
-            Dim NmmChk As New CheckBox
-            NmmChk = EbSelectParams.Controls.Item(i).Controls.Item(0)
-            If NmmChk.Checked = True And i < EbSelectParams.Controls.Count - 1 Then
-                Dim EbNew As New NExpander
-                Dim EbOld As New NExpander
+            Dim ChkSelected As CheckBox
+            ChkSelected = EbSelectParams.Controls.Item(i).Controls.Item(0)
+            If ChkSelected.Checked = True And i < EbSelectParams.Controls.Count - 1 Then
+                Dim EbNew As NExpander
+                Dim EbOld As NExpander
                 EbNew = EbSelectParams.Controls.Item(i)
                 EbOld = EbSelectParams.Controls.Item(i + 1)
                 OldEbs(i) = EbOld
@@ -321,7 +321,7 @@ Partial Public Class FrmReport
             End If
         Next
         EbSelectParams.Controls.Clear()
-        EbSelectParams.Controls.Add(LatOne)
+        EbSelectParams.Controls.Add(CtlFirst)
         EbSelectParams.Controls.AddRange(OldEbs)
     End Sub
     Private Sub TsbReset_Click(sender As Object, e As EventArgs) Handles TsbReset.Click
@@ -331,7 +331,6 @@ Partial Public Class FrmReport
         ' A parameter and an expression are both required, plus a value from either the text box
         ' or the selections combo.
         If TsCboExpression.Text = "" Or TsCboParameters.Text = "" Or (TsTxtValue.Text = "" And TsCboSelections.Text = "") Then Exit Sub
-        Dim dgrCol As New DataGridViewComboBoxCell
         DgvQryFltrs.Rows.Add()
         DgvQryFltrs.Rows.Item(DgvQryFltrs.RowCount - 1).Cells(0).Value = TsCboParameters.Text
         DgvQryFltrs.Rows.Item(DgvQryFltrs.RowCount - 1).Cells(1).Value = TsCboExpression.Text
@@ -399,7 +398,7 @@ Partial Public Class FrmReport
             ' The loop starts at 1 to skip the fixed control at index 0, and only NExpander
             ' controls are changed.
             If EbSelectParams.Controls.Item(i).GetType.ToString = "Nevron.UI.WinForm.Controls.NExpander" Then
-                Dim Expbar As New NExpander
+                Dim Expbar As NExpander
                 Expbar = EbSelectParams.Controls.Item(i)
                 Expbar.State = ExpanderState.Expanded
             End If
@@ -408,7 +407,7 @@ Partial Public Class FrmReport
     Private Sub TsbColapse_Click(sender As Object, e As EventArgs) Handles TsbColapse.Click
         For i = 1 To EbSelectParams.Controls.Count - 1
             If EbSelectParams.Controls.Item(i).GetType.ToString = "Nevron.UI.WinForm.Controls.NExpander" Then
-                Dim Expbar As New NExpander
+                Dim Expbar As NExpander
                 Expbar = EbSelectParams.Controls.Item(i)
                 Expbar.State = ExpanderState.Collapsed
             End If
@@ -417,7 +416,7 @@ Partial Public Class FrmReport
     Private Sub TsbCheck_Click(sender As Object, e As EventArgs) Handles TsbCheck.Click
         For i = 1 To EbSelectParams.Controls.Count - 1
             If EbSelectParams.Controls.Item(i).GetType.ToString = "Nevron.UI.WinForm.Controls.NExpander" Then
-                Dim ChkBox As New CheckBox
+                Dim ChkBox As CheckBox
                 ChkBox = EbSelectParams.Controls.Item(i).Controls.Item(0)
                 ChkBox.CheckState = CheckState.Checked
             End If
@@ -426,7 +425,7 @@ Partial Public Class FrmReport
     Private Sub TsbUnCheck_Click(sender As Object, e As EventArgs) Handles TsbUnCheck.Click
         For i = 1 To EbSelectParams.Controls.Count - 1
             If EbSelectParams.Controls.Item(i).GetType.ToString = "Nevron.UI.WinForm.Controls.NExpander" Then
-                Dim ChkBox As New CheckBox
+                Dim ChkBox As CheckBox
                 ChkBox = EbSelectParams.Controls.Item(i).Controls.Item(0)
                 ChkBox.CheckState = CheckState.Unchecked
             End If
@@ -460,7 +459,7 @@ Partial Public Class FrmReport
         ' Known display names map to posttime columns (Tape Name to the name of tapedetl, joined by
         ' tape), and any other name maps to "c" plus its lowercase text. "File" has no column,
         ' because its values come from Import.
-        Select Case Trim(TsCboParameters.Text.ToString)
+        Select Case Trim(TsCboParameters.Text)
             Case "Tape Code"
                 StrTable = "tape"
             Case "Tape Name"
@@ -472,7 +471,7 @@ Partial Public Class FrmReport
             Case "File"
                 Exit Sub
             Case Else
-                StrTable = "c" & LCase(TsCboParameters.Text.ToString)
+                StrTable = "c" & LCase(TsCboParameters.Text)
         End Select
         TsCboSelections.Items.Clear()
         ' A "]" in the column name is doubled so the name stays inside its quoted identifier.
@@ -494,7 +493,7 @@ Partial Public Class FrmReport
         DaDateRange = GetDateRange(CboOptDateRange)
         ' This is the same lookup as on LostFocus, so picking an item and typing a name both fill
         ' the selections list.
-        Select Case Trim(TsCboParameters.Text.ToString)
+        Select Case Trim(TsCboParameters.Text)
             Case "Tape Code"
                 StrTable = "tape"
             Case "Tape Name"
@@ -506,7 +505,7 @@ Partial Public Class FrmReport
             Case "File"
                 Exit Sub
             Case Else
-                StrTable = "c" & LCase(TsCboParameters.Text.ToString)
+                StrTable = "c" & LCase(TsCboParameters.Text)
         End Select
         TsCboSelections.Items.Clear()
         StrQuery = "SELECT DISTINCT " & IIf(StrTable = "name", "td", "pt") & ".[" & Replace(StrTable, "]", "]]") & "] FROM posttime AS pt LEFT JOIN tapedetl AS td ON td.tapecd = pt.tape"

@@ -40,7 +40,7 @@ Partial Public Class FrmReport
         TvParams.ForceUpdate()
         ' Selecting the node here makes it the one MouseUp reads from SelectedNodes(0).
         If InStr(data.Sender.GetType().ToString, "TreeNode") <> 0 And data.Data = 2 And data.NotifyCode = 3 Then
-            Dim ANode As New Nevron.UI.WinForm.Controls.NTreeNode
+            Dim ANode As Nevron.UI.WinForm.Controls.NTreeNode
             ANode = CType(data.Sender, Nevron.UI.WinForm.Controls.NTreeNode)
             ANode.Selected = True
         End If

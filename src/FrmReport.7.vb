@@ -4,7 +4,7 @@ Partial Public Class FrmReport
 #Region "BuildQuery Function"
     Private Sub BuildQuery()
         Dim SResult As String = ""
-        Dim s As Integer = -1, StrCalcParams As Integer = 0
+        Dim IntBaseRow As Integer = -1, IntCalcParams As Integer = 0
         Dim StrParams As String() = Split("tbln,tbla,tblparam,vartype,hdrindx,tblindx,paramindx,opts,header,opt2", ",")
         Dim StrHdrIndx As String()
 
@@ -26,7 +26,7 @@ Partial Public Class FrmReport
             'If time is day based...
             If NudOptPrevDays.Value <> 0 Then
                 ReDim AStrDateRange(1, 0)
-                AStrDateRange(0, 0) = Format(CDate(Now).AddDays(NudOptPrevDays.Value), "MM/dd/yyyy")
+                AStrDateRange(0, 0) = Format(Now.AddDays(NudOptPrevDays.Value), "MM/dd/yyyy")
                 If NudOptCountDays.Value <> 0 Then
                     AStrDateRange(1, 0) = Format(CDate(AStrDateRange(0, 0)).AddDays(NudOptCountDays.Value), "MM/dd/yyyy")
                 Else : AStrDateRange(1, 0) = AStrDateRange(0, 0)
@@ -61,12 +61,12 @@ Partial Public Class FrmReport
         For y As Integer = 1 To EbSelectParams.Controls.Count - 1
             DtRptTblJoin = ModFunc.QueryDatabaseData("SELECT * FROM rpttbl", _StrDADSQLCon, "SELECT", Nothing)
             DtRptTblJoin.TableName = "rpttbl"
-            Dim drA As DataRow = DtRptParams.Select("tblid = " & EbSelectParams.Controls.Item(y).Tag)(0)
+            Dim DrParam As DataRow = DtRptParams.Select("tblid = " & EbSelectParams.Controls.Item(y).Tag)(0)
 
-            Dim drTblJoin As DataRow = DtRptTblJoin.Select("tblid = '" & drA("mapid") & "'")(0)
+            Dim drTblJoin As DataRow = DtRptTblJoin.Select("tblid = '" & DrParam("mapid") & "'")(0)
 
             Dim DrChk As DataRow()
-            DrChk = DtParams.Select("tblindx = '" & drA("tblid").ToString & "'")
+            DrChk = DtParams.Select("tblindx = '" & DrParam("tblid").ToString & "'")
             Dim DrHead As DataRow
             DrHead = DtRptHdr.Select("tblid = " & StrHdrIndx(y - 1))(0)
             If DrChk.Count <> 0 Then
@@ -76,16 +76,16 @@ Partial Public Class FrmReport
 
             'Set aliases for later use
             Dim StrFields As String() = {drTblJoin("tbln").ToString, drTblJoin("tbla").ToString _
-                                         , drA("tblparam").ToString, drA("vartype").ToString, StrHdrIndx(y - 1), drA("tblid").ToString _
-                                         , drA("mapid").ToString, "", DrHead.Item("hdrval").ToString, DrHead.Item("opt2").ToString}
-            If drA("opts").ToString <> "" Then StrFields(7) = EbSelectParams.Controls.Item(y).Controls(6).Text
+                                         , DrParam("tblparam").ToString, DrParam("vartype").ToString, StrHdrIndx(y - 1), DrParam("tblid").ToString _
+                                         , DrParam("mapid").ToString, "", DrHead.Item("hdrval").ToString, DrHead.Item("opt2").ToString}
+            If DrParam("opts").ToString <> "" Then StrFields(7) = EbSelectParams.Controls.Item(y).Controls(6).Text
             DtParams.Rows.Add(StrFields)
 
             If StrFields(3) = "DATE" Or StrFields(3) = "DT" Then 'This is the base header
-                Dim chkBsDate As New CheckBox
+                Dim chkBsDate As CheckBox
                 chkBsDate = EbSelectParams.Controls.Item(y).Controls(8)
                 If chkBsDate.Checked Then
-                    s = y - 1
+                    IntBaseRow = y - 1
                     If InStr(StrFields(2), "+") = 0 Then
                         StrDateParam = StrFields(2)
                     Else
@@ -97,7 +97,7 @@ Partial Public Class FrmReport
             End If
         Next
         Dim RowsProp As System.Data.DataRowCollection = DtParams.Rows
-        If s = -1 Then
+        If IntBaseRow = -1 Then
             MsgBox("No base date is selected", MsgBoxStyle.Information, "GARDEZO Information Message")
             Exit Sub
         End If
@@ -105,54 +105,54 @@ Partial Public Class FrmReport
         'Build the Query
 
         'Setup the Select w/joins
-        StrQuery = "SELECT DISTINCT {PARAMS} FROM " & RowsProp(s).Item("tbln").ToString & " As " & RowsProp(s).Item("tbla").ToString
-        Dim StrTblAs As String = RowsProp(s).Item("tbla").ToString & "," 'String used to track added joins
-        Dim StrTblAls As String = RowsProp(s).Item("tbla").ToString & "."
-        Dim StrSpotRate As String() = Split("tblid" & "," & "tbln" & "," & "tbla" & "," & RowsProp(s).Item("tbln").ToString, ",")
-        Dim DrSpotRate As DataRow = DtRptTblJoin.Select("tblid = '" & RowsProp(s).Item("paramindx").ToString & "'")(0)
-        Dim DvSpotRates As New DataView
-        DvSpotRates.Table = DtRptTblJoin
-        Dim DtSpotRates As DataTable = DvSpotRates.ToTable(False, StrSpotRate)
+        StrQuery = "SELECT DISTINCT {PARAMS} FROM " & RowsProp(IntBaseRow).Item("tbln").ToString & " As " & RowsProp(IntBaseRow).Item("tbla").ToString
+        Dim StrTblAs As String = RowsProp(IntBaseRow).Item("tbla").ToString & "," 'String used to track added joins
+        Dim StrTblAls As String = RowsProp(IntBaseRow).Item("tbla").ToString & "."
+        Dim StrJoinCols As String() = Split("tblid" & "," & "tbln" & "," & "tbla" & "," & RowsProp(IntBaseRow).Item("tbln").ToString, ",")
+        Dim DrBaseJoins As DataRow = DtRptTblJoin.Select("tblid = '" & RowsProp(IntBaseRow).Item("paramindx").ToString & "'")(0)
+        Dim DvJoins As New DataView
+        DvJoins.Table = DtRptTblJoin
+        Dim DtJoins As DataTable = DvJoins.ToTable(False, StrJoinCols)
         Dim StrCMedia As String = StrTblAls & "cmedia"
 
         For x = 0 To RowsProp.Count - 1
             Select Case RowsProp(x).Item("vartype").ToString
                 Case "CALC"
-                    ReDim Preserve AStrSelTbls(StrCalcParams)
-                    SResult &= "'{CALC" & Trim(StrCalcParams) & "}'"
-                    AStrSelTbls(StrCalcParams) = RowsProp(x).Item("hdrindx").ToString
-                    StrCalcParams += 1
+                    ReDim Preserve AStrSelTbls(IntCalcParams)
+                    SResult &= "'{CALC" & Trim(IntCalcParams) & "}'"
+                    AStrSelTbls(IntCalcParams) = RowsProp(x).Item("hdrindx").ToString
+                    IntCalcParams += 1
                     If InStr(StrCMedia, "nbuyrate") = 0 Then StrCMedia &= "," & StrTblAls & "nbuyrate"
                     If InStr(StrCMedia, "nbuydetid") = 0 Then StrCMedia &= "," & StrTblAls & "nbuydetid"
                     If InStr(StrCMedia, "ntimeid") = 0 Then StrCMedia &= "," & StrTblAls & "ntimeid"
                 Case "CD"
                     SResult &= StrTblAls & RowsProp(x).Item("tblparam").ToString
                 Case "PROJ"
-                    ReDim Preserve AStrSelTbls(StrCalcParams)
-                    AStrSelTbls(StrCalcParams) = "proj"
-                    SResult &= "'{PROJ" & Trim(StrCalcParams) & "}'"
-                    StrCalcParams += 1
+                    ReDim Preserve AStrSelTbls(IntCalcParams)
+                    AStrSelTbls(IntCalcParams) = "proj"
+                    SResult &= "'{PROJ" & Trim(IntCalcParams) & "}'"
+                    IntCalcParams += 1
                 Case "DEF"
                     SResult &= "'{" & RowsProp(x).Item("tblparam").ToString & "}'"
                     If InStr(StrCMedia, "clength") = 0 And RowsProp(x).Item("tblparam").ToString = "def3" Then StrCMedia &= "," & StrTblAls & "clength"
                 Case "DP"
                     Dim DrTblChk As DataRow = DtRptTblJoin.Select("tblid = " & RowsProp(x).Item("paramindx").ToString)(0)
                     SResult &= "'{" & RowsProp(x).Item("tblparam").ToString & "}'"
-                    ReDim Preserve AStrSelTbls(StrCalcParams)
+                    ReDim Preserve AStrSelTbls(IntCalcParams)
                     'Where are we pulling information from?
-                    If DrTblChk.Item("seltbl").ToString = "" Then AStrSelTbls(StrCalcParams) = RowsProp(x).Item("hdrindx").ToString Else AStrSelTbls(StrCalcParams) = DrTblChk.Item("seltbl").ToString
-                    StrCalcParams += 1
+                    If DrTblChk.Item("seltbl").ToString = "" Then AStrSelTbls(IntCalcParams) = RowsProp(x).Item("hdrindx").ToString Else AStrSelTbls(IntCalcParams) = DrTblChk.Item("seltbl").ToString
+                    IntCalcParams += 1
                     If InStr(StrCMedia, "milltime") = 0 Then StrCMedia &= "," & StrTblAls & "milltime"
                 Case Else
                     'Looking at non-calculation parameters
                     If InStr(StrTblAs, RowsProp(x).Item("tbla").ToString & ",") = 0 Then 'If joined table has not already been added to the join string... 
-                        Dim StrJoin As String() = Split(DrSpotRate(RowsProp(x).Item("tbln").ToString).ToString, ",")
+                        Dim StrJoin As String() = Split(DrBaseJoins(RowsProp(x).Item("tbln").ToString).ToString, ",")
                         StrTblAs &= RowsProp(x).Item("tbla").ToString & "," 'Keep track of added joins
                         If StrJoin(0) <> "" Then
                             'Find the row that connects back to the parent table
                             Dim ObjJoinIndx As Object = RowsProp(x).Item("paramindx")
                             If IsNumeric(StrJoin(0)) Then ObjJoinIndx = StrJoin(0)
-                            Dim DrJoinRow As DataRow = DtSpotRates.Select("tblid = " & ObjJoinIndx.ToString)(0)
+                            Dim DrJoinRow As DataRow = DtJoins.Select("tblid = " & ObjJoinIndx.ToString)(0)
                             Dim DrJoinBack As String() = Split(DrJoinRow(3).ToString, ",")
 
                             StrQuery &= " LEFT JOIN " & RowsProp(x).Item("tbln").ToString & " AS " & RowsProp(x).Item("tbla").ToString & " ON "
@@ -180,9 +180,9 @@ Partial Public Class FrmReport
                         Else
                             Dim drGetSelTbl As DataRow = DtRptTblJoin.Select("tblid = " & RowsProp(x).Item("paramindx").ToString)(0)
                             SResult &= "'{" & RowsProp(x).Item("tblparam").ToString & "}'"
-                            ReDim Preserve AStrSelTbls(StrCalcParams)
-                            If drGetSelTbl.Item("seltbl").ToString = "" Then AStrSelTbls(StrCalcParams) = RowsProp(x).Item("hdrindx").ToString Else AStrSelTbls(StrCalcParams) = drGetSelTbl.Item("seltbl").ToString
-                            StrCalcParams += 1
+                            ReDim Preserve AStrSelTbls(IntCalcParams)
+                            If drGetSelTbl.Item("seltbl").ToString = "" Then AStrSelTbls(IntCalcParams) = RowsProp(x).Item("hdrindx").ToString Else AStrSelTbls(IntCalcParams) = drGetSelTbl.Item("seltbl").ToString
+                            IntCalcParams += 1
                             If InStr(StrCMedia, "cmarket") = 0 Then StrCMedia &= "," & StrTblAls & "cmarket"
                             If InStr(StrCMedia, "cstation") = 0 Then StrCMedia &= "," & StrTblAls & "cstation"
                         End If
@@ -221,7 +221,7 @@ Partial Public Class FrmReport
         'Build Filter Query
         Dim StrWhere1 As String = "" : Dim StrWhere2 As String = ""
         Dim StrVal As String = ""
-        Dim StrO As String = "--"
+        Dim StrPrevVal As String = "--"
         Dim StrCond As String = ""
         Dim IndxFwd As Integer
 
@@ -257,11 +257,11 @@ Partial Public Class FrmReport
                     If InStr(DgvQryFltrs.Rows(y).Cells(1).Value, "=") <> 0 And InStr(DgvQryFltrs.Rows(y).Cells(1).Value, ">") = 0 And InStr(DgvQryFltrs.Rows(y).Cells(1).Value, "<") = 0 Then
                         If Len(StrWhere2) = 0 Then
                             StrWhere2 &= "("
-                        ElseIf InStrRev(StrWhere2, ")") <> Len(StrWhere2) And StrO <> StrVal Then
+                        ElseIf InStrRev(StrWhere2, ")") <> Len(StrWhere2) And StrPrevVal <> StrVal Then
                             StrWhere2 &= ") AND ("
-                        ElseIf StrO <> StrVal Then
+                        ElseIf StrPrevVal <> StrVal Then
                             StrWhere2 &= " AND ("
-                        ElseIf StrO = StrVal Then
+                        ElseIf StrPrevVal = StrVal Then
                             StrWhere2 &= " OR "
                         End If
                         If InStr(DgvQryFltrs.Rows(IndxFwd).Cells(1).Value, "Contains") <> 0 Then
@@ -274,14 +274,14 @@ Partial Public Class FrmReport
                                 StrCond &= "'" & Replace(DgvQryFltrs.Rows(IndxFwd).Cells(2).Value.ToString, "'", "''") & "'"
                             End If
                         End If
-                        StrWhere2 &= StrCond : StrO = StrVal : y = IndxFwd
+                        StrWhere2 &= StrCond : StrPrevVal = StrVal : y = IndxFwd
                     Else
                         If Len(StrWhere1) <> 0 Then StrWhere1 &= " AND "
                         StrWhere1 &= StrCond
                     End If
                 End If
             Else
-                If StrO <> StrVal Then
+                If StrPrevVal <> StrVal Then
                     If Len(StrWhere1) <> 0 Then StrWhere1 &= " AND "
                     StrWhere1 &= StrCond
                 Else

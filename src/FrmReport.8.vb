@@ -3,7 +3,7 @@ Partial Public Class FrmReport
 
     Private Sub RunReport()
 
-        Dim intFreeFile As Integer = 0
+        Dim intSelTbl As Integer = 0
         Dim ofile As Integer = FreeFile()
 
         Dim tblDef As DataRowCollection = DtParams.Rows
@@ -180,7 +180,7 @@ Partial Public Class FrmReport
                     End If
                 End If
                 StrLine = ""
-                intFreeFile = 1
+                intSelTbl = 1
                 For rptitem As Integer = 0 To tblDef.Count - 1
 
                     Dim dr1 As DataRow = DtRptParams.Select("tblid = " & tblDef(rptitem).Item("tblindx").ToString)(0)
@@ -191,41 +191,41 @@ Partial Public Class FrmReport
 
                     Select Case currentvartype
                         Case "CALC"
-                            Dim StrRqtrd As String = ""
+                            Dim StrNumFrmt As String = ""
                             For m As Integer = 0 To (arrNumberFmrt.Length \ 2) - 1
                                 If arrNumberFmrt(0, m) = dr2.Item("opt1").ToString Then
-                                    StrRqtrd = arrNumberFmrt(1, m)
+                                    StrNumFrmt = arrNumberFmrt(1, m)
                                     Exit For
                                 End If
                             Next
                             Select Case dr1.Item("disptext").ToString
                                 Case "Total Responses"
-                                    Dim dtBase As Object = ds.Tables(intFreeFile).Select("ntimeid = " & dtcurrent(rc).Item("ntimeid"))
+                                    Dim dtBase As Object = ds.Tables(intSelTbl).Select("ntimeid = " & dtcurrent(rc).Item("ntimeid"))
                                     If dtBase.length <> 0 Then
-                                        StrLine &= Format(dtBase(0).Item(1), StrRqtrd)
+                                        StrLine &= Format(dtBase(0).Item(1), StrNumFrmt)
                                     Else
                                         StrLine &= dr2.Item("defval")
                                     End If
                                 Case "Average Responses Per Spots"
-                                    Dim dtBase As Object = ds.Tables(intFreeFile).Select("nbuydetid = " & dtcurrent(rc).Item("nbuydetid"))
-                                    Dim responses As Integer = 0
+                                    Dim dtBase As Object = ds.Tables(intSelTbl).Select("nbuydetid = " & dtcurrent(rc).Item("nbuydetid"))
+                                    Dim weekspots As Integer = 0
                                     If dtBase.length <> 0 Then
-                                        Dim spots As Integer = 0
+                                        Dim week As Integer = 0
                                         Dim dtstart As Date = dtBase(0).Item("dstartdate")
-                                        Dim dtetime As Date = dtBase(0).Item("denddate")
-                                        Do While dtstart <= dtetime
-                                            spots += 1
+                                        Dim dtend As Date = dtBase(0).Item("denddate")
+                                        Do While dtstart <= dtend
+                                            week += 1
                                             If dtcurrent(rc).Item(StrDateParam) >= dtstart And dtcurrent(rc).Item(StrDateParam) <= dtstart.AddDays(6) Then
-                                                responses = dtBase(0).Item("nwk" & Trim(spots)).ToString
+                                                weekspots = dtBase(0).Item("nwk" & Trim(week)).ToString
                                                 Exit Do
                                             End If
                                             dtstart = dtstart.AddDays(7)
                                         Loop
-                                        intFreeFile += 1
-                                        If responses <> Nothing Then
-                                            dtBase = ds.Tables(intFreeFile).Select("ntimeid = " & dtcurrent(rc).Item("ntimeid"))
+                                        intSelTbl += 1
+                                        If weekspots <> Nothing Then
+                                            dtBase = ds.Tables(intSelTbl).Select("ntimeid = " & dtcurrent(rc).Item("ntimeid"))
                                             If dtBase.length <> 0 Then
-                                                StrLine &= Format(dtBase(0).Item(1) / responses, StrRqtrd)
+                                                StrLine &= Format(dtBase(0).Item(1) / weekspots, StrNumFrmt)
                                             Else
                                                 StrLine &= dr2.Item("defval")
                                             End If
@@ -233,14 +233,14 @@ Partial Public Class FrmReport
                                             StrLine &= dr2.Item("defval")
                                         End If
                                     Else
-                                        intFreeFile += 1
+                                        intSelTbl += 1
                                         StrLine &= dr2.Item("defval")
                                     End If
                                 Case "Response Delta"
-                                    Dim dtBase As Object = ds.Tables(intFreeFile).Select("ntimeid = " & dtcurrent(rc).Item("ntimeid"))
+                                    Dim dtBase As Object = ds.Tables(intSelTbl).Select("ntimeid = " & dtcurrent(rc).Item("ntimeid"))
                                     If dtBase.length = 2 Then
                                         If dtBase(0).Item(2) <> 0 And dtBase(1).Item(2) <> 0 Then
-                                            StrLine &= Format(dtBase(0).Item(2) - dtBase(1).Item(2), StrRqtrd)
+                                            StrLine &= Format(dtBase(0).Item(2) - dtBase(1).Item(2), StrNumFrmt)
                                         Else
                                             StrLine &= dr2.Item("defval")
                                         End If
@@ -249,12 +249,12 @@ Partial Public Class FrmReport
                                     End If
                                 Case "Cost Per-Response"
                                     If dtcurrent(rc).Item("nbuyrate") <> 0 Then
-                                        Dim dtBase As Object = ds.Tables(intFreeFile).Select("ntimeid = " & dtcurrent(rc).Item("ntimeid"))
+                                        Dim dtBase As Object = ds.Tables(intSelTbl).Select("ntimeid = " & dtcurrent(rc).Item("ntimeid"))
                                         If dtBase.length <> 0 Then
                                             If dr2.Item("opt2").ToString <> "" Then
-                                                StrLine &= Format((dtcurrent(rc).Item("nbuyrate") * dr2.Item("opt2")) / dtBase(0).Item(1), StrRqtrd)
+                                                StrLine &= Format((dtcurrent(rc).Item("nbuyrate") * dr2.Item("opt2")) / dtBase(0).Item(1), StrNumFrmt)
                                             Else
-                                                StrLine &= Format((dtcurrent(rc).Item("nbuyrate")) / dtBase(0).Item(1), StrRqtrd)
+                                                StrLine &= Format((dtcurrent(rc).Item("nbuyrate")) / dtBase(0).Item(1), StrNumFrmt)
                                             End If
                                         Else
                                             StrLine &= dr2.Item("defval")
@@ -264,10 +264,10 @@ Partial Public Class FrmReport
                                     End If
                                 Case "Cleared(%)"
                                     If dtcurrent(rc).Item("nbuyrate") <> 0 Then
-                                        Dim dtBase As Object = ds.Tables(intFreeFile).Select("ntimeid = " & dtcurrent(rc).Item("ntimeid"))
+                                        Dim dtBase As Object = ds.Tables(intSelTbl).Select("ntimeid = " & dtcurrent(rc).Item("ntimeid"))
                                         If dtBase.length <> 0 Then
                                             If dtBase(0).Item(2) <> 0 Then
-                                                StrLine &= Format((dtcurrent(rc).Item("nbuyrate") / dtBase(0).Item(2)) * 100, StrRqtrd)
+                                                StrLine &= Format((dtcurrent(rc).Item("nbuyrate") / dtBase(0).Item(2)) * 100, StrNumFrmt)
                                             Else
                                                 StrLine &= dr2.Item("defval")
                                             End If
@@ -279,12 +279,12 @@ Partial Public Class FrmReport
                                     End If
                                 Case "MER"
                                     If dtcurrent(rc).Item("nbuyrate") <> 0 Then
-                                        Dim dtBase As Object = ds.Tables(intFreeFile).Select("ntimeid = " & dtcurrent(rc).Item("ntimeid"))
+                                        Dim dtBase As Object = ds.Tables(intSelTbl).Select("ntimeid = " & dtcurrent(rc).Item("ntimeid"))
                                         If dtBase.length <> 0 Then
                                             If dr2.Item("opt3").ToString <> "" Then
-                                                StrLine &= Format(dtBase(0).Item(1) / (dtcurrent(rc).Item("nbuyrate") * dr2.Item("opt3")), StrRqtrd)
+                                                StrLine &= Format(dtBase(0).Item(1) / (dtcurrent(rc).Item("nbuyrate") * dr2.Item("opt3")), StrNumFrmt)
                                             Else
-                                                StrLine &= Format(dtBase(0).Item(1) / dtcurrent(rc).Item("nbuyrate"), StrRqtrd)
+                                                StrLine &= Format(dtBase(0).Item(1) / dtcurrent(rc).Item("nbuyrate"), StrNumFrmt)
                                             End If
                                         Else
                                             StrLine &= dr2.Item("defval")
@@ -293,7 +293,7 @@ Partial Public Class FrmReport
                                         StrLine &= dr2.Item("defval")
                                     End If
                                 Case "Default Calc"
-                                    StrLine &= Format(dtcurrent(rc).Item("nbuyrate") * dr2.Item("opt2"), StrRqtrd)
+                                    StrLine &= Format(dtcurrent(rc).Item("nbuyrate") * dr2.Item("opt2"), StrNumFrmt)
                                 Case "Projections"
                                     Dim RespAmt As Integer = 2
                                     If dtcurrent(rc).Item("nbuyrate") <> 0 Then
@@ -312,12 +312,12 @@ Partial Public Class FrmReport
                                                                      "AND caccess = '" & Trim(dtcurrent(rc).Item("caccess")) & "'"
                                         End If
 
-                                        Dim drresps As DataRow() = ds.Tables(intFreeFile).Select(StrFilter & " AND respcd = '" & dr2.Item("opt2").ToString & "'")
+                                        Dim drresps As DataRow() = ds.Tables(intSelTbl).Select(StrFilter & " AND respcd = '" & dr2.Item("opt2").ToString & "'")
 
                                         If drresps.Length = 0 Then
                                             For m As Integer = 0 To 4
                                                 StrFilter = StrFilter.Substring(0, InStrRev(StrFilter, "AND", -1) - 2)
-                                                drresps = ds.Tables(intFreeFile).Select(StrFilter & " AND respcd = '" & dr2.Item("opt2").ToString & "'")
+                                                drresps = ds.Tables(intSelTbl).Select(StrFilter & " AND respcd = '" & dr2.Item("opt2").ToString & "'")
                                                 If drresps.Length <> 0 Then
                                                     If dtcurrent(rc).Item("nbuyrate") >= drresps(0).Item(11) Then
                                                         RespAmt = Math.Round(dtcurrent(rc).Item("nbuyrate") / drresps(0).Item(11), 0)
@@ -342,10 +342,10 @@ Partial Public Class FrmReport
                                     If RespAmt < 2 Then
                                         RespAmt = 2
                                     End If
-                                    If dtcurrent(rc).Item("nbuyrate") <> 0 Then StrLine &= Format(RespAmt, StrRqtrd)
+                                    If dtcurrent(rc).Item("nbuyrate") <> 0 Then StrLine &= Format(RespAmt, StrNumFrmt)
                                 Case "Nielsen Impressions"
-                                    If ds.Tables(intFreeFile).Rows.Count <> 0 Then
-                                        Dim dtBase As DataRow() = ds.Tables(intFreeFile).Select("bcdate = '" & Format(CDate(dtcurrent(rc).Item(StrDateParam).ToString), "yyyy-MM-dd") & "' AND starttime <= " & Trim(Val(Replace(dtcurrent(rc).Item("milltime").ToString, ":", ""))) & " AND endtime >= " & Trim(Val(Replace(dtcurrent(rc).Item("milltime").ToString, ":", ""))) & " AND cmedia = '" & Trim(dtcurrent(rc).Item("cmedia").ToString) & "' AND cstation = '" & Trim(dtcurrent(rc).Item("cstation").ToString) & "'")
+                                    If ds.Tables(intSelTbl).Rows.Count <> 0 Then
+                                        Dim dtBase As DataRow() = ds.Tables(intSelTbl).Select("bcdate = '" & Format(CDate(dtcurrent(rc).Item(StrDateParam).ToString), "yyyy-MM-dd") & "' AND starttime <= " & Trim(Val(Replace(dtcurrent(rc).Item("milltime").ToString, ":", ""))) & " AND endtime >= " & Trim(Val(Replace(dtcurrent(rc).Item("milltime").ToString, ":", ""))) & " AND cmedia = '" & Trim(dtcurrent(rc).Item("cmedia").ToString) & "' AND cstation = '" & Trim(dtcurrent(rc).Item("cstation").ToString) & "'")
                                         If dtBase.Count <> 0 Then
                                             StrLine &= dtBase(0).Item(6).ToString
                                         Else
@@ -355,8 +355,8 @@ Partial Public Class FrmReport
                                         StrLine &= dr2.Item("defval")
                                     End If
                                 Case "Nielsen Ratings"
-                                    If ds.Tables(intFreeFile).Rows.Count <> 0 Then
-                                        Dim dtBase As DataRow() = ds.Tables(intFreeFile).Select("bcdate = '" & Format(CDate(dtcurrent(rc).Item(StrDateParam).ToString), "yyyy-MM-dd") & "' AND starttime <= '" & Trim(Val(Replace(dtcurrent(rc).Item("milltime").ToString, ":", ""))) & "' AND endtime >= '" & Trim(Val(Replace(dtcurrent(rc).Item("milltime").ToString, ":", ""))) & "' AND cmedia = '" & Trim(dtcurrent(rc).Item("cmedia").ToString) & "' AND cstation = '" & Trim(dtcurrent(rc).Item("cstation").ToString) & "'")
+                                    If ds.Tables(intSelTbl).Rows.Count <> 0 Then
+                                        Dim dtBase As DataRow() = ds.Tables(intSelTbl).Select("bcdate = '" & Format(CDate(dtcurrent(rc).Item(StrDateParam).ToString), "yyyy-MM-dd") & "' AND starttime <= '" & Trim(Val(Replace(dtcurrent(rc).Item("milltime").ToString, ":", ""))) & "' AND endtime >= '" & Trim(Val(Replace(dtcurrent(rc).Item("milltime").ToString, ":", ""))) & "' AND cmedia = '" & Trim(dtcurrent(rc).Item("cmedia").ToString) & "' AND cstation = '" & Trim(dtcurrent(rc).Item("cstation").ToString) & "'")
                                         If dtBase.Count <> 0 Then
                                             StrLine &= dtBase(0).Item(6).ToString
                                         Else
@@ -366,16 +366,16 @@ Partial Public Class FrmReport
                                         StrLine &= dr2.Item("defval")
                                     End If
                             End Select
-                            If dr1.Item("disptext").ToString <> "Default Calc" Then intFreeFile += 1
+                            If dr1.Item("disptext").ToString <> "Default Calc" Then intSelTbl += 1
                         Case "DEF"
                             Select Case dr1.Item("tblparam").ToString
                                 Case "def1"
-                                    Dim bExists As DataTable = QueryDatabaseData("SELECT * FROM rptexcpt WHERE comp1_value = '" & Replace(Trim(dtcurrent(rc).Item("cclient").ToString), "'", "''") & "' AND comp2_value = '" & Replace(Trim(dtcurrent(rc).Item("caccess").ToString), "'", "''") & "' AND excpttype = 'BRNCRTV' AND maptype = '" & Replace(CboMapName.Text, "'", "''") & "'", _StrDADSQLCon, "SELECT", Nothing)
-                                    If bExists.Rows.Count <> 0 Then
+                                    Dim dtExcept As DataTable = QueryDatabaseData("SELECT * FROM rptexcpt WHERE comp1_value = '" & Replace(Trim(dtcurrent(rc).Item("cclient").ToString), "'", "''") & "' AND comp2_value = '" & Replace(Trim(dtcurrent(rc).Item("caccess").ToString), "'", "''") & "' AND excpttype = 'BRNCRTV' AND maptype = '" & Replace(CboMapName.Text, "'", "''") & "'", _StrDADSQLCon, "SELECT", Nothing)
+                                    If dtExcept.Rows.Count <> 0 Then
                                         If dr2.Item("hdrval") = "Creative" Then
-                                            StrLine &= bExists.Rows(0).Item("except1_value").ToString
+                                            StrLine &= dtExcept.Rows(0).Item("except1_value").ToString
                                         Else
-                                            StrLine &= bExists.Rows(0).Item("except2_value").ToString
+                                            StrLine &= dtExcept.Rows(0).Item("except2_value").ToString
                                         End If
                                     Else
                                         Dim creative As String = InputBox("Enter the creative name for client: " & Trim(dtcurrent(rc).Item("cclient").ToString) & " access: " & Trim(dtcurrent(rc).Item("caccess").ToString))
@@ -404,15 +404,15 @@ Partial Public Class FrmReport
                                     StrLine &= dr2.Item("defval")
                             End Select
                         Case "SPOT"
-                            Dim responses As Integer = 0
+                            Dim week As Integer = 0
                             If dtcurrent(rc).Item("dstartdate").ToString <> "" Then
 
                                 Dim dtstart As Date = dtcurrent(rc).Item("dstartdate")
-                                Dim dtetime As Date = dtcurrent(rc).Item("denddate")
-                                Do While dtstart <= dtetime
-                                    responses += 1
+                                Dim dtend As Date = dtcurrent(rc).Item("denddate")
+                                Do While dtstart <= dtend
+                                    week += 1
                                     If dtcurrent(rc).Item(StrDateParam) >= dtstart And dtcurrent(rc).Item(StrDateParam) <= dtstart.AddDays(6) Then
-                                        StrLine &= dtcurrent(rc).Item("nwk" & Trim(responses)).ToString
+                                        StrLine &= dtcurrent(rc).Item("nwk" & Trim(week)).ToString
                                         Exit Do
                                     End If
                                     dtstart = dtstart.AddDays(7)
@@ -421,14 +421,14 @@ Partial Public Class FrmReport
 
                         Case "DP"
                             Dim StrFilter = "milistart <= " & Trim(Val(Replace(dtcurrent(rc).Item("milltime").ToString, ":", ""))) & " AND miliend >= " & Trim(Val(Replace(dtcurrent(rc).Item("milltime").ToString, ":", "")))
-                            Dim drcartrnd As DataRow() = ds.Tables(intFreeFile).Select(StrFilter)
-                            If drcartrnd.Length <> 0 Then
-                                Dim crtrndsplit As String() = Split(drcartrnd(0).Item(1).ToString, " ")
-                                Dim struccrtrnd As String = ""
-                                For m As Integer = 0 To crtrndsplit.Length - 1
-                                    struccrtrnd &= Trim(UCase(crtrndsplit(m)).Substring(0, 1) & LCase(crtrndsplit(m)).Substring(1, Len(crtrndsplit(m)) - 1)) & Space(1)
+                            Dim drDaypart As DataRow() = ds.Tables(intSelTbl).Select(StrFilter)
+                            If drDaypart.Length <> 0 Then
+                                Dim daypartwords As String() = Split(drDaypart(0).Item(1).ToString, " ")
+                                Dim strDaypart As String = ""
+                                For m As Integer = 0 To daypartwords.Length - 1
+                                    strDaypart &= Trim(UCase(daypartwords(m)).Substring(0, 1) & LCase(daypartwords(m)).Substring(1, Len(daypartwords(m)) - 1)) & Space(1)
                                 Next
-                                StrLine &= Trim(struccrtrnd)
+                                StrLine &= Trim(strDaypart)
                             Else
                                 If Val(Replace(dtcurrent(rc).Item("milltime").ToString, ":", "")) >= 2200 Then
                                     StrLine &= "Late Fringe"
@@ -436,7 +436,7 @@ Partial Public Class FrmReport
                                     StrLine &= dr2.Item("defval")
                                 End If
                             End If
-                            If dr1.Item("disptext").ToString <> "Default Calc" Then intFreeFile += 1
+                            If dr1.Item("disptext").ToString <> "Default Calc" Then intSelTbl += 1
                         Case Else
 
                             If InStr(dtcurrent(rc).Item(rptitem).ToString, "{") = 1 Then
@@ -450,13 +450,13 @@ Partial Public Class FrmReport
                                 ElseIf InStr(dtcurrent(rc).Item(rptitem).ToString, "dma") <> 0 Then
                                     StrDtFilter = "market = '" & dtcurrent(rc).Item("cmarket").ToString & "'"
                                 End If
-                                Dim DtTargetMap As DataRow() = ds.Tables(intFreeFile).Select(StrDtFilter)
+                                Dim DtTargetMap As DataRow() = ds.Tables(intSelTbl).Select(StrDtFilter)
                                 If DtTargetMap.Length <> 0 Then
                                     StrLine &= DtTargetMap(0).Item(Replace(Replace(dtcurrent(rc).Item(rptitem).ToString, "{", ""), "}", "")).ToString
                                 Else
                                     StrLine &= dr2.Item("defval")
                                 End If
-                                intFreeFile += 1
+                                intSelTbl += 1
                             Else
                                 If tblDef(rptitem).Item("vartype").ToString = "CHR" Or tblDef(rptitem).Item("vartype").ToString = "CD" Then
                                     If InStr(dtcurrent(rc).Item(rptitem).ToString, ",") = 0 Then

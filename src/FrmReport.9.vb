@@ -33,7 +33,7 @@ Partial Public Class FrmReport
         Dim ARowProc() As DataRow = DtRptProc.Select("mapname = '" & Replace(CboMapName.Text, "'", "''") & "'")
         ' hdrindx is a comma list of header tblid values, and one expander is built for each, in
         ' that order. For example, "3,7" gives two panels.
-        Dim AIntHdrIndx() As String = Split(ARowProc(0).Item("hdrindx").ToString, ",")
+        Dim AStrHdrIndx() As String = Split(ARowProc(0).Item("hdrindx").ToString, ",")
         TsCboFilter.Text = ARowProc(0).Item("fltrname").ToString
         ' SetFilters reads TsCboFilter.Text, so the filter name must be set first.
         SetFilters()
@@ -48,21 +48,21 @@ Partial Public Class FrmReport
         NudOptMaxRecs.Value = ARowProc(0).Item("rsltmax")
         CboTimeZone.Text = ARowProc(0).Item("tz").ToString
 
-        For Idx = 0 To AIntHdrIndx.Length - 1
+        For Idx = 0 To AStrHdrIndx.Length - 1
             ' Layout restarts at the top of each expander.
             Dim YLoc As Integer = 35, BoxDist As Integer = 28
-            Dim ARowHdr() As DataRow = DtRptHdr.Select("tblid = " & AIntHdrIndx(Idx))
+            Dim ARowHdr() As DataRow = DtRptHdr.Select("tblid = " & AStrHdrIndx(Idx))
             Dim ARowParam() As DataRow = DtRptParams.Select("tblid = '" & ARowHdr(0).Item("paramid").ToString & "'")
             Dim ARowJoin() As DataRow = DtRptTblJoin.Select("tblid = '" & ARowParam(0).Item("mapid").ToString & "'")
 
-            Dim CkReplace As New CheckBox With {.Text = "", .Top = 5, .Left = 335, .AutoSize = True}
-            AddHandler CkReplace.CheckStateChanged, AddressOf CheckBox_CheckedChanged
+            Dim CkHeader As New CheckBox With {.Text = "", .Top = 5, .Left = 335, .AutoSize = True}
+            AddHandler CkHeader.CheckStateChanged, AddressOf CheckBox_CheckedChanged
 
             Dim ExpParam As New Nevron.UI.WinForm.Controls.NExpander With {.Text = ARowJoin(0).Item("disptext").ToString & "-" & ARowParam(0).Item("disptext").ToString, _
                                          .Animate = False, .Tag = ARowParam(0).Item("tblid").ToString}
             With ExpParam
                 AddHandler .StateChanged, AddressOf Expander_StateChanged
-                .Controls.Add(CkReplace)
+                .Controls.Add(CkHeader)
                 ' ctrlname and ctrltype are parallel ";" lists and must have the same number of
                 ' entries, or Ctrls(Idy) runs past its end.
                 Dim PNames() As String = Split(ARowParam(0).Item("ctrlname").ToString, ";")
@@ -75,15 +75,15 @@ Partial Public Class FrmReport
                 BoxDist += 28
 
                 Dim LblDef As New Label With {.Name = "LblDefVal", .Text = "Default Value", .Top = YLoc, .Left = 15, .AutoSize = True}
-                Dim CboDef As New TextBox With {.Name = "TxtDefVal", .Text = ARowHdr(0).Item("defval").ToString, _
+                Dim TxtDef As New TextBox With {.Name = "TxtDefVal", .Text = ARowHdr(0).Item("defval").ToString, _
                                                 .Top = YLoc, .Left = LblHdr.Width + 15, .Width = 200}
 
                 AddHandler TxtHdr.MouseHover, AddressOf TextBoxMouseHover
-                AddHandler CboDef.MouseHover, AddressOf TextBoxMouseHover
+                AddHandler TxtDef.MouseHover, AddressOf TextBoxMouseHover
                 .Controls.Add(LblHdr)
                 .Controls.Add(TxtHdr)
                 .Controls.Add(LblDef)
-                .Controls.Add(CboDef)
+                .Controls.Add(TxtDef)
 
                 ' Entries 0 and 1 of ctrlname/ctrltype belong to the Header and Default Value
                 ' boxes built above, so prompts start at 2. The saved value column is "opt" & (Idy
@@ -188,7 +188,7 @@ Partial Public Class FrmReport
     End Sub
 
     Private Sub CboBox_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim ExpParent As New Nevron.UI.WinForm.Controls.NExpander
+        Dim ExpParent As Nevron.UI.WinForm.Controls.NExpander
         ExpParent = sender.Parent
         Dim ARowParam() As DataRow = DtRptParams.Select("tblid = " & ExpParent.Tag)
 
