@@ -111,7 +111,7 @@ Partial Public Class FrmStations
 
         ' Closing is cancelable, so a No answer sets e.Cancel and keeps the form open with its
         ' edits intact.
-        If CheckResentModified() = True Then
+        If CheckRecentModified() = True Then
             If MsgBox("Changes have been made and will be lost. Continue with out saving?", MsgBoxStyle.YesNo,
              "GARDEZO Information Message") = MsgBoxResult.No Then
                 e.Cancel = True

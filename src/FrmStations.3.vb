@@ -150,7 +150,6 @@ Partial Public Class FrmStations
         If TsCboExpression.Text = "" Or TsCboParameters.Text = "" Or TsTxtValue.Text = "" And TsCboSelections.Text = "" Then
             Exit Sub
         Else
-            Dim MyCboBox As New DataGridViewComboBoxCell
             DgvQryFltrs.Rows.Add()
             DgvQryFltrs.Rows(DgvQryFltrs.RowCount - 1).Cells(0).Value = TsCboParameters.Text
             DgvQryFltrs.Rows(DgvQryFltrs.RowCount - 1).Cells(1).Value = TsCboExpression.Text
@@ -221,11 +220,11 @@ Partial Public Class FrmStations
         Dim StrCurrentField As String = ""
         Dim StrWhereSQL As String = ""
         ' "--" matches no field name, so the first same-field pair always opens a new group.
-        Dim strStationFilter As String = "--"
+        Dim strLastField As String = "--"
         Dim IntNextRecord As Integer = 0
 
         ' Bail out if changes are unsaved.
-        If CheckResentModified() = True Then
+        If CheckRecentModified() = True Then
             If MsgBox("Changes have been made and will be lost. Continue with out saving?", vbYesNo, "GARDEZO Information Message") = MsgBoxResult.No Then
                 Exit Sub
             End If
@@ -289,11 +288,11 @@ Partial Public Class FrmStations
                                 ' When the group text does not end with ")" and the field has
                                 ' changed, the open group is closed and a new one started. For the
                                 ' same field as the last group, the clause is joined with OR.
-                                If InStrRev(StrFilterSQL1, ")", -1, vbBinaryCompare) <> Len(StrFilterSQL1) And strStationFilter <> StrCurrentField Then ' Check if the last caracture is an and or with the b 
+                                If InStrRev(StrFilterSQL1, ")", -1, vbBinaryCompare) <> Len(StrFilterSQL1) And strLastField <> StrCurrentField Then ' Check if the last caracture is an and or with the b 
                                     StrFilterSQL1 = StrFilterSQL1 & ") AND ("
-                                ElseIf strStationFilter <> StrCurrentField Then
+                                ElseIf strLastField <> StrCurrentField Then
                                     StrFilterSQL1 = StrFilterSQL1 & " AND ("
-                                ElseIf strStationFilter = StrCurrentField Then
+                                ElseIf strLastField = StrCurrentField Then
                                     StrFilterSQL1 = StrFilterSQL1 & " OR "
                                 End If
                             End If
@@ -312,7 +311,7 @@ Partial Public Class FrmStations
                             End If
 
                             StrFilterSQL1 = StrFilterSQL1 & StrWhereSQL
-                            strStationFilter = StrCurrentField
+                            strLastField = StrCurrentField
                             ' Assigning the loop variable skips the next row in the For loop,
                             ' because that row has already been folded into this clause with OR.
                             i = IntNextRecord
@@ -324,7 +323,7 @@ Partial Public Class FrmStations
                 Else
                     ' On the last row, an "=" row on the field of the last group is ORed into that
                     ' group. Anything else is ANDed.
-                    If strStationFilter <> StrCurrentField Then
+                    If strLastField <> StrCurrentField Then
                         If Len(StrFilterSQL) Then StrFilterSQL = StrFilterSQL & " AND "
                         StrFilterSQL = StrFilterSQL & StrWhereSQL
                     Else
@@ -379,7 +378,7 @@ Partial Public Class FrmStations
         StrfltrList = ""
 
         ' Bail out if changes are unsaved.
-        If CheckResentModified() = True Then
+        If CheckRecentModified() = True Then
             If MsgBox("Changes have been made and will be lost. Continue Station Grid update with out saving?", vbYesNo, "GARDEZO Information Message") = MsgBoxResult.No Then
                 Exit Sub
             End If

@@ -45,16 +45,16 @@ Partial Public Class FrmStations
         StrSQL = "SELECT tblid,stationlogo,bltype,dma,localflag,station,stanetprg,subscribers,avgage,avgincome,male,female,buyer,stationdesc,notes,simulcast,Representative,dmarank,state,affilate,directio,pgng,spend,reach,pmp,pgf,length,moddate FROM stndet"
         If StrWhere <> "" Then StrSQL = StrSQL & " WHERE " & StrWhere
 
-        DtStaitons = QueryDatabaseData(StrSQL, _StrDADSQLCon, "SELECT", Nothing)
+        DtStations = QueryDatabaseData(StrSQL, _StrDADSQLCon, "SELECT", Nothing)
 
         DgvStations.Rows.Clear()
         TxtCmntNote.Visible = False
 
-        For IntX = 0 To DtStaitons.Rows.Count - 1
+        For IntX = 0 To DtStations.Rows.Count - 1
 
-            UpdateStatus("Updating Status Grid", IntX + 1, DtStaitons.Rows.Count)
+            UpdateStatus("Updating Status Grid", IntX + 1, DtStations.Rows.Count)
 
-            DgvStations.Rows.Add(DtStaitons.Rows(IntX).ItemArray)
+            DgvStations.Rows.Add(DtStations.Rows(IntX).ItemArray)
         Next
         DgvStations.ClearSelection()
 
@@ -243,7 +243,7 @@ Partial Public Class FrmStations
         If StrLastValue = sender.Text Then Exit Sub
         StrLastValue = sender.Text
 
-        Dim CboTmpCombo As New ComboBox
+        Dim CboTmpCombo As ComboBox
 
         TsCboSelections.Width = 225
         TsCboSelections.Visible = True

@@ -76,7 +76,7 @@ Partial Public Class FrmStations
     ''' Class-level Dim fields are Private and start as Nothing. Any code that reads this table
     ''' before it is filled throws a NullReferenceException.
     ''' </summary>
-    Dim DtStaitons As DataTable
+    Dim DtStations As DataTable
     ''' <summary>
     ''' These strings start as Nothing rather than empty. Calling a String method on one before it
     ''' is assigned throws. The &amp; operator and = comparisons treat Nothing as an empty string.

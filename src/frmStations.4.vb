@@ -66,7 +66,7 @@ Partial Public Class FrmStations
 
     Private Sub TsmImport_Click(sender As Object, e As EventArgs) Handles TsmImport.Click
 
-        If CheckResentModified() Then
+        If CheckRecentModified() Then
             If MsgBox("Changes have been made and will be lost. Continue with out saving?", vbYesNo, "GARDEZO Information Message") = vbNo Then Exit Sub
         End If
         Dim DiaOpenFile As New OpenFileDialog With {
@@ -123,12 +123,12 @@ Partial Public Class FrmStations
                 'adding last used column to grid
                 Dim IntLast As Integer = DgvStations.Columns.Add("lastused", "Last Used")
                 Dim DTCore As DataTable = QueryDatabaseData("SELECT DISTINCT max(bcdate),cstation FROM posttime GROUP BY cstation", _StrCORESQLCon, "SELECT", Nothing)
-                Dim ADRILast() As DataRow
+                Dim ADrLastUsed() As DataRow
                 For X As Integer = 0 To DgvStations.RowCount - 1
                     UpdateStatus("Checking Last Used for station " & DgvStations.Rows(X).Cells(5).Value, X + 1, DgvStations.RowCount)
-                    ADRILast = DTCore.Select("cstation = '" & Replace(DgvStations.Rows(X).Cells(5).Value, "'", "''") & "'")
-                    If ADRILast.Count <> 0 Then
-                        DgvStations.Rows(X).Cells(IntLast).Value = ADRILast(0)(0).ToString
+                    ADrLastUsed = DTCore.Select("cstation = '" & Replace(DgvStations.Rows(X).Cells(5).Value, "'", "''") & "'")
+                    If ADrLastUsed.Count <> 0 Then
+                        DgvStations.Rows(X).Cells(IntLast).Value = ADrLastUsed(0)(0).ToString
                     Else
                         DgvStations.Rows(X).Cells(IntLast).Value = "N\U"
                     End If
@@ -155,41 +155,41 @@ Partial Public Class FrmStations
         Dim ExaDADExcel As New Excel.Application
         Dim ExaDadWorkBook As Excel.Workbook = ExaDADExcel.Workbooks.Add
         ExaDadWorkBook.EnableAutoRecover = False
-        Dim ExaSheets As Excel.Worksheet = ExaDadWorkBook.Worksheets.Add
-        Dim ExaCurSheet As Excel.Range = ExaSheets.Cells(1, 1)
+        Dim ExaSheet As Excel.Worksheet = ExaDadWorkBook.Worksheets.Add
+        Dim ExaCurCell As Excel.Range = ExaSheet.Cells(1, 1)
         Dim IntExcelRow As Integer = 2
-        With ExaCurSheet
+        With ExaCurCell
             .Font.Bold = Me.Font.Bold
             .Value = "Station Name"
         End With
-        ExaCurSheet = ExaSheets.Cells(1, 2)
-        With ExaCurSheet
+        ExaCurCell = ExaSheet.Cells(1, 2)
+        With ExaCurCell
             .Font.Bold = Me.Font.Bold
             .Value = "Station Logo"
         End With
-        ExaCurSheet = ExaSheets.Cells(1, 3)
-        With ExaCurSheet
+        ExaCurCell = ExaSheet.Cells(1, 3)
+        With ExaCurCell
             .Font.Bold = Me.Font.Bold
             .Value = "Description"
         End With
 
         For X As Integer = 0 To DgvStations.RowCount - 1
             UpdateStatus("Exporting Station Description Report", X + 1, DgvStations.RowCount)
-            ExaSheets.Range("A" & Trim(IntExcelRow)).RowHeight = 100
-            ExaCurSheet = ExaSheets.Cells(IntExcelRow, 1)
-            With ExaCurSheet
+            ExaSheet.Range("A" & Trim(IntExcelRow)).RowHeight = 100
+            ExaCurCell = ExaSheet.Cells(IntExcelRow, 1)
+            With ExaCurCell
                 .Value = DgvStations.Rows(X).Cells("station").Value.ToString
                 .HorizontalAlignment = Excel.XlHAlign.xlHAlignCenter
                 .VerticalAlignment = Excel.XlVAlign.xlVAlignCenter
             End With
-            ExaCurSheet = ExaSheets.Cells(IntExcelRow, 2)
+            ExaCurCell = ExaSheet.Cells(IntExcelRow, 2)
             If FileIO.FileSystem.FileExists(DgvStations.Rows(X).Cells("stationlogo").Value.ToString) Then
-                ExaSheets.Shapes.AddPicture(DgvStations.Rows(X).Cells("stationlogo").Value.ToString, Microsoft.Office.Core.MsoTriState.msoCTrue, Microsoft.Office.Core.MsoTriState.msoCTrue, ExaCurSheet.Left, ExaCurSheet.Top, 100, 100)
+                ExaSheet.Shapes.AddPicture(DgvStations.Rows(X).Cells("stationlogo").Value.ToString, Microsoft.Office.Core.MsoTriState.msoCTrue, Microsoft.Office.Core.MsoTriState.msoCTrue, ExaCurCell.Left, ExaCurCell.Top, 100, 100)
             Else
-                ExaSheets.Shapes.AddPicture(StrDefLogoFile, Microsoft.Office.Core.MsoTriState.msoCTrue, Microsoft.Office.Core.MsoTriState.msoCTrue, ExaCurSheet.Left, ExaCurSheet.Top, 50, 50)
+                ExaSheet.Shapes.AddPicture(StrDefLogoFile, Microsoft.Office.Core.MsoTriState.msoCTrue, Microsoft.Office.Core.MsoTriState.msoCTrue, ExaCurCell.Left, ExaCurCell.Top, 50, 50)
             End If
-            ExaCurSheet = ExaSheets.Cells(IntExcelRow, 3)
-            With ExaCurSheet
+            ExaCurCell = ExaSheet.Cells(IntExcelRow, 3)
+            With ExaCurCell
                 .Value = DgvStations.Rows(X).Cells("stationdesc").Value.ToString
                 .WrapText = True
                 .HorizontalAlignment = Excel.XlHAlign.xlHAlignCenter
@@ -197,18 +197,18 @@ Partial Public Class FrmStations
             End With
             IntExcelRow = IntExcelRow + 2
         Next
-        ExaSheets.Range("A1").ColumnWidth = 12
-        ExaSheets.Range("B1").ColumnWidth = 19
-        ExaSheets.Range("C1").ColumnWidth = 89
+        ExaSheet.Range("A1").ColumnWidth = 12
+        ExaSheet.Range("B1").ColumnWidth = 19
+        ExaSheet.Range("C1").ColumnWidth = 89
         Dim diaSaveFile As New SaveFileDialog With {.DefaultExt = "xlsx", .InitialDirectory = TslSaveDir.Text, .Title = "Save Description File"}
         diaSaveFile.ShowDialog()
         Dim StrSaveFile As String = diaSaveFile.FileName
-        If StrSaveFile <> "" Then ExaSheets.SaveAs(StrSaveFile, 51)
+        If StrSaveFile <> "" Then ExaSheet.SaveAs(StrSaveFile, Excel.XlFileFormat.xlOpenXMLWorkbook)
         SUB_EndExcelApp(DatExcelStart, Date.Now, False, "Excel")
         If Marshal.IsComObject(ExaDADExcel) Then Marshal.ReleaseComObject(ExaDADExcel)
         ExaDADExcel = Nothing
         ExaDadWorkBook = Nothing
-        ExaSheets = Nothing
+        ExaSheet = Nothing
         UpdateStatus("", 0, 0)
 
     End Sub
@@ -244,17 +244,17 @@ Partial Public Class FrmStations
 
     End Sub
 
-    Private Function CheckResentModified() As Boolean
+    Private Function CheckRecentModified() As Boolean
 
-        CheckResentModified = False
+        CheckRecentModified = False
         For X As Integer = 0 To DgvStations.RowCount - 1
             'If The modified date changes has been made but not saved return true
             If DgvStations.Rows(X).Cells("moddate").Value >= DLastUpdate Then
-                CheckResentModified = True
+                CheckRecentModified = True
                 Exit For
             End If
         Next
-        Return CheckResentModified
+        Return CheckRecentModified
 
     End Function
 
@@ -332,10 +332,10 @@ Partial Public Class FrmStations
             TsCboParameters.Items.Add(DgvStations.Columns(X).HeaderText & " (" & DgvStations.Columns(X).Name & ")")
         Next
         'Load Station logo directory drop down
-        Dim FileInfo = FileIO.FileSystem.GetFiles(StrLogoDir)
+        Dim LogoFiles = FileIO.FileSystem.GetFiles(StrLogoDir)
         CboStnLogo.Items.Clear()
-        For X As Integer = 0 To FileInfo.Count - 1
-            CboStnLogo.Items.Add(FileInfo(X).ToString)
+        For X As Integer = 0 To LogoFiles.Count - 1
+            CboStnLogo.Items.Add(LogoFiles(X).ToString)
         Next
         'Load station Grid-----------------------------------------------------------------------------------------------------------
         If BolUpdateStnGrid Then SetStationGrid(DgvStations, "")
