@@ -45,7 +45,7 @@ Partial Class FrmMailer
         Me.NTabControl1 = New Nevron.UI.WinForm.Controls.NTabControl()
         Me.NTabPage1 = New Nevron.UI.WinForm.Controls.NTabPage()
         Me.NuiPanel2 = New Nevron.UI.WinForm.Controls.NUIPanel()
-        Me.CmdDeleteAccount = New Nevron.UI.WinForm.Controls.NButton()
+        Me.CmdClearDates = New Nevron.UI.WinForm.Controls.NButton()
         Me.CmdProcSave = New Nevron.UI.WinForm.Controls.NButton()
         Me.CmdProcess = New Nevron.UI.WinForm.Controls.NButton()
         Me.ChkHTMLFrmt = New Nevron.UI.WinForm.Controls.NCheckBox()
@@ -292,7 +292,7 @@ Partial Class FrmMailer
         '
         'NuiPanel2
         '
-        Me.NuiPanel2.Controls.Add(Me.CmdDeleteAccount)
+        Me.NuiPanel2.Controls.Add(Me.CmdClearDates)
         Me.NuiPanel2.Controls.Add(Me.CmdProcSave)
         Me.NuiPanel2.Controls.Add(Me.CmdProcess)
         Me.NuiPanel2.Controls.Add(Me.ChkHTMLFrmt)
@@ -312,14 +312,14 @@ Partial Class FrmMailer
         Me.NuiPanel2.Text = "NuiPanel2"
         Me.NuiPanel2.UseCustomScrollBars = True
         '
-        'CmdDeleteAccount
+        'CmdClearDates
         '
-        Me.CmdDeleteAccount.Image = My.Resources.Resources.calendar_delete
-        Me.CmdDeleteAccount.Location = New System.Drawing.Point(344, 60)
-        Me.CmdDeleteAccount.Name = "CmdDeleteAccount"
-        Me.CmdDeleteAccount.Size = New System.Drawing.Size(29, 22)
-        Me.CmdDeleteAccount.TabIndex = 49
-        Me.CmdDeleteAccount.UseVisualStyleBackColor = False
+        Me.CmdClearDates.Image = My.Resources.Resources.calendar_delete
+        Me.CmdClearDates.Location = New System.Drawing.Point(344, 60)
+        Me.CmdClearDates.Name = "CmdClearDates"
+        Me.CmdClearDates.Size = New System.Drawing.Size(29, 22)
+        Me.CmdClearDates.TabIndex = 49
+        Me.CmdClearDates.UseVisualStyleBackColor = False
         '
         'CmdProcSave
         '
@@ -1119,5 +1119,5 @@ Partial Class FrmMailer
     Friend WithEvents TsmSelectActive As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TsCboMailType1 As System.Windows.Forms.ToolStripComboBox
     Friend WithEvents TsmDeleteSelected As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents CmdDeleteAccount As Nevron.UI.WinForm.Controls.NButton
+    Friend WithEvents CmdClearDates As Nevron.UI.WinForm.Controls.NButton
 End Class

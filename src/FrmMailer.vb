@@ -98,7 +98,7 @@ Public Class FrmMailer
 
     Private Sub CmdProcSave_Click(sender As Object, e As EventArgs) Handles CmdProcSave.Click
         ' All four fields must be filled; otherwise nothing is saved and no message is shown.
-        If RtbBody.Rtf.ToString <> "" And CboProcName.Text <> "" And TxtFrom.Text <> "" And TxtSubject.Text <> "" Then
+        If RtbBody.Rtf <> "" And CboProcName.Text <> "" And TxtFrom.Text <> "" And TxtSubject.Text <> "" Then
             Dim StrParameters(14) As String
             ClearStringArray(StrParameters, "")
             ' The existence check uses DtProcDet as loaded in InitControls; it is not reloaded
@@ -120,7 +120,7 @@ Public Class FrmMailer
             StrParameters(1) = TxtFrom.Text
             StrParameters(2) = TxtCC.Text
             StrParameters(3) = TxtBCC.Text
-            StrParameters(4) = Replace(Replace(Replace(RtbBody.Rtf.ToString, vbCrLf, " "), vbLf, " "), vbCr, " ") 'this is to prevent the rtf field from being broken
+            StrParameters(4) = Replace(Replace(Replace(RtbBody.Rtf, vbCrLf, " "), vbLf, " "), vbCr, " ") 'this is to prevent the rtf field from being broken
             StrParameters(5) = CboAttachments.Text
             ' These flags go into the statement as unquoted 1 or 0.
             StrParameters(6) = IIf(ChkBulkSend.Checked, "1", "0")
@@ -149,12 +149,10 @@ Public Class FrmMailer
     End Sub
 
     Private Sub CmdProcess_Click(sender As Object, e As EventArgs) Handles CmdProcess.Click
-        Dim DaStr(1, 0) As String
-        DaStr(0, 0) = ""
-        DaStr(1, 0) = ""
-        DaStr = GetDateRange(CboOptDateRange)
+        Dim ADateRange(1, 0) As String
+        ADateRange = GetDateRange(CboOptDateRange)
 
-        If IsNothing(DaStr) Then
+        If IsNothing(ADateRange) Then
             MsgBox("No date range selected selected", MsgBoxStyle.Information, "GARDEZO Information Message")
             Exit Sub
         End If
@@ -189,20 +187,18 @@ Public Class FrmMailer
         If AStrFolders.Length <> 0 Then
             Dim IntFileNum As Integer = FreeFile()
             Dim DCurWeek As Date = GetWeekOf(Now, "")
-            Dim StrOAFile As String = "Pre-Logs"
+            Dim StrLogType As String = "Pre-Logs"
             Dim StrEBody As String = "<meta http-equiv='Content-Type' content='text/html; charset=us-ascii'><html><body> {MSG} </html></body>"
-            Dim StrMsg As String = ""
             Dim StrMsgTmp As String = ""
 
             Dim DTSSchedTmp As DataTable
-            Dim DrDrstADATab As DataRow()
 
-            Dim DCurDate As Date = GetWeekOf(CDate(DaStr(0, 0)), "")
+            Dim DCurDate As Date = GetWeekOf(CDate(ADateRange(0, 0)), "")
 
             ' Both dates pass through GetWeekOf, so they are compared by week. A range starting in
             ' a week before the current one is labelled "Post-Logs"; otherwise it is "Pre-Logs".
             ' The label fills [LOGTYPE].
-            If DCurWeek > DCurDate Then StrOAFile = "Post-Logs"
+            If DCurWeek > DCurDate Then StrLogType = "Post-Logs"
 
             ' Only buy lines lying wholly inside the range are included: they must start on or
             ' after the range start and end on or before the range end. The LEFT JOIN keeps buys
@@ -215,19 +211,16 @@ Public Class FrmMailer
                                                 JOIN station AS stn ON stn.cmedia=bh.cmedia AND stn.cstation=bh.cstation AND stn.cmarket=bh.cmarket
                                                 JOIN access AS acc ON acc.cmedia=bh.cmedia AND acc.cclient=bh.cclient AND acc.cproduct=bh.cproduct AND acc.cestimate=bh.cestimate AND acc.caccess=bh.caccess
                                                 LEFT JOIN tapeasgn AS ta ON ta.nbuyid = bd.nbuyid and bd.dstartdate >= ta.dstartdate and bd.denddate <= ta.denddate  WHERE bd.dstartdate >= '{SDATE}' AND bd.denddate <= '{EDATE}' 
-                                                ORDER BY bh.cstation", "{SDATE}", Replace(DaStr(0, 0), "'", "''")), "{EDATE}", Replace(DaStr(1, 0), "'", "''")), _StrCORESQLCon, "SELECT", Nothing)
+                                                ORDER BY bh.cstation", "{SDATE}", Replace(ADateRange(0, 0), "'", "''")), "{EDATE}", Replace(ADateRange(1, 0), "'", "''")), _StrCORESQLCon, "SELECT", Nothing)
 
             If DTSSchedTmp.Rows.Count <> 0 And AStrFolders.Length <> 0 Then
                 Dim StrSubject As String = TxtSubject.Text
-                Dim StrBody As String = RtbBody.Rtf.ToString
-                Dim StrTmp As String = "<table cellspacing='10'><tr><td><b>Week Of</b></td><td><b>Phone</b></td><td><b>Client Name</b></td><td><b>Product</b></td><td><b>Access Code</b></td><td><b>Access Name</b></td><td><b>ISCI</b></td></tr>"
+                Dim StrBody As String = RtbBody.Rtf
+                Dim StrTableHead As String = "<table cellspacing='10'><tr><td><b>Week Of</b></td><td><b>Phone</b></td><td><b>Client Name</b></td><td><b>Product</b></td><td><b>Access Code</b></td><td><b>Access Name</b></td><td><b>ISCI</b></td></tr>"
                 ' Every table row shows the same week, the week of the range start, whatever the
                 ' buy's own dates.
-                Dim StrTRName As String = "<tr><td>" & DCurDate & "</td><td>{PHONE}</td><td>{CLNNAME}</td><td>{PROD}</td><td>{ACC}</td><td>{ACCNAME}</td><td>{TAPENAME}</td></tr>"
-                Dim StrTREn As String = "</table><br><br>" & vbCrLf
-                Dim StrBodyTmp(0) As String
-                Dim StrBPart1 As String
-                Dim StrBPart2 As String
+                Dim StrTableRow As String = "<tr><td>" & DCurDate & "</td><td>{PHONE}</td><td>{CLNNAME}</td><td>{PROD}</td><td>{ACC}</td><td>{ACCNAME}</td><td>{TAPENAME}</td></tr>"
+                Dim StrTableEnd As String = "</table><br><br>" & vbCrLf
                 Dim IntLoop As Integer
 
                 'gets only the body text: what follows the font size (\fs20 for 9.75 points on Windows, \fs19 under
@@ -236,74 +229,73 @@ Public Class FrmMailer
 
                 ' "\b0" must be replaced before "\b". In the other order, "\b0" would become
                 ' "<b>0" instead of "</b>".
-                Dim DaStr1() As String = Split("\b0,\b,\par", ",")
-                Dim DaStr2() As String = Nothing
+                Dim ARtfMarks() As String = Split("\b0,\b,\par", ",")
+                Dim AHtmlMarks() As String = Nothing
 
                 ' In both branches the message still goes out as HTML. Plain mode only changes
                 ' what the three RTF markers turn into: nothing, nothing, and CRLF.
                 If ChkHTMLFrmt.Checked Then
                     'takes the rtf and converts it to html text
-                    DaStr2 = Split("</b>,<b>,<br>", ",")
+                    AHtmlMarks = Split("</b>,<b>,<br>", ",")
                 Else
                     'only strips out the RTF tages and uses the plain text
-                    DaStr2 = Split(",," & vbCrLf, ",")
+                    AHtmlMarks = Split(",," & vbCrLf, ",")
                 End If
 
-                For IntLop As Integer = 0 To DaStr1.GetUpperBound(0)
+                For IntLop As Integer = 0 To ARtfMarks.GetUpperBound(0)
                     'replaces all of the RTF delimiters with HTML delimiters
-                    StrBody = Replace(StrBody, DaStr1(IntLop), DaStr2(IntLop))
+                    StrBody = Replace(StrBody, ARtfMarks(IntLop), AHtmlMarks(IntLop))
                 Next
 
                 For IntLoop = 0 To AStrFolders.Length - 1
                     'creates a delimited array file of emails stations for email distribution
-                    Dim DaAStrTmp() As String = Split(AStrFolders(IntLoop), ",")
+                    Dim AStrGroup() As String = Split(AStrFolders(IntLoop), ",")
                     'finds the criteria of which station this email is associated for content
-                    Dim DrDRStest() As DataRow = DTSSchedTmp.Select("cstation = '" & Replace(Trim(DaAStrTmp(0)), "'", "''") & "'")
-                    Dim StrTFilter As String = ""
+                    Dim DrStationRows() As DataRow = DTSSchedTmp.Select("cstation = '" & Replace(Trim(AStrGroup(0)), "'", "''") & "'")
+                    Dim StrSubjectText As String = ""
                     Dim StrBodyText As String = ""
 
                     StrMsgTmp = ""
 
-                    If DrDRStest.Count <> 0 Then
+                    If DrStationRows.Count <> 0 Then
                         ' The station name used for the placeholders comes from the first matching
                         ' row.
-                        StrTFilter = Replace(Replace(Replace(Replace(StrSubject, "[LOGTYPE]", StrOAFile), "[WEEK]", DCurDate), "[STNNAME]", Trim(DrDRStest(0).Item("stnname").ToString)), "[STNCD]", Trim(DaAStrTmp(0)))
-                        StrBodyText = Replace(Replace(Replace(Replace(StrBody, "[LOGTYPE]", StrOAFile), "[WEEK]", DCurDate), "[STNNAME]", Trim(DrDRStest(0).Item("stnname").ToString)), "[STNCD]", Trim(DaAStrTmp(0)))
+                        StrSubjectText = Replace(Replace(Replace(Replace(StrSubject, "[LOGTYPE]", StrLogType), "[WEEK]", DCurDate), "[STNNAME]", Trim(DrStationRows(0).Item("stnname").ToString)), "[STNCD]", Trim(AStrGroup(0)))
+                        StrBodyText = Replace(Replace(Replace(Replace(StrBody, "[LOGTYPE]", StrLogType), "[WEEK]", DCurDate), "[STNNAME]", Trim(DrStationRows(0).Item("stnname").ToString)), "[STNCD]", Trim(AStrGroup(0)))
 
                         'build data to process Outlook based on station address
-                        For IntLooper As Integer = 0 To DrDRStest.Count - 1
+                        For IntLooper As Integer = 0 To DrStationRows.Count - 1
                             'updates the table with the access information
-                            StrMsgTmp = StrMsgTmp & Replace(Replace(Replace(Replace(Replace(Replace(StrTRName, "{PHONE}", Trim(DrDRStest(IntLooper).Item("cphone").ToString)), "{CLNNAME}", Trim(DrDRStest(IntLooper).Item("clntname").ToString)), "{PROD}", Trim(DrDRStest(IntLooper).Item("cproduct").ToString)), "{ACC}", Trim(DrDRStest(IntLooper).Item("caccess").ToString)), "{ACCNAME}", Trim(DrDRStest(IntLooper).Item("accname").ToString)), "{TAPENAME}", Trim(DrDRStest(IntLooper).Item("tapecd").ToString))
+                            StrMsgTmp = StrMsgTmp & Replace(Replace(Replace(Replace(Replace(Replace(StrTableRow, "{PHONE}", Trim(DrStationRows(IntLooper).Item("cphone").ToString)), "{CLNNAME}", Trim(DrStationRows(IntLooper).Item("clntname").ToString)), "{PROD}", Trim(DrStationRows(IntLooper).Item("cproduct").ToString)), "{ACC}", Trim(DrStationRows(IntLooper).Item("caccess").ToString)), "{ACCNAME}", Trim(DrStationRows(IntLooper).Item("accname").ToString)), "{TAPENAME}", Trim(DrStationRows(IntLooper).Item("tapecd").ToString))
                         Next
 
-                        UpdateStatus("Sending E-Mail To " & Trim(DrDRStest(0).Item("stnname").ToString), IntLoop + 1, AStrFolders.Length)
+                        UpdateStatus("Sending E-Mail To " & Trim(DrStationRows(0).Item("stnname").ToString), IntLoop + 1, AStrFolders.Length)
                         Dim OMailItem As Outlook.MailItem = Nothing
 
-                        For IntLooper As Integer = 1 To DaAStrTmp.Length - 1
+                        For IntLooper As Integer = 1 To AStrGroup.Length - 1
                             ' A sent item cannot be changed or sent again, so without bulk send every
                             ' address gets a mail item of its own.
                             If OMailItem Is Nothing Then
                                 OMailItem = AppOutlook.CreateItem(Outlook.OlItemType.olMailItem)
-                                OMailItem.Subject = StrTFilter
+                                OMailItem.Subject = StrSubjectText
                                 OMailItem.BodyFormat = Outlook.OlBodyFormat.olFormatHTML
-                                OMailItem.HTMLBody = Replace(StrEBody, "{MSG}", Replace(StrBodyText, "[TABLE]", StrTmp & StrMsgTmp & StrTREn))
+                                OMailItem.HTMLBody = Replace(StrEBody, "{MSG}", Replace(StrBodyText, "[TABLE]", StrTableHead & StrMsgTmp & StrTableEnd))
 
                                 OMailItem.CC = TxtCC.Text
                                 OMailItem.BCC = TxtBCC.Text
                             End If
 
                             'build the looper based on either bulk send or individual send
-                            OMailItem.Recipients.Add(DaAStrTmp(IntLooper))
+                            OMailItem.Recipients.Add(AStrGroup(IntLooper))
 
                             ' With bulk send, all addresses go on one message, which is resolved
                             ' and sent or shown after the last address is added. Without it,
                             ' resolving and sending run after every added address, each on its own
                             ' mail item.
-                            If ChkBulkSend.Checked = False Or (ChkBulkSend.Checked = True And IntLooper = DaAStrTmp.Length - 1) Then
+                            If ChkBulkSend.Checked = False Or (ChkBulkSend.Checked = True And IntLooper = AStrGroup.Length - 1) Then
                                 ' If any recipient fails to resolve, nothing is sent for this
                                 ' station and the user is told.
                                 If OMailItem.Recipients.ResolveAll = True Then
-                                    Dim OMailCur As Outlook.MailItem = OMailItem
                                     If ChkAutoSend.Checked Then
                                         OMailItem.Send()
                                     Else
@@ -311,7 +303,7 @@ Public Class FrmMailer
                                     End If
 
                                 Else
-                                    Dim StrError As String = " Unable to send E-Mail for Station: " & Trim(DaAStrTmp(0)) & vbCrLf & OMailItem.To & vbCrLf & "Please check the above e-mail adresses."
+                                    Dim StrError As String = " Unable to send E-Mail for Station: " & Trim(AStrGroup(0)) & vbCrLf & OMailItem.To & vbCrLf & "Please check the above e-mail adresses."
                                     MsgBox(StrError, vbInformation, "GARDEZO Information Message")
                                 End If
                                 OMailItem = Nothing
@@ -503,22 +495,22 @@ Public Class FrmMailer
             Dim NodParNode As NTreeNode = TvEMailAddr.Nodes(3).Nodes(IntLoop)
 
             For IntFLoop As Integer = 0 To AStrFolders.Length - 1
-                Dim DaStr() As String = Split(AStrFolders(IntFLoop), ",")
+                Dim AStrGroup() As String = Split(AStrFolders(IntFLoop), ",")
                 ' Station nodes in a collection carry the code in Name, Text and Tag; their
                 ' address children carry it in Tag as well.
                 Dim NodChildNode As New NTreeNode With {
-                    .Name = DaStr(0),
-                    .Text = DaStr(0),
-                    .Tag = DaStr(0),
+                    .Name = AStrGroup(0),
+                    .Text = AStrGroup(0),
+                    .Tag = AStrGroup(0),
                     .CheckStyle = ItemCheckStyle.CheckBox
                 }
 
                 Dim IntLoop1 As Integer = NodParNode.Nodes.Add(NodChildNode)
 
-                For IntPLoop As Integer = 1 To DaStr.Length - 1
+                For IntPLoop As Integer = 1 To AStrGroup.Length - 1
                     NodChildNode = New NTreeNode With {
-                        .Text = DaStr(IntPLoop),
-                        .Tag = DaStr(0),
+                        .Text = AStrGroup(IntPLoop),
+                        .Tag = AStrGroup(0),
                         .CheckStyle = ItemCheckStyle.CheckBox
                     }
                     NodParNode.Nodes(IntLoop1).Nodes.Add(NodChildNode)
@@ -619,7 +611,6 @@ Public Class FrmMailer
             ' the layout FrmMailer_Closing writes.
             While Not Tfp.EndOfData
                 Dim StrTmp() As String = Tfp.ReadFields
-                Dim IntRemoveEnd As Integer
 
                 Dim NodCollNode As New NTreeNode With {
                     .Text = StrTmp(0),
@@ -648,7 +639,7 @@ Public Class FrmMailer
 
                 Next
 
-                IntRemoveEnd = NodParentNode.Nodes.Add(NodCollNode)
+                NodParentNode.Nodes.Add(NodCollNode)
             End While
             Tfp.Close()
             Tfp.Dispose()
@@ -659,12 +650,12 @@ Public Class FrmMailer
         '   This should be used to populate the EMail Address treeview control
         '   The datatable for client addresses and station addresses should also be populated
         Dim NodEMaster As NTreeNode = TvEMailAddr.Nodes(0)
-        Dim NodClntFolderNode As New NTreeNode
-        Dim NodParentNode As New NTreeNode
-        Dim StrTStr As String = "" 'string will be used as temp holder for which client name is it
-        Dim StrAStr As String = ""
-        Dim StrTStn As String = ""
-        Dim IntRemoveEnd As Integer = 0
+        Dim NodFolderNode As New NTreeNode
+        Dim NodAddNode As New NTreeNode
+        Dim StrLastStation As String = "" 'string will be used as temp holder for which station name is it
+        Dim StrLastClient As String = ""
+        Dim StrLastAddrType As String = ""
+        Dim IntFolderIndex As Integer = 0
 
         NodEMaster.Nodes.Clear()
 
@@ -681,25 +672,25 @@ Public Class FrmMailer
         ' changes. Rows for one client must therefore be adjacent.
         For IntLoop As Integer = 0 To DtClientAddr.Rows.Count - 1
             UpdateStatus("Updating Client list", IntLoop, DtClientAddr.Rows.Count)
-            If StrAStr <> Trim(DtClientAddr.Rows(IntLoop).Item("clntname").ToString) Then
-                StrAStr = Trim(DtClientAddr.Rows(IntLoop).Item("clntname").ToString)
-                NodClntFolderNode = New NTreeNode With {
-                    .Text = StrAStr,
+            If StrLastClient <> Trim(DtClientAddr.Rows(IntLoop).Item("clntname").ToString) Then
+                StrLastClient = Trim(DtClientAddr.Rows(IntLoop).Item("clntname").ToString)
+                NodFolderNode = New NTreeNode With {
+                    .Text = StrLastClient,
                     .CheckStyle = ItemCheckStyle.CheckBox,
                     .Tag = Trim(DtClientAddr.Rows(IntLoop).Item("cclient").ToString)
                 }
 
-                NodParentNode = NodClntFolderNode
-                IntRemoveEnd = NodEMaster.Nodes.Add(NodParentNode)
-                NodClntFolderNode = NodEMaster.Nodes(IntRemoveEnd)
+                NodAddNode = NodFolderNode
+                IntFolderIndex = NodEMaster.Nodes.Add(NodAddNode)
+                NodFolderNode = NodEMaster.Nodes(IntFolderIndex)
             End If
 
-            NodParentNode = New NTreeNode With {
+            NodAddNode = New NTreeNode With {
                 .Text = Trim(DtClientAddr.Rows(IntLoop).Item("cemail").ToString),
                 .CheckStyle = ItemCheckStyle.CheckBox
             }
 
-            NodClntFolderNode.Nodes.Add(NodParentNode)
+            NodFolderNode.Nodes.Add(NodAddNode)
         Next
 
 
@@ -710,13 +701,13 @@ Public Class FrmMailer
         Dim OAddrEntries As Outlook.AddressEntries = AppOutlook.GetNamespace("Mapi").AddressLists("Global Address List").AddressEntries
 
         If OAddrEntries.Count <> 0 Then
-            NodClntFolderNode = New NTreeNode With {
+            NodFolderNode = New NTreeNode With {
                 .Text = "Internal",
                 .CheckStyle = ItemCheckStyle.CheckBox
             }
-            NodParentNode = NodClntFolderNode
-            IntRemoveEnd = NodEMaster.Nodes.Add(NodParentNode)
-            NodClntFolderNode = NodEMaster.Nodes(IntRemoveEnd)
+            NodAddNode = NodFolderNode
+            IntFolderIndex = NodEMaster.Nodes.Add(NodAddNode)
+            NodFolderNode = NodEMaster.Nodes(IntFolderIndex)
 
             ' Entries whose address lookup throws are skipped by the Catch.
             For IntLoop As Integer = 1 To OAddrEntries.Count
@@ -727,11 +718,11 @@ Public Class FrmMailer
                     ' Only addresses containing the fixed domain text are listed under "Internal".
                     If InStr(StrGlobalAddr, "@corp.example") <> 0 Then
 
-                        NodParentNode = New NTreeNode With {
+                        NodAddNode = New NTreeNode With {
                             .Text = StrGlobalAddr,
                             .CheckStyle = ItemCheckStyle.CheckBox
                         }
-                        NodClntFolderNode.Nodes.Add(NodParentNode)
+                        NodFolderNode.Nodes.Add(NodAddNode)
                     End If
                 Catch exVar As Exception
                     If exVar.Message <> "" Then
@@ -745,21 +736,21 @@ Public Class FrmMailer
         Dim OMailItems As Outlook.Items = AppOutlook.GetNamespace("Mapi").GetDefaultFolder(Outlook.OlDefaultFolders.olFolderContacts).Items
 
         If OMailItems.Count <> 0 Then
-            NodClntFolderNode = New NTreeNode With {
+            NodFolderNode = New NTreeNode With {
                 .Text = "Main",
                 .CheckStyle = ItemCheckStyle.CheckBox
             }
-            NodParentNode = NodClntFolderNode
-            IntRemoveEnd = NodEMaster.Nodes.Add(NodParentNode)
-            NodClntFolderNode = NodEMaster.Nodes(IntRemoveEnd)
+            NodAddNode = NodFolderNode
+            IntFolderIndex = NodEMaster.Nodes.Add(NodAddNode)
+            NodFolderNode = NodEMaster.Nodes(IntFolderIndex)
 
             For IntLoop As Integer = 1 To OMailItems.Count
                 If OMailItems.Item(IntLoop).Email1Address <> "" Then
-                    NodParentNode = New NTreeNode With {
+                    NodAddNode = New NTreeNode With {
                         .Text = OMailItems.Item(IntLoop).Email1Address,
                         .CheckStyle = ItemCheckStyle.CheckBox
                     }
-                    NodClntFolderNode.Nodes.Add(NodParentNode)
+                    NodFolderNode.Nodes.Add(NodAddNode)
                 End If
             Next
         End If
@@ -771,48 +762,48 @@ Public Class FrmMailer
         ' e-mail. GetCheckedFolders and the selection handlers rely on these tags.
         For IntLoop As Integer = 0 To DtStationAddr.Rows.Count - 1
             UpdateStatus("Updating Station list", IntLoop, DtStationAddr.Rows.Count)
-            If StrTStr <> Trim(DtStationAddr.Rows(IntLoop).Item("stnname").ToString) Then
-                StrTStr = Trim(DtStationAddr.Rows(IntLoop).Item("stnname").ToString)
-                NodClntFolderNode = New NTreeNode With {
-                    .Text = StrTStr,
+            If StrLastStation <> Trim(DtStationAddr.Rows(IntLoop).Item("stnname").ToString) Then
+                StrLastStation = Trim(DtStationAddr.Rows(IntLoop).Item("stnname").ToString)
+                NodFolderNode = New NTreeNode With {
+                    .Text = StrLastStation,
                     .CheckStyle = ItemCheckStyle.CheckBox,
                     .Tag = Trim(DtStationAddr.Rows(IntLoop).Item("cstation").ToString)
                 }
 
-                NodParentNode = NodClntFolderNode
-                IntRemoveEnd = NodEMaster.Nodes.Add(NodParentNode)
+                NodAddNode = NodFolderNode
+                IntFolderIndex = NodEMaster.Nodes.Add(NodAddNode)
 
-                StrTStn = Trim(DtStationAddr.Rows(IntLoop).Item("addrtype").ToString)
+                StrLastAddrType = Trim(DtStationAddr.Rows(IntLoop).Item("addrtype").ToString)
 
-                NodClntFolderNode = New NTreeNode With {
-                    .Text = StrTStn,
+                NodFolderNode = New NTreeNode With {
+                    .Text = StrLastAddrType,
                     .CheckStyle = ItemCheckStyle.CheckBox,
                     .Tag = Trim(DtStationAddr.Rows(IntLoop).Item("ccode").ToString)
                 }
 
-                NodParentNode = NodClntFolderNode
-                Dim DtmRemoveEnd As Integer = NodEMaster.Nodes(IntRemoveEnd).Nodes.Add(NodParentNode)
-                NodClntFolderNode = NodEMaster.Nodes(IntRemoveEnd).Nodes(DtmRemoveEnd)
+                NodAddNode = NodFolderNode
+                Dim IntTypeIndex As Integer = NodEMaster.Nodes(IntFolderIndex).Nodes.Add(NodAddNode)
+                NodFolderNode = NodEMaster.Nodes(IntFolderIndex).Nodes(IntTypeIndex)
             Else
-                If StrTStn <> Trim(DtStationAddr.Rows(IntLoop).Item("addrtype").ToString) Then
-                    StrTStn = Trim(DtStationAddr.Rows(IntLoop).Item("addrtype").ToString)
-                    NodClntFolderNode = New NTreeNode With {
-                        .Text = StrTStn,
+                If StrLastAddrType <> Trim(DtStationAddr.Rows(IntLoop).Item("addrtype").ToString) Then
+                    StrLastAddrType = Trim(DtStationAddr.Rows(IntLoop).Item("addrtype").ToString)
+                    NodFolderNode = New NTreeNode With {
+                        .Text = StrLastAddrType,
                         .CheckStyle = ItemCheckStyle.CheckBox,
                         .Tag = Trim(DtStationAddr.Rows(IntLoop).Item("ccode").ToString)
                     }
 
-                    NodParentNode = NodClntFolderNode
-                    Dim IntRemoveEnd1 As Integer = NodEMaster.Nodes(IntRemoveEnd).Nodes.Add(NodParentNode)
-                    NodClntFolderNode = NodEMaster.Nodes(IntRemoveEnd).Nodes(IntRemoveEnd1)
+                    NodAddNode = NodFolderNode
+                    Dim IntTypeIndex As Integer = NodEMaster.Nodes(IntFolderIndex).Nodes.Add(NodAddNode)
+                    NodFolderNode = NodEMaster.Nodes(IntFolderIndex).Nodes(IntTypeIndex)
                 End If
             End If
 
-            NodParentNode = New NTreeNode With {
+            NodAddNode = New NTreeNode With {
                 .Text = Trim(DtStationAddr.Rows(IntLoop).Item("cemail").ToString),
                 .CheckStyle = ItemCheckStyle.CheckBox
             }
-            NodClntFolderNode.Nodes.Add(NodParentNode)
+            NodFolderNode.Nodes.Add(NodAddNode)
         Next
 
         UpdateStatus("")
@@ -845,7 +836,7 @@ Public Class FrmMailer
         Next
     End Sub
 
-    Private Sub CmdDeleteAccount_Click(sender As Object, e As EventArgs) Handles CmdDeleteAccount.Click
+    Private Sub CmdClearDates_Click(sender As Object, e As EventArgs) Handles CmdClearDates.Click
         ' Empties the date ranges that CmdProcess reads.
         CboOptDateRange.Items.Clear()
     End Sub
