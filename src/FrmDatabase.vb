@@ -102,7 +102,7 @@ Public Class FrmDatabase
             If DgvTblData.Rows(e.RowIndex).Cells(e.ColumnIndex).GetType().ToString() = "System.Windows.Forms.DataGridViewComboBoxCell" AndAlso DgvTblData.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = "*Add New Value*" Then
                 Dim StrNewVal As String = InputBox("Enter the value to be added")
                 If StrNewVal <> "" Then
-                    Dim CboCell As New DataGridViewComboBoxCell
+                    Dim CboCell As DataGridViewComboBoxCell
                     CboCell = DgvTblData.Rows(e.RowIndex).Cells(e.ColumnIndex)
                     CboCell.Items.Add(StrNewVal)
                     CboCell.Value = StrNewVal
@@ -240,17 +240,17 @@ Public Class FrmDatabase
                     End If
                 End If
             Else
-                Dim DtNwFiler As New Data.DataTable With {.TableName = "Filters"}
+                Dim DtFileFilter As New Data.DataTable With {.TableName = "Filters"}
 
-                ReadFileToTable(DgvQryFltrs.Rows(i).Cells(2).Value.ToString, DtNwFiler, 1, ",", False, 0, Nothing)
-                Dim DtRowsFltrs As Data.DataRowCollection = DtNwFiler.Rows
+                ReadFileToTable(DgvQryFltrs.Rows(i).Cells(2).Value.ToString, DtFileFilter, 1, ",", False, 0, Nothing)
+                Dim DtRowsFltrs As Data.DataRowCollection = DtFileFilter.Rows
 
                 Dim StrCompareOp As Object = IIf(InStr(DgvQryFltrs.Rows(i).Cells(1).Value.ToString, "<>") <> 0, "<>", "=")
                 Dim StrWhereTmp As String = ""
 
-                For j As Integer = 0 To DtNwFiler.Columns.Count - 1
+                For j As Integer = 0 To DtFileFilter.Columns.Count - 1
                     If StrWhereTmp <> "" Then StrWhereTmp += " AND "
-                    Dim StrFilterColumnName As String = DtNwFiler.Columns(j).ColumnName
+                    Dim StrFilterColumnName As String = DtFileFilter.Columns(j).ColumnName
                     Select Case StrFilterColumnName
                         Case "Tape Code", "tapecode"
                             StrColName = "pt.tape"
@@ -261,11 +261,11 @@ Public Class FrmDatabase
                         Case "Spot Type", "spottype"
                             StrColName = "pt.cspotcode"
                         Case Else
-                            StrColName = "pt.c" + LCase(DtNwFiler.Columns(j).ColumnName)
+                            StrColName = "pt.c" + LCase(DtFileFilter.Columns(j).ColumnName)
                     End Select
                     StrWhereTmp &= StrColName & StrCompareOp & "'{" & Trim(j) & "}'"
                 Next
-                If ((DtNwFiler.Columns.Count = 1 And DtRowsFltrs.Count < 50) Or (DtNwFiler.Columns.Count > 1 And DtRowsFltrs.Count < 50)) And BolIncTapeDet = False And (Len(StrWhere) + Len(StrWhereSub) < 500) Then
+                If ((DtFileFilter.Columns.Count = 1 And DtRowsFltrs.Count < 50) Or (DtFileFilter.Columns.Count > 1 And DtRowsFltrs.Count < 50)) And BolIncTapeDet = False And (Len(StrWhere) + Len(StrWhereSub) < 500) Then
                     For j As Integer = 0 To DtRowsFltrs.Count - 1
                         If StrCompareOp = "<>" Then
                             If StrWhere <> "" Then StrWhere += " AND "
@@ -300,8 +300,6 @@ Public Class FrmDatabase
         Else
             If StrWhereSub <> "" Then
                 StrWhere = StrWhereSub
-            Else
-                StrWhere = StrWhere
             End If
         End If
 
@@ -476,16 +474,16 @@ Public Class FrmDatabase
                     Dim ADistVals(0) As String
                     Dim CBoColumn As New DataGridViewComboBoxColumn With {.AutoComplete = True, .Sorted = True, .HeaderText = DtTblData.Columns(i).ColumnName, .Name = DtTblData.Columns(i).ColumnName}
                     ADistVals(0) = DtTblData.Columns(i).ColumnName
-                    Dim DtViewStation As New Data.DataView With {.Table = DtTblData}
-                    Dim DRowStations As Data.DataRowCollection = DtViewStation.ToTable(True, ADistVals).Rows
-                    For j As Integer = 0 To DRowStations.Count - 1
-                        CBoColumn.Items.Add(DRowStations(j).Item(0).ToString)
+                    Dim DtViewDistinct As New Data.DataView With {.Table = DtTblData}
+                    Dim DRowDistinct As Data.DataRowCollection = DtViewDistinct.ToTable(True, ADistVals).Rows
+                    For j As Integer = 0 To DRowDistinct.Count - 1
+                        CBoColumn.Items.Add(DRowDistinct(j).Item(0).ToString)
                     Next
                     CBoColumn.Items.Add("*Add New Value*")
                     DgvTblData.Columns.Add(CBoColumn)
                 Else
-                    Dim StrColumn As New DataGridViewTextBoxColumn With {.HeaderText = DtTblData.Columns(i).ColumnName, .Name = DtTblData.Columns(i).ColumnName, .AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells}
-                    DgvTblData.Columns.Add(StrColumn)
+                    Dim TxtColumn As New DataGridViewTextBoxColumn With {.HeaderText = DtTblData.Columns(i).ColumnName, .Name = DtTblData.Columns(i).ColumnName, .AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells}
+                    DgvTblData.Columns.Add(TxtColumn)
                 End If
             Next
 
@@ -494,7 +492,7 @@ Public Class FrmDatabase
             RemoveHandler DgvTblData.CellValueChanged, AddressOf DgvTblData_CellValueChanged
             For i As Integer = 0 To DtTblData.Rows.Count - 1
                 Dim intRow As Integer = DgvTblData.Rows.Add(DtTblData.Rows(i).ItemArray)
-                Dim CboCell As New DataGridViewComboBoxCell
+                Dim CboCell As DataGridViewComboBoxCell
                 CboCell = DgvTblData.Rows(intRow).Cells(5)
 
             Next
@@ -754,11 +752,11 @@ Public Class FrmDatabase
             Dim ObjDtRange(1, 0) As Object
             Dim StrColName As String = ""
             Dim DtParamValue As Data.DataTable
-            Dim ParamType As String
+            Dim StrParamQry As String
 
 
             ObjDtRange = GetDateRange(CboOptDateRange)
-            Dim StrParamSelect As String = TsCboParameters.Text.ToString
+            Dim StrParamSelect As String = TsCboParameters.Text
             Select Case StrParamSelect
                 Case "Tape Code"
                     StrColName = "tape"
@@ -771,15 +769,15 @@ Public Class FrmDatabase
                 Case "File"
                     Exit Sub
                 Case Else
-                    StrColName = "c" + LCase(TsCboParameters.Text.ToString)
+                    StrColName = "c" + LCase(TsCboParameters.Text)
             End Select
 
             TsCboSelections.Items.Clear()
-            ParamType = "SELECT DISTINCT " + IIf(StrColName = "name", "td.", "pt.") + StrColName + " FROM posttime AS pt LEFT JOIN tapedetl AS td ON td.tapecd = pt.tape AND td.startdate <= bcdate AND td.enddate >= bcdate"
+            StrParamQry = "SELECT DISTINCT " + IIf(StrColName = "name", "td.", "pt.") + StrColName + " FROM posttime AS pt LEFT JOIN tapedetl AS td ON td.tapecd = pt.tape AND td.startdate <= bcdate AND td.enddate >= bcdate"
             If CboOptDateRange.Items.Count <> 0 Then
-                ParamType &= " WHERE bcdate >= '" & ObjDtRange(0, 0) & "' AND  bcdate <= '" & ObjDtRange(1, 0) & "'"
+                StrParamQry &= " WHERE bcdate >= '" & ObjDtRange(0, 0) & "' AND  bcdate <= '" & ObjDtRange(1, 0) & "'"
             End If
-            DtParamValue = QueryDatabaseData(ParamType, _StrCORESQLCon, "SELECT", Nothing)
+            DtParamValue = QueryDatabaseData(StrParamQry, _StrCORESQLCon, "SELECT", Nothing)
             If DtParamValue.Rows.Count <> 0 Then
                 For i As Integer = 0 To DtParamValue.Rows.Count - 1
                     TsCboSelections.Items.Add(DtParamValue.Rows(i).Item(0).ToString)
