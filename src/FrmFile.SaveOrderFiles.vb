@@ -103,7 +103,7 @@ Partial Public Class FrmFile
                 For col = 0 To TBFile.Columns.Count - 1
                     ' Commas are removed from headers and values instead of quoting them, so every
                     ' line keeps the same number of fields.
-                    strcolumn &= Replace(TBFile.Columns(col).ColumnName.ToString, ",", "") & ","
+                    strcolumn &= Replace(TBFile.Columns(col).ColumnName, ",", "") & ","
                 Next
                 ' The substring drops the trailing comma. Print adds no line break of its own,
                 ' hence the explicit vbCrLf.
